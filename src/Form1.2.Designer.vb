@@ -1,0 +1,64 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+
+    Friend WithEvents se_lab As System.Windows.Forms.Label
+    Friend WithEvents nw_lab As System.Windows.Forms.Label
+    Friend WithEvents w_lab As System.Windows.Forms.Label
+    Friend WithEvents e_lab As System.Windows.Forms.Label
+    Friend WithEvents s_lab As System.Windows.Forms.Label
+    Friend WithEvents tag_tb As System.Windows.Forms.TextBox
+    Friend WithEvents y_lab As System.Windows.Forms.Label
+    Friend WithEvents x_lab As System.Windows.Forms.Label
+    Friend WithEvents tpo_lab As System.Windows.Forms.Label
+    Friend WithEvents le_lab As System.Windows.Forms.Label
+    Friend WithEvents tpo_tb As System.Windows.Forms.TextBox
+    Friend WithEvents pc_lab As System.Windows.Forms.Label
+    Friend WithEvents cat_lab As System.Windows.Forms.Label
+    Friend WithEvents dia_combo As System.Windows.Forms.ComboBox
+    Friend WithEvents exp_combo As System.Windows.Forms.ComboBox
+    Friend WithEvents dia_lab As System.Windows.Forms.Label
+    Friend WithEvents name_lab As System.Windows.Forms.Label
+    Friend WithEvents cat_combo As System.Windows.Forms.ComboBox
+    Friend WithEvents age_combo As System.Windows.Forms.ComboBox
+    Friend WithEvents pc_combo As System.Windows.Forms.ComboBox
+    Friend WithEvents comm_tb_x As System.Windows.Forms.TextBox
+    Friend WithEvents age_lab As System.Windows.Forms.Label
+    Friend WithEvents se_combo As System.Windows.Forms.ComboBox
+    Friend WithEvents ne_combo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents stem_combo As System.Windows.Forms.ComboBox
+    Friend WithEvents st_lab As System.Windows.Forms.Label
+    Friend WithEvents hgt_lab As System.Windows.Forms.Label
+    Friend WithEvents lhgt_combo As System.Windows.Forms.ComboBox
+    Friend WithEvents n_lab As System.Windows.Forms.Label
+    Friend WithEvents l_lab As System.Windows.Forms.Label
+    Friend WithEvents ne_lab As System.Windows.Forms.Label
+    Friend WithEvents com_t As System.Windows.Forms.TabPage
+    Friend WithEvents errtab As System.Windows.Forms.TabControl
+    Friend WithEvents echk_tb As System.Windows.Forms.TabPage
+    Friend WithEvents name_tb As System.Windows.Forms.TabPage
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents rb6 As System.Windows.Forms.CheckBox
+    Friend WithEvents rb5 As System.Windows.Forms.CheckBox
+    Friend WithEvents rb4 As System.Windows.Forms.CheckBox
+    Friend WithEvents rb3 As System.Windows.Forms.CheckBox
+    Friend WithEvents rb2 As System.Windows.Forms.CheckBox
+    Friend WithEvents rb1 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents num_pan As System.Windows.Forms.Panel
+    Friend WithEvents Button13 As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button12 As System.Windows.Forms.Button
+    Friend WithEvents Button11 As System.Windows.Forms.Button
+    Friend WithEvents Button10 As System.Windows.Forms.Button
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button15 As System.Windows.Forms.Button
+    Friend WithEvents map_showc As System.Windows.Forms.MenuItem
+End Class

@@ -1,0 +1,52 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuItem35 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem36 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem39 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem38 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem12 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem45 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem46 As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem47 As System.Windows.Forms.MenuItem
+    Friend WithEvents ubut As System.Windows.Forms.Button
+    Friend WithEvents abg As System.Windows.Forms.Button
+    Friend WithEvents aby As System.Windows.Forms.Button
+    Friend WithEvents ubut2 As System.Windows.Forms.Button
+    Friend WithEvents abg2 As System.Windows.Forms.Button
+    Friend WithEvents aby2 As System.Windows.Forms.Button
+    Friend WithEvents Button21 As System.Windows.Forms.Button
+    Friend WithEvents pref_tab_np As System.Windows.Forms.CheckBox
+    Friend WithEvents pref_tab_cp As System.Windows.Forms.CheckBox
+    Friend WithEvents pref_tab_xyp As System.Windows.Forms.CheckBox
+    Friend WithEvents xy_pana As System.Windows.Forms.Panel
+    Friend WithEvents MenuItem49 As System.Windows.Forms.MenuItem
+    Friend WithEvents sfo As System.Windows.Forms.MenuItem
+    Friend WithEvents uhhbut As System.Windows.Forms.Button
+    Friend WithEvents Button50 As System.Windows.Forms.Button
+    Friend WithEvents Button51 As System.Windows.Forms.Button
+    Friend WithEvents Button82 As System.Windows.Forms.Button
+    Friend WithEvents soe_but As System.Windows.Forms.CheckBox
+    Friend WithEvents map_shown As System.Windows.Forms.MenuItem
+    Friend WithEvents map_showpp As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem48 As System.Windows.Forms.MenuItem
+    Friend WithEvents nres_but As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem51 As System.Windows.Forms.MenuItem
+    Friend WithEvents dia_panel As System.Windows.Forms.Panel
+    Friend WithEvents dia_md_cb As System.Windows.Forms.CheckBox
+    Friend WithEvents dia_md_lb As System.Windows.Forms.ListBox
+    Friend WithEvents ddbut As System.Windows.Forms.Button
+    Friend WithEvents dabut As System.Windows.Forms.Button
+    Friend WithEvents dcbut As System.Windows.Forms.Button
+    Friend WithEvents Button87 As System.Windows.Forms.Button
+    Friend WithEvents cmd As System.Windows.Forms.CheckBox
+    Friend WithEvents dia_total As System.Windows.Forms.Label
+    Friend WithEvents dia_ov_cb As System.Windows.Forms.CheckBox
+    Friend WithEvents dia_ur_cb As System.Windows.Forms.CheckBox
+    Friend WithEvents fsbd_combo As System.Windows.Forms.ComboBox
+    Friend WithEvents fsbbut As System.Windows.Forms.Button
+    Friend WithEvents fsb_combo As System.Windows.Forms.ComboBox
+    Friend WithEvents fsb_lab As System.Windows.Forms.Label
+    Friend WithEvents lwr_panal As System.Windows.Forms.Panel
+    Friend WithEvents Button83 As System.Windows.Forms.Button
+End Class
