@@ -225,9 +225,9 @@ Partial Public Class Form1
         y1 += (apb.Height / 2)
         gp_pen.Color = col
         gp_pen.Width = fik
-        apb_gra.DrawEllipse(gp_pen, x1, y1, mx2, mx2) 'plot circle
-        apb_gra.DrawLine(gp_pen, x1 + mx2 / 2, y1, x1 + mx2 / 2, y1 + mx2) 'cross
-        apb_gra.DrawLine(gp_pen, x1, y1 + mx2 / 2, x1 + mx2, y1 + mx2 / 2)
+        apb_gra.DrawEllipse(gp_pen, CInt(x1), CInt(y1), CInt(mx2), CInt(mx2)) 'plot circle
+        apb_gra.DrawLine(gp_pen, CInt(x1 + mx2 / 2), CInt(y1), CInt(x1 + mx2 / 2), CInt(y1 + mx2)) 'cross
+        apb_gra.DrawLine(gp_pen, CInt(x1), CInt(y1 + mx2 / 2), CInt(x1 + mx2), CInt(y1 + mx2 / 2))
         gp_pen.Width = 1
     End Sub
 
@@ -246,13 +246,13 @@ Partial Public Class Form1
         gp_pen.Width = 4 / divi_facta
         ' fx draws a thin outline only, without the cross.
         If fx = True Then gp_pen.Width = 1
-        apb_gra.DrawRectangle(gp_pen, x1, y1, mx2, mx2) 'plot square
+        apb_gra.DrawRectangle(gp_pen, CInt(x1), CInt(y1), CInt(mx2), CInt(mx2)) 'plot square
         If fx = True Then Exit Sub
         gp_pen.Width = 1
         x2 = x1 + mx2
         y2 = y1 + mx2
-        apb_gra.DrawLine(gp_pen, x1, y1, x2, y2) 'cross
-        apb_gra.DrawLine(gp_pen, x2, y1, x1, y2)
+        apb_gra.DrawLine(gp_pen, CInt(x1), CInt(y1), CInt(x2), CInt(y2)) 'cross
+        apb_gra.DrawLine(gp_pen, CInt(x2), CInt(y1), CInt(x1), CInt(y2))
     End Sub
     Private Sub dsp_entits(ByVal dubi As Byte)
         Dim blo As Boolean
@@ -567,7 +567,7 @@ Partial Public Class Form1
             get_csp_nomod(gp_short)
             x2 = x1 + pixel_x / zoom_rate
             y2 = y1 - pixel_y / zoom_rate
-            apb_gra.DrawLine(gp_pen, x2, y2, mx1, my1)
+            apb_gra.DrawLine(gp_pen, CInt(x2), CInt(y2), CInt(mx1), CInt(my1))
             mx1 = x2
             my1 = y2
         Next gp_short

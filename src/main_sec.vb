@@ -1003,7 +1003,7 @@ Partial Module main_sec
         End If
     End Sub
 
-    Friend Function do_mboxx(ByVal rm As Short, ByVal rt As Short) As Boolean
+    Friend Function do_mboxx(ByVal rm As Short, Optional ByVal rt As Short = 0) As Boolean
         Dim msg As String = ""
         If rm = 0 Then
             msg = "Do you wish to use the default settings for Field display, RPR values, export, user fields etc?"
@@ -1248,6 +1248,10 @@ Partial Module main_sec
             MsgBox("Unable to create system file. Make sure (source.aqq) file is not in use.", MsgBoxStyle.Critical, "File Error")
         End Try
     End Sub
+
+    Friend Function processit(ByVal a As Short, ByVal b As Short, ByVal c As String, ByVal d As Boolean) As Integer
+        Return 0
+    End Function
 
     Friend Function save_header() As Object
         s_rw.WriteLine(file_idd)

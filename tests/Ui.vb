@@ -1,0 +1,125 @@
+' Test helper: every test runs on one UI thread (the program's default Form1 instance belongs
+' to the thread that made it); a timer there answers the program's message boxes and file
+' dialogs, and each test starts the program afresh on a reset program folder.
+Imports System.Collections.Concurrent
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+
+Friend Module Ui
+    Friend Const sys As String = "/Program Files/valbefen/"
+    ' Every message box shown, as "title|text".
+    Friend shown As New List(Of String)
+    ' Planned answers, used once each in order: a part of the box's text (or "file" for a file
+    ' dialog) and the button to press (or the file name to give). Unplanned boxes get their first
+    ' button (OK or Yes).
+    Private ReadOnly answers As New List(Of String())
+    Private ReadOnly work As New BlockingCollection(Of Action)
+    Private worker As Thread
+    Private clicker As Windows.Forms.Timer
+
+    Friend Sub Answer(ByVal part As String, ByVal button As String)
+        answers.Add({part, button})
+    End Sub
+
+    Friend Function F() As Form1
+        Return Global.ValbeFen.My.MyProject.Forms.Form1
+    End Function
+
+    ' Runs body on the UI thread and rethrows what it throws.
+    Friend Sub Run(ByVal body As Action)
+        If worker Is Nothing Then
+            worker = New Thread(AddressOf Pump)
+            worker.SetApartmentState(ApartmentState.STA)
+            worker.IsBackground = True
+            worker.Start()
+        End If
+        Dim failure As ExceptionDispatchInfo = Nothing
+        Dim finished As New ManualResetEventSlim(False)
+        work.Add(Sub()
+                     Try
+                         body()
+                     Catch ex As Exception
+                         failure = ExceptionDispatchInfo.Capture(ex)
+                     Finally
+                         finished.Set()
+                     End Try
+                 End Sub)
+        If Not finished.Wait(180000) Then Throw New TimeoutException("UI thread did not finish")
+        If failure IsNot Nothing Then failure.Throw()
+    End Sub
+
+    Private Sub Pump()
+        clicker = New Windows.Forms.Timer With {.Interval = 40}
+        AddHandler clicker.Tick, AddressOf Tick
+        clicker.Start()
+        Dim job As Action = Nothing
+        Do
+            If work.TryTake(job, 20) Then job() Else Application.DoEvents()
+        Loop
+    End Sub
+
+    Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
+        For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not box.Visible Then Continue For
+            If box.GetType().Name = "MessageBoxForm" Then
+                Dim text As String = CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box))
+                shown.Add(box.Text & "|" & text)
+                Dim buttons = CType(box.GetType().GetField("buttons", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box), Button())
+                Dim want As String = Planned(text)
+                Dim pick As Button = buttons.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = want)
+                If pick Is Nothing Then pick = buttons.First(Function(b) b IsNot Nothing)
+                pick.PerformClick()
+            ElseIf box.GetType().Name = "DialogForm" Then
+                For Each dlg As FileDialog In {F().od, F().sd}
+                    Dim name = CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dlg), ComboBox)
+                    If name.FindForm() IsNot box Then Continue For
+                    Dim file As String = Planned("file")
+                    If file Is Nothing Then
+                        CType(GetType(FileDialog).GetField("cancelButton", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dlg), Button).PerformClick()
+                    Else
+                        name.Text = file
+                        CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dlg), Button).PerformClick()
+                    End If
+                Next
+            End If
+        Next
+    End Sub
+
+    Private Function Planned(ByVal text As String) As String
+        For Each a In answers
+            If text.Contains(a(0)) Then
+                answers.Remove(a)
+                Return a(1)
+            End If
+        Next
+        Return Nothing
+    End Function
+
+    ' The program's start as on a fresh run: the old window gone, the program folder holding
+    ' only the shipped files (plus what the test puts there), module state as at process start.
+    Friend Sub Start(Optional ByVal prepare As Action = Nothing)
+        Global.ValbeFen.My.MyProject.Forms.Form1 = Nothing
+        For Each n In {"aq_com.cxy", "aq_rec.cxy", "aq_names.cxy", "aq_prefs.cxy", "aq_source.aqq", "aq_temp.tmp", "aq_bak.bak", "aq_com_bak.cxy", "aq_rec_bak.cxy", "aq_names_bak.cxy"}
+            IO.File.Delete(sys & n)
+        Next
+        changes = False
+        edit_mode = 0
+        add_xyp = 0
+        hadata = 0
+        shown.Clear()
+        answers.Clear()
+        If prepare IsNot Nothing Then prepare()
+        F().Show()
+        Application.DoEvents()
+    End Sub
+
+    ' Presses a control as a tap does, whether or not its page is on screen.
+    Friend Sub Tap(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    Friend Function Rows() As String()
+        Return F().alb.Items.Cast(Of Object)().Select(Function(o) CStr(o)).ToArray()
+    End Function
+End Module
