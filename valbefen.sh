@@ -16,7 +16,7 @@ case "${1:-}" in
     out=$(xvfb-run -a dotnet test tests/ValbeFen.Tests.vbproj 2>&1); rc=$?
     counts=$(echo "$out" | grep -E "(Passed|Failed)!" | tail -1)
     if [ -z "$counts" ]; then echo "$out" | tail -40; echo "0 passed, 0 failed"; exit 1; fi
-    [ $rc -eq 0 ] || echo "$out" | grep -E "^\s+(Failed|Error Message|Assert|Expected|Actual|at ValbeFen)" | head -60
+    [ $rc -eq 0 ] || echo "$out" | grep -A 6 -E "^\s+Failed " | grep -v -E "^\s+at " | head -80
     passed=$(echo "$counts" | sed -E 's/.*Passed: *([0-9]+).*/\1/')
     failed=$(echo "$counts" | sed -E 's/.*Failed: *([0-9]+).*/\1/')
     echo "$passed passed, $failed failed"

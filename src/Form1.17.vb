@@ -49,7 +49,7 @@ Partial Public Class Form1
         ' The S and E rows trade places through the stored original tops. Both branches set the
         ' same ten controls, so switching back restores the layout. Labels sit 2 below their
         ' combo.
-        If pref_tab_np.Checked = True Then
+        If pref_tab_order.Checked = True Then
             s_combo.Top = main_sec.org_e_top
             e_combo.Top = main_sec.org_s_top
             shbut.Top = main_sec.org_e_top

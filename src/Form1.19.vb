@@ -517,7 +517,6 @@ msg_err:
             If control = 36 Then
                 If MsgBox("Use Selected Boundary?", MsgBoxStyle.YesNo, "Plot Boundary: " & hold_cur_tagt & " " & hold_cur_name) = MsgBoxResult.Yes Then
                     ' map_mode is left at 21 on this Yes path. Only control and the tab change.
-                    group_tot(0) = 0
                     update_map = True
                     control = 46
                     taby.SelectedIndex = 2

@@ -286,13 +286,12 @@ Partial Public Class Form1
                 flik = paja_other
             End If
             For v3 = 0 To flik.Controls.Count - 1
-                ' The type is matched on the ToString text, ignoring case. Controls whose text is
-                ' neither of these names are skipped and get no index.
-                If flik.Controls(v3).ToString.ToUpper = "System.Windows.Forms.Label".ToUpper Then
+                ' Controls that are neither a Label nor a CheckBox are skipped and get no index.
+                If TypeOf flik.Controls(v3) Is Label Then
                     gk(0, v2).Items.Add("> " & flik.Controls(v3).Text)
                 End If
 
-                If flik.Controls(v3).ToString.ToUpper = "System.Windows.Forms.checkbox".ToUpper Then
+                If TypeOf flik.Controls(v3) Is CheckBox Then
                     ' v1 runs on across all five panels, so the bracketed number is the checkbox's
                     ' position in the whole comment list, not within its section. A 1 in commy_cbx
                     ' marks the entry "*".
@@ -325,11 +324,11 @@ Partial Public Class Form1
                 flik = kaja_other
             End If
             For v3 = 0 To flik.Controls.Count - 1
-                If flik.Controls(v3).ToString.ToUpper = "System.Windows.Forms.Label".ToUpper Then
+                If TypeOf flik.Controls(v3) Is Label Then
                     gk(1, v2).Items.Add("> " & flik.Controls(v3).Text)
                 End If
 
-                If flik.Controls(v3).ToString.ToUpper = "System.Windows.Forms.checkbox".ToUpper Then
+                If TypeOf flik.Controls(v3) Is CheckBox Then
                     If reccy_cbx(v1) = 1 Then
                         gk(1, v2).Items.Add("* " & flik.Controls(v3).Text & "  [" & v1 & "]")
                     Else

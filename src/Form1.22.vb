@@ -337,6 +337,9 @@ Partial Public Class Form1
     Private Sub Button59_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button59.Click
         flip_ip()
     End Sub
+    Private Sub Button77_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button77.Click
+        flip_ip()
+    End Sub
     Private Sub Button58_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button58.Click
         flip_ip()
     End Sub

@@ -276,6 +276,13 @@ Partial Public Class Form1
         dlg = sd.ShowDialog()
         If dlg = Windows.Forms.DialogResult.OK Then
             Try
+                Dim sw As New StreamWriter(sd.FileName)
+                sw.WriteLine("Date: " & dtb.Text)
+                sw.WriteLine("Site: " & site_tb.Text)
+                sw.WriteLine("Job No: " & job_tb.Text)
+                sw.WriteLine("Surveyor: " & surv_tb.Text)
+                sw.WriteLine("Notes: " & notey_tb.Text)
+                sw.Close()
             Catch ex As Exception
                 MsgBox(Err.Description, MsgBoxStyle.Information, "File Error")
             End Try
@@ -1034,7 +1041,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub stem_combo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles stem_combo.TextChanged
+    Private Sub stem_combo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles stem_combo.TextChanged, stem_combo.SelectedIndexChanged
         If avoid_hiba = True Then
             Exit Sub
 

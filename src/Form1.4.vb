@@ -213,6 +213,7 @@ Partial Public Class Form1
         'mxy_combo
         '
         Me.mxy_combo.BackColor = System.Drawing.SystemColors.Control
+        Me.mxy_combo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.mxy_combo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.mxy_combo.Items.Add("Multiple Objects")
         Me.mxy_combo.Items.Add("Boundary Line")
@@ -335,6 +336,7 @@ Partial Public Class Form1
         'fsbd_combo
         '
         Me.fsbd_combo.BackColor = System.Drawing.Color.White
+        Me.fsbd_combo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.fsbd_combo.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular)
         Me.fsbd_combo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.fsbd_combo.Items.Add("0")
@@ -605,6 +607,7 @@ Partial Public Class Form1
         'stem_combo
         '
         Me.stem_combo.BackColor = System.Drawing.Color.White
+        Me.stem_combo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.stem_combo.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular)
         Me.stem_combo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.stem_combo.Location = New System.Drawing.Point(40, 26)
@@ -634,6 +637,7 @@ Partial Public Class Form1
         'u5c
         '
         Me.u5c.BackColor = System.Drawing.Color.White
+        Me.u5c.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.u5c.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular)
         Me.u5c.ForeColor = System.Drawing.SystemColors.ControlText
         Me.u5c.Location = New System.Drawing.Point(62, 419)
@@ -653,6 +657,7 @@ Partial Public Class Form1
         'u4c
         '
         Me.u4c.BackColor = System.Drawing.Color.White
+        Me.u4c.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.u4c.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular)
         Me.u4c.ForeColor = System.Drawing.SystemColors.ControlText
         Me.u4c.Location = New System.Drawing.Point(62, 394)
@@ -672,6 +677,7 @@ Partial Public Class Form1
         'u3c
         '
         Me.u3c.BackColor = System.Drawing.Color.White
+        Me.u3c.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.u3c.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular)
         Me.u3c.ForeColor = System.Drawing.SystemColors.ControlText
         Me.u3c.Location = New System.Drawing.Point(62, 369)
@@ -691,6 +697,7 @@ Partial Public Class Form1
         'u2c
         '
         Me.u2c.BackColor = System.Drawing.Color.White
+        Me.u2c.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.u2c.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular)
         Me.u2c.ForeColor = System.Drawing.SystemColors.ControlText
         Me.u2c.Location = New System.Drawing.Point(62, 344)

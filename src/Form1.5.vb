@@ -372,6 +372,7 @@ Partial Public Class Form1
         'u1c
         '
         Me.u1c.BackColor = System.Drawing.Color.White
+        Me.u1c.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.u1c.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular)
         Me.u1c.ForeColor = System.Drawing.SystemColors.ControlText
         Me.u1c.Location = New System.Drawing.Point(62, 319)
@@ -422,6 +423,7 @@ Partial Public Class Form1
         'den_combo
         '
         Me.den_combo.BackColor = System.Drawing.Color.White
+        Me.den_combo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.den_combo.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular)
         Me.den_combo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.den_combo.Location = New System.Drawing.Point(62, 270)
@@ -432,6 +434,7 @@ Partial Public Class Form1
         'exp_combo
         '
         Me.exp_combo.BackColor = System.Drawing.Color.White
+        Me.exp_combo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.exp_combo.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular)
         Me.exp_combo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.exp_combo.Location = New System.Drawing.Point(62, 220)
@@ -442,6 +445,7 @@ Partial Public Class Form1
         'br_combo
         '
         Me.br_combo.BackColor = System.Drawing.Color.White
+        Me.br_combo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.br_combo.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular)
         Me.br_combo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.br_combo.Location = New System.Drawing.Point(62, 245)
@@ -472,6 +476,7 @@ Partial Public Class Form1
         'pc_combo
         '
         Me.pc_combo.BackColor = System.Drawing.Color.White
+        Me.pc_combo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.pc_combo.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular)
         Me.pc_combo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.pc_combo.Location = New System.Drawing.Point(62, 194)
@@ -482,6 +487,7 @@ Partial Public Class Form1
         'age_combo
         '
         Me.age_combo.BackColor = System.Drawing.Color.White
+        Me.age_combo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.age_combo.Font = New System.Drawing.Font("Tahoma", 10.0!, System.Drawing.FontStyle.Regular)
         Me.age_combo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.age_combo.Location = New System.Drawing.Point(62, 3)
@@ -636,6 +642,7 @@ Partial Public Class Form1
         '
         'name_combo
         '
+        Me.name_combo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.name_combo.Location = New System.Drawing.Point(2, 25)
         Me.name_combo.Name = "name_combo"
         Me.name_combo.Size = New System.Drawing.Size(214, 22)

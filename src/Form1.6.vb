@@ -1009,6 +1009,7 @@ Partial Public Class Form1
         '
         'catti
         '
+        Me.catti.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.catti.Items.Add("BS5837")
         Me.catti.Items.Add("Tree AZ")
         Me.catti.Location = New System.Drawing.Point(93, 458)
@@ -1026,6 +1027,7 @@ Partial Public Class Form1
         '
         'map_cok
         '
+        Me.map_cok.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.map_cok.Items.Add("Black")
         Me.map_cok.Items.Add("Dark Grey")
         Me.map_cok.Items.Add("Dark Magenta")

@@ -119,6 +119,39 @@ Friend Module Ui
         GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
     End Sub
 
+    ' Adds a tree through the editor as the user does (type index, tag, Disable ticked, then
+    ' the List tab); past the trees demo mode lets the Add button make, the routine it guards.
+    Friend Sub AddTree(ByVal typ As Integer, ByVal tag As String, Optional ByVal more As Action(Of Form1) = Nothing)
+        Dim w As Form1 = F()
+        If total_trees < 3 Then
+            Tap(w.new_but)
+        Else
+            control = 13
+            w.taby.SelectedIndex = 2
+        End If
+        w.typ_combo.SelectedIndex = typ
+        w.tag_tb.Text = tag
+        w.dis_cb.Checked = True
+        If more IsNot Nothing Then more(w)
+        w.taby.SelectedIndex = 0
+    End Sub
+
+    ' Opens the editor on the current tree: the Edit button, or with three trees or more (which
+    ' demo mode refuses) the routine it guards.
+    Friend Sub EditTree()
+        If total_trees < 3 Then
+            Tap(F().ed_but)
+        Else
+            control = 11
+            F().taby.SelectedIndex = 2
+        End If
+    End Sub
+
+    ' Line n (1-based) of the working survey.
+    Friend Function Line(ByVal n As Integer) As String
+        Return IO.File.ReadAllLines(sys & "aq_source.aqq")(n - 1)
+    End Function
+
     Friend Function Rows() As String()
         Return F().alb.Items.Cast(Of Object)().Select(Function(o) CStr(o)).ToArray()
     End Function
