@@ -114,9 +114,10 @@ Friend Module Ui
         Application.DoEvents()
     End Sub
 
-    ' Presses a control as a tap does, whether or not its page is on screen.
-    Friend Sub Tap(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+    ' Presses a control as a tap does, whether or not its page is on screen (or raises another of
+    ' its events, such as OnGotFocus).
+    Friend Sub Tap(ByVal c As Control, Optional ByVal what As String = "OnClick")
+        GetType(Control).GetMethod(what, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
     End Sub
 
     ' Adds a tree through the editor as the user does (type index, tag, Disable ticked, then
@@ -131,7 +132,7 @@ Friend Module Ui
         End If
         w.typ_combo.SelectedIndex = typ
         w.tag_tb.Text = tag
-        w.dis_cb.Checked = True
+        Tap(w.dis_cb)
         If more IsNot Nothing Then more(w)
         w.taby.SelectedIndex = 0
     End Sub
