@@ -148,6 +148,11 @@ Friend Module Ui
         End If
     End Sub
 
+    ' Runs one of the form's own routines that a gate or a dialog stands in front of.
+    Friend Function Call_(ByVal name As String, ParamArray ByVal args() As Object) As Object
+        Return GetType(Form1).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(F(), args)
+    End Function
+
     ' Line n (1-based) of the working survey.
     Friend Function Line(ByVal n As Integer) As String
         Return IO.File.ReadAllLines(sys & "aq_source.aqq")(n - 1)
