@@ -59,9 +59,14 @@ Friend Module Ui
         Loop
     End Sub
 
+    ' Boxes already answered; the press itself runs after the tick, so that a box it opens in
+    ' turn is answered too.
+    Private ReadOnly answered As New HashSet(Of Form)
+
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
+        answered.RemoveWhere(Function(b) Not b.Visible)
         For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not box.Visible Then Continue For
+            If Not box.Visible OrElse answered.Contains(box) Then Continue For
             If box.GetType().Name = "MessageBoxForm" Then
                 Dim text As String = CStr(box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box))
                 shown.Add(box.Text & "|" & text)
@@ -69,18 +74,17 @@ Friend Module Ui
                 Dim want As String = Planned(text)
                 Dim pick As Button = buttons.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = want)
                 If pick Is Nothing Then pick = buttons.First(Function(b) b IsNot Nothing)
-                pick.PerformClick()
+                answered.Add(box)
+                box.BeginInvoke(New Action(AddressOf pick.PerformClick))
             ElseIf box.GetType().Name = "DialogForm" Then
                 For Each dlg As FileDialog In {F().od, F().sd}
                     Dim name = CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dlg), ComboBox)
                     If name.FindForm() IsNot box Then Continue For
                     Dim file As String = Planned("file")
-                    If file Is Nothing Then
-                        CType(GetType(FileDialog).GetField("cancelButton", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dlg), Button).PerformClick()
-                    Else
-                        name.Text = file
-                        CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dlg), Button).PerformClick()
-                    End If
+                    Dim press As String = "openSaveButton"
+                    If file Is Nothing Then press = "cancelButton" Else name.Text = file
+                    answered.Add(box)
+                    box.BeginInvoke(New Action(AddressOf CType(GetType(FileDialog).GetField(press, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dlg), Button).PerformClick))
                 Next
             End If
         Next
