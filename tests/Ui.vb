@@ -157,6 +157,53 @@ Friend Module Ui
         Return GetType(Form1).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(F(), args)
     End Function
 
+    ' A map position read back from a tap: within 100 mm (about a pixel) of the point tapped.
+    Friend Sub Near(ByVal expected As Double, ByVal actual As Double)
+        Assert.InRange(actual, expected - 100, expected + 100)
+    End Sub
+
+    ' A press of the mouse on c at pixel (px, py): what is OnMouseDown or OnMouseUp.
+    Friend Sub Mouse(ByVal c As Control, ByVal what As String, ByVal px As Integer, ByVal py As Integer)
+        GetType(Control).GetMethod(what, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, px, py, 0)})
+    End Sub
+
+    ' A tap on the map at the map point (x, y).
+    Friend Sub MapTap(ByVal x As Double, ByVal y As Double)
+        Dim w As Form1 = F()
+        Dim px = CInt((x - view_x) / zoom_rate + w.apb.Width / 2)
+        Dim py = CInt((y - view_y) / zoom_rate + w.apb.Height / 2)
+        Mouse(w.apb, "OnMouseDown", px, py)
+        Mouse(w.apb, "OnMouseUp", px, py)
+    End Sub
+
+    ' One of the nine drawn buttons of the map toolbar: 0 cancel, 1 ok, 2 close, 3 add, 4 add
+    ' multiple, 5 add boundary, 6 reposition, 7 zoom in, 8 zoom out.
+    Friend Sub Tool(ByVal ga As Integer)
+        Dim w As Form1 = F()
+        Dim flags = BindingFlags.Instance Or BindingFlags.NonPublic
+        Dim xs = CType(GetType(Form1).GetField("map_but_x", flags).GetValue(w), Short())
+        Dim scaler = CSng(GetType(Form1).GetField("map_but_scaler", flags).GetValue(w))
+        Dim size = CShort(GetType(Form1).GetField("map_but_size", flags).GetValue(w))
+        Mouse(w.pb3, "OnMouseDown", xs(ga) + size \ 2, CInt(scaler + size / 2))
+    End Sub
+
+    ' A plan of 20 x 15 m (millimetres): its boundary, a circle and a point.
+    Friend Function Plan() As String
+        Using bw As New IO.BinaryWriter(IO.File.Create("/tmp/valbefen_p.aqf"))
+            bw.Write(8859382) : bw.Write(0) : bw.Write(CShort(1)) : bw.Write(CShort(0))
+            bw.Write(CByte(2)) : bw.Write(15000) : bw.Write(4000) : bw.Write(1500)
+            bw.Write(CByte(40)) : bw.Write(15000) : bw.Write(10000)
+            For Each l In {({0, 0, 20000, 0}), ({20000, 0, 20000, 15000}), ({20000, 15000, 0, 15000}), ({0, 15000, 0, 0})}
+                bw.Write(CByte(1))
+                For Each v In l
+                    bw.Write(v)
+                Next
+            Next
+            bw.Write(CByte(77))
+        End Using
+        Return "/tmp/valbefen_p.aqf"
+    End Function
+
     ' Line n (1-based) of the working survey.
     Friend Function Line(ByVal n As Integer) As String
         Return IO.File.ReadAllLines(sys & "aq_source.aqq")(n - 1)
