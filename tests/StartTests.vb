@@ -10,4 +10,19 @@ Public Class StartTests
                    Assert.Empty(Ui.Rows())
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub About_the_legend_and_the_Site_button_answer_from_the_List_tab()
+        Ui.Run(Sub()
+                   Ui.Start()
+                   Dim f = Ui.F()
+                   f.MenuItem16.PerformClick()
+                   Assert.StartsWith("Information|ValbeFen V2.04" & vbCrLf, Ui.shown.Last())
+                   Ui.Tap(f.Button20)
+                   Assert.Equal("Abbreviations.|U= Diameter Unresolved" & vbCrLf & "D= Error Disabled" & vbCrLf & "G= Data Incomplete" & vbCrLf & "X= X/Y Data missing", Ui.shown.Last())
+                   Ui.Tap(f.Button28)
+                   Assert.Equal(3, f.taby.SelectedIndex)
+                   Assert.Equal(0, f.errtab.SelectedIndex)
+               End Sub)
+    End Sub
 End Class
