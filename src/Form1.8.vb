@@ -21,25 +21,13 @@ Partial Public Class Form1
 
         ar(0, 0) = get_lett_type()
         ar(1, 0) = Trim(tag_tb.Text)
-        tp = ""
-        For gp_short = 0 To name_lib.Items.Count - 1
-            If gp_short <> 0 Then tp &= ","
-            tp &= name_lib.Items.Item(gp_short)
-        Next
-        ar(2, 0) = tp
+        ar(2, 0) = String.Join(",", name_lib.Items.Cast(Of Object)())
         ar(3, 0) = Trim(age_combo.Text)
         ar(4, 0) = Trim(hgt_combo.Text)
         ar(5, 0) = Trim(lhgt_combo.Text)
         ar(6, 0) = Trim(uhgt_combo.Text)
         ar(7, 0) = Trim(dia_combo.Text)
-        If dia_md_cb.Checked = True Then
-            tp = ""
-            For gp_short = 0 To dia_md_lb.Items.Count - 1
-                If gp_short <> 0 Then tp &= ","
-                tp &= dia_md_lb.Items.Item(gp_short)
-            Next
-            ar(7, 0) = tp
-        End If
+        If dia_md_cb.Checked = True Then ar(7, 0) = String.Join(",", dia_md_lb.Items.Cast(Of Object)())
         ar(8, 0) = Trim(cat_combo.Text)
         ar(9, 0) = Trim(stem_combo.Text)
         gp_short = 10
