@@ -1403,7 +1403,6 @@ Partial Module main_sec
                     End If
                     s_rw.Close()
                     copy_seggy(1, 0)
-                    hits = ""
             End Select
         Catch ex As Exception
             If s_rr IsNot Nothing Then s_rr.Close()

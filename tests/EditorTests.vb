@@ -230,4 +230,43 @@ Public Class EditorTests
                    Assert.Equal("T1 [DG] - Quercus robur (Oak)", Ui.Rows()(0))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Every_editor_field_comes_back_as_it_was_stored()
+        Ui.Run(Sub()
+                   Ui.Start()
+                   Dim f = Ui.F()
+                   f.u2c.Items.AddRange({"", "Council"})
+                   Dim boxes = {f.n_combo, f.s_combo, f.e_combo, f.w_combo, f.ne_combo, f.nw_combo, f.se_combo, f.sw_combo,
+                                f.un_com, f.us_com, f.ue_com, f.uw_com, f.une_com, f.unw_com, f.use_com, f.usw_com}
+                   Ui.AddTree(1, "4", Sub(e)
+                                          For i = 0 To 15
+                                              boxes(i).Text = CStr(i + 1)
+                                          Next
+                                          e.age_combo.SelectedIndex = 6
+                                          e.cat_combo.Text = "C2"
+                                          e.pc_combo.SelectedIndex = 2
+                                          e.exp_combo.SelectedIndex = 3
+                                          e.br_combo.SelectedIndex = 4
+                                          e.den_combo.SelectedIndex = 5
+                                          e.tpo_tb.Text = "TPO 12"
+                                          e.u2c.Text = "Council"
+                                          e.fsbd_combo.SelectedIndex = 8
+                                          e.fsb_combo.Text = "2.5"
+                                          e.x_tb.Text = "1500.5"
+                                          e.y_tb.Text = "2500"
+                                      End Sub)
+                   processit(0, 1, pro_file_name, False)
+                   Assert.Equal({"G", "4", "V", "C2", "F", "20+", "3", "5", "TPO 12", "Council", "82.5", "1500.5,2500", "M", "YS###"},
+                                {ar(0, 0), ar(1, 0), ar(3, 0), ar(8, 0), ar(28, 0), ar(29, 0), ar(41, 0), ar(43, 0), ar(30, 0), ar(37, 0), ar(44, 0), ar(26, 0), ar(27, 0), ar(42, 0)})
+                   Ui.Tap(f.ed_but)
+                   Assert.Equal(Enumerable.Range(1, 16).Select(Function(i) CStr(i)), boxes.Select(Function(b) b.Text))
+                   Assert.Equal({1, 6, 2, 3, 4, 5, 8}, {f.typ_combo.SelectedIndex, f.age_combo.SelectedIndex, f.pc_combo.SelectedIndex, f.exp_combo.SelectedIndex, f.br_combo.SelectedIndex, f.den_combo.SelectedIndex, f.fsbd_combo.SelectedIndex})
+                   Assert.Equal({"C2", "TPO 12", "Council", "2.5", "1500.5", "2500"}, {f.cat_combo.Text, f.tpo_tb.Text, f.u2c.Text, f.fsb_combo.Text, f.x_tb.Text, f.y_tb.Text})
+                   ' Unchanged, the tree is not written again.
+                   changes = False
+                   f.taby.SelectedIndex = 0
+                   Assert.False(changes)
+               End Sub)
+    End Sub
 End Class

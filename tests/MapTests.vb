@@ -308,6 +308,13 @@ Public Class MapTests
                    Assert.Equal("Plot Position|Freehand Plot." & vbCrLf & "Use this X/Y position?", Ui.shown.Last())
                    Assert.Equal(2, f.taby.SelectedIndex)
                    Ui.Near(6000, Val(f.x_tb.Text))
+                   Ui.Tap(f.plot_but2)
+                   For Each p In {({3000, 3000}), ({4000, 3000})}
+                       Ui.MapTap(p(0), p(1))
+                   Next
+                   Ui.Tool(1)
+                   Assert.Matches("^Plot Objects: .*\|Use Plotted Objects\?$", Ui.shown.Last())
+                   Assert.Equal("Multiple X/Y", f.x_tb.Text)
                    f.mxy_combo.SelectedIndex = 1
                    Ui.Tap(f.plot_but2)
                    For Each p In {({3000, 12000}), ({6000, 12000}), ({6000, 14000})}
