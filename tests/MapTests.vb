@@ -21,6 +21,14 @@ Public Class MapTests
         f.taby.SelectedIndex = 1
     End Sub
 
+    ' Taps on the map at the given points, then presses toolbar button tool to finish.
+    Private Shared Sub Taps(ByVal tool As Integer, ParamArray ByVal xy() As Integer)
+        For i = 0 To xy.Length - 1 Step 2
+            Ui.MapTap(xy(i), xy(i + 1))
+        Next
+        Ui.Tool(tool)
+    End Sub
+
     Private Shared Function Record(ByVal n As Integer) As String()
         processit(0, CShort(n), pro_file_name, False)
         Return Enumerable.Range(0, 46).Select(Function(i) ar(i, 0)).ToArray()
@@ -243,10 +251,7 @@ Public Class MapTests
                    f.taby.SelectedIndex = 1
                    Assert.Equal("T1", Record(1)(0) & Record(1)(1))
                    Ui.Tool(4)
-                   For Each p In {({3000, 3000}), ({4000, 3000}), ({5000, 3000})}
-                       Ui.MapTap(p(0), p(1))
-                   Next
-                   Ui.Tool(1)
+                   Taps(1, 3000, 3000, 4000, 3000, 5000, 3000)
                    Assert.Equal("Add Multiple Objects|Keep Plotted Objects?", Ui.shown.Last())
                    Assert.Equal("Multiple X/Y", f.x_tb.Text)
                    f.typ_combo.SelectedIndex = 1
@@ -255,10 +260,7 @@ Public Class MapTests
                    f.taby.SelectedIndex = 1
                    Assert.Equal(6, Split(Record(2)(26), ",").Length)
                    Ui.Tool(5)
-                   For Each p In {({3000, 12000}), ({6000, 12000}), ({6000, 14000})}
-                       Ui.MapTap(p(0), p(1))
-                   Next
-                   Ui.Tool(2)
+                   Taps(2, 3000, 12000, 6000, 12000, 6000, 14000)
                    Assert.Equal("Add New Boundary|Use Selected Boundary?", Ui.shown.Last())
                    Assert.Equal("Boundary Line", f.x_tb.Text)
                    f.typ_combo.SelectedIndex = 7
@@ -309,18 +311,12 @@ Public Class MapTests
                    Assert.Equal(2, f.taby.SelectedIndex)
                    Ui.Near(6000, Val(f.x_tb.Text))
                    Ui.Tap(f.plot_but2)
-                   For Each p In {({3000, 3000}), ({4000, 3000})}
-                       Ui.MapTap(p(0), p(1))
-                   Next
-                   Ui.Tool(1)
+                   Taps(1, 3000, 3000, 4000, 3000)
                    Assert.Matches("^Plot Objects: .*\|Use Plotted Objects\?$", Ui.shown.Last())
                    Assert.Equal("Multiple X/Y", f.x_tb.Text)
                    f.mxy_combo.SelectedIndex = 1
                    Ui.Tap(f.plot_but2)
-                   For Each p In {({3000, 12000}), ({6000, 12000}), ({6000, 14000})}
-                       Ui.MapTap(p(0), p(1))
-                   Next
-                   Ui.Tool(2)
+                   Taps(2, 3000, 12000, 6000, 12000, 6000, 14000)
                    Assert.Matches("^Plot Boundary: .*\|Use Selected Boundary\?$", Ui.shown.Last())
                    Assert.Equal("Boundary Line", f.x_tb.Text)
                    Ui.Tap(f.dis_cb)
