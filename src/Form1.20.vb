@@ -832,15 +832,15 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Returns the text after the last backslash. A path with no backslash gives "", and so does a
-    ''' path ending in a backslash.
+    ''' Returns the text after the last "\" or "/". A path with neither gives "", and so does a
+    ''' path ending in one.
     ''' </summary>
     Friend Function get_filename(ByVal aq As String) As String
         Dim a, posta As Short
         posta = -1
         For a = 1 To Len(aq)
 
-            If Mid(aq, a, 1) = "\" Then posta = a
+            If Mid(aq, a, 1) = "\" Or Mid(aq, a, 1) = "/" Then posta = a
         Next a
         If posta = -1 Then
             get_filename = ""

@@ -563,6 +563,14 @@ Partial Public Class Form1
 
     End Function
 
+    ''' <summary>
+    ''' The scroll bar value nearest to v within the bar's Minimum to Maximum, so the view stops at
+    ''' the plan's edge.
+    ''' </summary>
+    Private Function in_bar(ByVal sb As ScrollBar, ByVal v As Double) As Integer
+        in_bar = CInt(Math.Min(Math.Max(v, sb.Minimum), sb.Maximum))
+    End Function
+
     Private Sub apb_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles apb.MouseUp
 
         Dim dbl As Single, bdx As Single, hyp As Single
@@ -603,7 +611,7 @@ Partial Public Class Form1
                 apb.Refresh()
                 ' The pixel drag is scaled by zoom_rate into scroll units. avoid stays True only
                 ' while the scroll bars are written, as in the zoom restore.
-                avoid = True : vsb.Value = CInt(view_y + dy * zoom_rate) : hsb.Value = CInt(view_x + dx * zoom_rate) : avoid = False
+                avoid = True : vsb.Value = in_bar(vsb, view_y + dy * zoom_rate) : hsb.Value = in_bar(hsb, view_x + dx * zoom_rate) : avoid = False
                 moudy = 0 : map_mode = 0
                 ' While the map is running, the redraw is left to the pending event instead of
                 ' being done here. Any pending event also blocks new drags at the top of this

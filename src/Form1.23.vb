@@ -650,11 +650,11 @@ Partial Public Class Form1
         bilo(5)
 
         ' avoid is held True only while the two scroll bar values are written, and is cleared
-        ' straight after. Assigning a value outside a scroll bar's Minimum to Maximum raises
-        ' ArgumentOutOfRangeException.
+        ' straight after. The values are kept within the bars' range, so the view stops at the
+        ' plan's edge.
         avoid = True
-        vsb.Value = view_y
-        hsb.Value = view_x
+        vsb.Value = in_bar(vsb, view_y)
+        hsb.Value = in_bar(hsb, view_x)
         avoid = False
         map_mode = 0
         dsp_map()

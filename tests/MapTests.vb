@@ -89,7 +89,7 @@ Public Class MapTests
                    Dim f = Ui.F()
                    PlanAndTrees(10000, 7500)
                    f.MenuItem14.PerformClick()
-                   Assert.Equal("Map Details|Name: " & vbCrLf & vbCrLf & "Left: 0" & vbCrLf & "Right: 20000" & vbCrLf & "Top: 0" & vbCrLf & "Bot: 15000" & vbCrLf & "Entities: 6" & vbCrLf & "CAD Unit= 1mm" & vbCrLf, Ui.shown.Last())
+                   Assert.Equal("Map Details|Name: valbefen_p.aqf" & vbCrLf & vbCrLf & "Left: 0" & vbCrLf & "Right: 20000" & vbCrLf & "Top: 0" & vbCrLf & "Bot: 15000" & vbCrLf & "Entities: 6" & vbCrLf & "CAD Unit= 1mm" & vbCrLf, Ui.shown.Last())
                    f.MenuItem8.PerformClick()
                    Assert.False(map_stata)
                    Assert.Equal("Select Map>Load to Load a Map File", f.mil.Text)
@@ -134,6 +134,25 @@ Public Class MapTests
                    f.zam_but.PerformClick()
                    Ui.Tap(f.zam_but)
                    Assert.Equal("Error|Can not Zoom, tree does not have X/Y values!", Ui.shown.Last())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_pan_or_a_Pick_and_Zoom_past_the_plan_stops_at_its_edge()
+        Ui.Run(Sub()
+                   Ui.Start()
+                   Dim f = Ui.F()
+                   PlanAndTrees()
+                   f.za_menu.PerformClick()
+                   ' At Zoom All 210 pixels are more than the plan's width.
+                   Ui.Mouse(f.apb, "OnMouseDown", 10, 100)
+                   Ui.Mouse(f.apb, "OnMouseUp", 220, 100)
+                   Assert.Equal({20000.0F, 7500.0F}, {view_x, view_y})
+                   f.czscreen.PerformClick()
+                   Ui.MapTap(15000, -500)
+                   Ui.Near(15000, view_x)
+                   Assert.Equal(0.0F, view_y)
+                   Assert.Equal(f.vsb.Minimum, f.vsb.Value)
                End Sub)
     End Sub
 
