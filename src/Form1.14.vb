@@ -503,7 +503,6 @@ lUp1:
                         m_hold = m_hold + 1
                     Next
                     m_hold = 0
-                    jrk = False
                     gp_short2 = 0
                     For gp_short = 0 To hold_recc_array_count - 1
                         If Mid(hold_recc_array(gp_short), 1, 1) = "#" Then

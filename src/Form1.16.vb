@@ -217,7 +217,7 @@ Partial Public Class Form1
         End If
         If main_sec.add_xyp = 2 Then main_sec.ar(26, 0) = main_sec.get_grp_text(0)
 
-        typ_combo.Text = ""
+        typ_combo.SelectedIndex = -1
 
         ' Type codes map to item positions 0 to 8 in this order; an unknown code leaves the box
         ' blank.

@@ -104,6 +104,7 @@ Partial Public Class Form1
         loadarray_com_rec(8)
         loadcb_com_rec(5)
         loadcb_com_rec(6)
+        save_array_com_rec(True)
         set_modak()
 
 

@@ -1061,7 +1061,7 @@ Partial Public Class Form1
         Me.Label28.Location = New System.Drawing.Point(2, 411)
         Me.Label28.Name = "Label28"
         Me.Label28.Size = New System.Drawing.Size(69, 17)
-        Me.Label28.Text = "User Tag 2:"
+        Me.Label28.Text = "User Tag 3:"
         '
         'u2
         '

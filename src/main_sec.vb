@@ -1965,7 +1965,8 @@ Partial Module main_sec
         If Trim(azt) = "" Then
             Exit Sub
         End If
-        tp = azt & nl
+        ' A line feed alone (Mono's Return) ends an item as CR does; the empty item CR+LF leaves is skipped.
+        tp = Replace(azt, vbLf, vbCr) & nl
         Dim found As Boolean
         Dim pos, idx As Short
         Dim entry As String = ""
@@ -2391,6 +2392,8 @@ Partial Module main_sec
         Dim result As String = ""
         Dim ch As String = ""
         Dim cap_next As Boolean = True
+        ' CR+LF and a line feed alone (Mono's Return) each become one CR, one line break.
+        fiu = Replace(Replace(fiu, vbCrLf, vbCr), vbLf, vbCr)
         For pos = 1 To Len(fiu)
             ch = Mid(fiu, pos, 1)
             If ch = "^" Then

@@ -13,13 +13,14 @@ Public Class EditorTests
                    f.taby.SelectedIndex = 0
                    Assert.Equal({"T1 [DG] - "}, Ui.Rows())
                    Assert.Equal("1/1   ", f.main_lab.Text)
-                   Ui.AddTree(0, "2")
-                   Assert.Equal({"T1 [DG] - ", "T2 [DG] - "}, Ui.Rows())
+                   Ui.AddTree(2, "1")
+                   Assert.Equal({"T1 [DG] - ", "S1 [D] - Stump"}, Ui.Rows())
                    Assert.Equal("2/2   ", f.main_lab.Text)
                    Assert.True(changes)
-                   ' A new tree left empty is not stored.
+                   ' A new tree left empty is not stored, and keeps no type from the last one.
                    Ui.Tap(f.new_but)
                    f.taby.SelectedIndex = 0
+                   Assert.Equal(0, f.taby.SelectedIndex)
                    Assert.Equal(2, total_trees)
                End Sub)
     End Sub

@@ -9,6 +9,7 @@ Public Class FileTests
         f.taby.SelectedIndex = 3
         f.site_tb.Text = "Oak Lane"
         f.job_tb.Text = "12"
+        f.notey_tb.Text = "First line" & vbLf & "second line"
         f.taby.SelectedIndex = 0
     End Sub
 
@@ -40,6 +41,7 @@ Public Class FileTests
                    Assert.Equal({"T1 [DG] - ", "T2 [DG] - ", "S1 [D] - Stump"}, Ui.Rows())
                    Assert.Equal("1/3   ", f.main_lab.Text)
                    Assert.Equal("Oak Lane", f.site_tb.Text)
+                   Assert.Equal("First line" & vbCrLf & "second line.", f.notey_tb.Text)
                    Ui.Answer("You will lose changes", "No")
                    f.Close()
                    Assert.Contains("Warning|You will lose changes to the schedule! Do you wish to proceed and lose changes?", Ui.shown)

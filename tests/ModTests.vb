@@ -51,6 +51,7 @@ Public Class ModTests
                    Assert.Equal({"Brace"}, {reccy_cb(0).Text})
                    Ui.Tap(f.Button34)
                    Assert.Equal(IO.File.ReadAllLines(comm_file_source), perm_comm_array.Take(perm_comm_array_count))
+                   Assert.Equal(IO.File.ReadAllLines(comm_file_source), IO.File.ReadAllLines(com_file))
                End Sub)
     End Sub
 
@@ -89,7 +90,7 @@ Public Class ModTests
                    Ui.AddTree(0, "1")
                    f.taby.SelectedIndex = 4
                    f.fk1.Text = "Owner"
-                   f.dk1.Text = "Council" & vbCrLf & "Private"
+                   f.dk1.Text = "Council" & vbLf & "Private"
                    f.taby.SelectedIndex = 0
                    Assert.StartsWith("Modifications|You have made changes to the User Drop Down menu's.", Ui.shown.Last())
                    Assert.Equal("Owner", f.u1l.Text)
