@@ -291,6 +291,8 @@ Partial Public Class Form1
             For gp_integer = 1 To 4
                 If Trim(user_names(gp_integer - 1)) <> name_combo.Items(gp_integer) Then nohit = True
             Next
+        Else
+            nohit = True
         End If
 
 
@@ -377,10 +379,12 @@ Partial Public Class Form1
                 hgt_combo.Items.Add(user_hgtza(3))
                 tgl = tgl + 1
             End If
-            ' With 3 or 4 user heights the padding puts the first numeric height at index 6. With
+            ' With any user heights the padding puts the first numeric height at index 6. With
             ' none set, the numbers start at index 1.
             If tgl <> 0 Then hgt_combo.Items.Add("")
-            If tgl = 3 Then hgt_combo.Items.Add("")
+            While tgl <> 0 And hgt_combo.Items.Count < 6
+                hgt_combo.Items.Add("")
+            End While
 
             ' Fixed heights run from 5 to 40. tgl is a Byte, so the items are added as numbers,
             ' not strings.
@@ -422,7 +426,9 @@ Partial Public Class Form1
                 tgl = tgl + 1
             End If
             If tgl <> 0 Then uhgt_combo.Items.Add("")
-            If tgl = 3 Then uhgt_combo.Items.Add("")
+            While tgl <> 0 And uhgt_combo.Items.Count < 6
+                uhgt_combo.Items.Add("")
+            End While
 
             ' Fixed heights here run from 8 to 40. Otherwise this follows the same layout and
             ' padding rules as load_hgta_combo.

@@ -157,6 +157,7 @@ Partial Public Class Form1
         If IO.Directory.Exists(tp) = False Then
             do_message(3, 16)
             Close()
+            Exit Sub
         End If
         u1.Text = "Empty 1"
         u2.Text = "Empty 2"
@@ -218,7 +219,7 @@ Partial Public Class Form1
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox(Err.Description, MsgBoxStyle.Information, "File Error")
         End Try
 
         If get_bee() Then

@@ -264,7 +264,7 @@ Partial Public Class Form1
         Dim circ_col As Color
         Dim ent_col As Color
         For gp_integer = 0 To 1
-            If user_circlez(gp_integer, 3) <> 0 And user_circlez(gp_integer, 4) <> 0 Then blo = True
+            blo = user_circlez(gp_integer, 3) <> 0 And user_circlez(gp_integer, 4) <> 0
             circ_col = Color.Red
             If blo = True Then circ_col = Color.DarkSeaGreen
             If user_circlez(gp_integer, 0) <> 0 Then

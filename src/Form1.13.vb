@@ -158,6 +158,7 @@ Partial Public Class Form1
                     If iy1 < smap_y1 Then zak = False
                     If iy1 > smap_y2 Then zak = False
                     If zak = True Then
+                        goout = True
                         ' moderation 0 draws category-coloured circles, filled when sfo is
                         ' checked. moderation 1 draws shapes only for categories starting with A
                         ' or Z. The doubled codes AA and ZZ add a second shape.
@@ -531,12 +532,12 @@ Partial Public Class Form1
             Call runic(0)
             Exit Sub
         End If
-        ' Cleared before the dialog, so cancelling it still leaves changes False.
-        changes = False
         od.FileName = main_file_name
         od.FilterIndex = 1
         od.Filter = "ValbeFen Files (*.aqs)|*.aqs"
         If od.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+        ' Cleared once a file is chosen, so cancelling the dialog keeps the changes flagged.
+        changes = False
         Call loadit(od.FileName)
         Call dsp_lista()
     End Sub

@@ -204,7 +204,7 @@ Partial Public Class Form1
 
 
     End Sub
-    Private Sub do_af_cat_circle(ByVal mx1 As Single, ByVal my1 As Double, ByVal mx2 As Double, ByVal col As Color)
+    Private Sub do_af_cat_circle(ByVal mx1 As Double, ByVal my1 As Double, ByVal mx2 As Double, ByVal col As Color)
 
         x1 = (mx1 - view_x) / zoom_rate
         y1 = (my1 - view_y) / zoom_rate

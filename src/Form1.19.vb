@@ -266,7 +266,7 @@ cont_loop:
         End If
 
         If load_map_y1 < -2147483000 Then
-            vsb.Maximum = -2147483000
+            vsb.Minimum = -2147483000
         Else
             vsb.Minimum = load_map_y1
         End If
@@ -279,7 +279,7 @@ cont_loop:
         End If
 
         If load_map_x1 < -2147483000 Then
-            hsb.Maximum = -2147483000
+            hsb.Minimum = -2147483000
         Else
             hsb.Minimum = load_map_x1
         End If

@@ -448,9 +448,10 @@ Partial Public Class Form1
             Catch
                 MsgBox(Err.Description, MsgBoxStyle.Information, "File Delete Error")
             End Try
+            Dim conny As StreamWriter = Nothing
+            Dim connyread As StreamReader = Nothing
             Try
-                Dim conny As New StreamWriter(sd.FileName)
-                Dim connyread As StreamReader
+                conny = New StreamWriter(sd.FileName)
                 connyread = New StreamReader(com_file)
                 While connyread.Peek <> -1
                     tp = connyread.ReadLine : conny.WriteLine(tp)
@@ -466,6 +467,8 @@ Partial Public Class Form1
 
             Catch
                 MsgBox(Err.Description, MsgBoxStyle.Information, "File Save Error")
+                If connyread IsNot Nothing Then connyread.Close()
+                If conny IsNot Nothing Then conny.Close()
             End Try
 
         End If
@@ -484,18 +487,24 @@ Partial Public Class Form1
         od.FilterIndex = 1
         od.Filter = "ATM Files (*.atm)|*.atm"
         If od.ShowDialog = System.Windows.Forms.DialogResult.OK Then
+            Dim conny As StreamWriter = Nothing
+            Dim connyread As StreamReader
             Try
-                ' Both current files are deleted before the import file is read. If the read then
-                ' fails, the old comments and recommendations are already gone.
+                ' The import file is opened before the current files are deleted, so a file that
+                ' cannot be read leaves the old comments and recommendations in place.
+                connyread = New StreamReader(od.FileName)
+            Catch
+                MsgBox(Err.Description, MsgBoxStyle.Information, "File Error")
+                Exit Sub
+            End Try
+            Try
                 File.Delete(com_file)
                 File.Delete(rec_file)
             Catch
                 MsgBox(Err.Description, MsgBoxStyle.Information, "File Delete Error")
             End Try
             Try
-                Dim conny As New StreamWriter(com_file)
-                Dim connyread As StreamReader
-                connyread = New StreamReader(od.FileName)
+                conny = New StreamWriter(com_file)
 
                 While connyread.Peek <> -1
                     tp = connyread.ReadLine
@@ -523,6 +532,8 @@ Partial Public Class Form1
                 set_modak()
             Catch
                 MsgBox(Err.Description, MsgBoxStyle.Information, "File Save Error")
+                connyread.Close()
+                If conny IsNot Nothing Then conny.Close()
             End Try
 
         End If

@@ -464,6 +464,7 @@ Partial Module main_sec
             sw.WriteLine(Form1.pref_tab_order.Checked)
             sw.Close()
         Catch ex As Exception
+            MsgBox(Err.Description, MsgBoxStyle.Information, "File Save Error")
         End Try
     End Sub
 
@@ -582,6 +583,7 @@ Partial Module main_sec
             End If
             sw.Close()
         Catch ex As Exception
+            MsgBox(Err.Description, MsgBoxStyle.Information, "File Save Error")
         End Try
     End Sub
 
@@ -590,9 +592,10 @@ Partial Module main_sec
             jn = pref_fne
         End If
         Dim result As Boolean
+        Dim sr As StreamReader = Nothing
         Try
             Dim cont_line As String
-            Dim sr As New StreamReader(jn)
+            sr = New StreamReader(jn)
             tp = sr.ReadLine()
             If tp <> pref_ida Then
                 MsgBox("Existing Preference File Format Incompatible! This may be as a result of an upgrade. Please redefine your settings.", MsgBoxStyle.Information, "Warning")
@@ -761,6 +764,7 @@ Partial Module main_sec
             Form1.loasa()
             result = True
         Catch ex As Exception
+            If sr IsNot Nothing Then sr.Close()
             MsgBox("Preference File not found! This is expected if it is the programs first use, otherwise it may of been deleted or be in use.", MsgBoxStyle.Information, "Warning")
             result = False
         End Try
@@ -2262,6 +2266,8 @@ Partial Module main_sec
                 Next
             End If
             s_rw.Close()
+            ' Only a backup written in full is copied over the live file.
+            File.Copy(comm_file_bak, com_file, True)
         Catch ex As Exception
             MsgBox(Err.Description, MsgBoxStyle.Information, "Comment Update File Error 2")
         End Try
@@ -2277,11 +2283,10 @@ Partial Module main_sec
                 Next
             End If
             s_rw.Close()
+            File.Copy(recc_file_bak, rec_file, True)
         Catch ex As Exception
             MsgBox(Err.Description, MsgBoxStyle.Information, "Recc Update File Error 2")
         End Try
-        File.Copy(comm_file_bak, com_file, True)
-        File.Copy(recc_file_bak, rec_file, True)
     End Sub
 
     Friend Sub update_lista()

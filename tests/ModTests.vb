@@ -49,6 +49,13 @@ Public Class ModTests
                    Ui.Tap(f.Button69)
                    Assert.Equal({"Split trunk"}, {commy_cb(0).Text})
                    Assert.Equal({"Brace"}, {reccy_cb(0).Text})
+                   ' A backup that cannot be rewritten (held open) is not copied over the list.
+                   IO.File.WriteAllLines(comm_file_bak, {"Stale"})
+                   Using held = IO.File.Open(comm_file_bak, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+                       Ui.Tap(f.Button34)
+                   End Using
+                   Assert.StartsWith("Comment Update File Error 2|", Ui.shown.Last())
+                   Assert.Equal({">Mine", "Split trunk"}, IO.File.ReadAllLines(com_file))
                    Ui.Tap(f.Button34)
                    Assert.Equal(IO.File.ReadAllLines(comm_file_source), perm_comm_array.Take(perm_comm_array_count))
                    Assert.Equal(IO.File.ReadAllLines(comm_file_source), IO.File.ReadAllLines(com_file))
@@ -98,8 +105,14 @@ Public Class ModTests
                    Ui.Tap(f.ed_but)
                    f.u1c.Text = "Private"
                    f.taby.SelectedIndex = 0
-                   Ui.Answer("file", "/tmp/valbefen_u.apd")
                    f.taby.SelectedIndex = 4
+                   IO.File.WriteAllText("/tmp/valbefen_u.apd", "")
+                   Using held = IO.File.Open("/tmp/valbefen_u.apd", IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+                       Ui.Answer("file", "/tmp/valbefen_u.apd")
+                       Ui.Tap(f.Button86)
+                   End Using
+                   Assert.StartsWith("File Save Error|", Ui.shown.Last())
+                   Ui.Answer("file", "/tmp/valbefen_u.apd")
                    Ui.Tap(f.Button86)
                    Assert.Equal({"field_user1t", "Owner", "field_user1", "Council", "field_user1", "Private"}, IO.File.ReadAllLines("/tmp/valbefen_u.apd").Skip(3).Take(6))
                    f.dk1.Text = "Council"

@@ -12,6 +12,22 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub Start_without_the_program_folder_says_so_and_stops()
+        Ui.Run(Sub()
+                   Global.ValbeFen.My.MyProject.Forms.Form1 = Nothing
+                   Ui.shown.Clear()
+                   IO.Directory.Move("/Program Files/valbefen", "/Program Files/valbefen_away")
+                   Try
+                       ' What the form's Load runs (Mono cannot go on showing a form closed in its Load).
+                       Ui.Call_("startup")
+                       Assert.Equal("Error|Sys Directory not found....Aborting", Ui.shown(0))
+                   Finally
+                       IO.Directory.Move("/Program Files/valbefen_away", "/Program Files/valbefen")
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub About_the_legend_and_the_Site_button_answer_from_the_List_tab()
         Ui.Run(Sub()
                    Ui.Start()
