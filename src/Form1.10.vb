@@ -381,7 +381,6 @@ Partial Public Class Form1
             End If
             ' With any user heights the padding puts the first numeric height at index 6. With
             ' none set, the numbers start at index 1.
-            If tgl <> 0 Then hgt_combo.Items.Add("")
             While tgl <> 0 And hgt_combo.Items.Count < 6
                 hgt_combo.Items.Add("")
             End While
@@ -425,7 +424,6 @@ Partial Public Class Form1
                 uhgt_combo.Items.Add(user_uhgtz(3))
                 tgl = tgl + 1
             End If
-            If tgl <> 0 Then uhgt_combo.Items.Add("")
             While tgl <> 0 And uhgt_combo.Items.Count < 6
                 uhgt_combo.Items.Add("")
             End While
