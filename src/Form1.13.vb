@@ -405,7 +405,7 @@ Partial Public Class Form1
     
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ed_but.Click
+    Private Sub ed_but_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ed_but.Click
 
 
         ' In demo mode editing is allowed only while chk_list(0) passes.
@@ -421,7 +421,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles new_but.Click
+    Private Sub new_but_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles new_but.Click
 
 
         ' autosave runs before any checks. A survey with no trees creates its first tree without
@@ -481,7 +481,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles save_menu.Click
+    Private Sub save_menu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles save_menu.Click
 
         Call filesave()
     End Sub
@@ -525,7 +525,7 @@ Partial Public Class Form1
         chk_changes = True
     End Function
 
-    Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles load_menu.Click
+    Private Sub load_menu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles load_menu.Click
 
         If chk_changes() = True Then Exit Sub
         If getarune() = False Or getaruner() = False Then

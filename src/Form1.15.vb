@@ -78,7 +78,7 @@ Partial Public Class Form1
         File.Copy(pro_file_name, bak_file_nama, True)
     End Sub
 
-    Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles new_menu.Click
+    Private Sub new_menu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles new_menu.Click
 
         If chk_changes() = True Then Return
         changes = False
@@ -293,7 +293,7 @@ Partial Public Class Form1
         apb_gra.DrawPolygon(gp_pen, tri_points)
 
     End Sub
-    Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_arb_menu.Click
+    Private Sub exp_arb_menu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_arb_menu.Click
 
 
         ' Export goes on only when both checks pass, or when chk_list(1) allows it.

@@ -414,7 +414,7 @@ Partial Public Class Form1
         Call dsp_map()
     End Sub
 
-    Private Sub MenuItem14_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles l_map_m.Click
+    Private Sub l_map_m_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles l_map_m.Click
         If loagmap(0) = False Then Exit Sub
         Call dsp_map()
 
@@ -451,7 +451,7 @@ Partial Public Class Form1
         End If
 
     End Sub
-    Private Sub MenuItem18_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ztree.Click
+    Private Sub ztree_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ztree.Click
         zoom_ctree()
 
     End Sub
@@ -722,7 +722,7 @@ Partial Public Class Form1
 
 
     End Sub
-    Private Sub Button2_Click_2(ByVal sender As Object, ByVal e As System.EventArgs) Handles plot_but2.Click
+    Private Sub plot_but2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles plot_but2.Click
         If get_lett_type() = "" Then
             Call do_message(3, 22)
             Exit Sub
@@ -785,13 +785,13 @@ Partial Public Class Form1
         uhgt_combo.Text = get_snum(uhgt_combo.Text)
     End Sub
 
-    Private Sub MenuItem4_Click_2(ByVal sender As Object, ByVal e As System.EventArgs) Handles czscreen.Click
+    Private Sub czscreen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles czscreen.Click
         map_mode = 43
         Call map_menus()
 
     End Sub
 
-    Private Sub MenuItem4_Click_3(ByVal sender As Object, ByVal e As System.EventArgs) Handles map_showuc.Click
+    Private Sub map_showuc_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles map_showuc.Click
         If map_showuc.Checked = 0 Then
             map_showuc.Checked = 1
         Else

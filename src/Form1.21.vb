@@ -8,7 +8,7 @@ Imports System.Drawing.Imaging
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button22_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pa_but.Click
+    Private Sub pa_but_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pa_but.Click
         ' When chk_cont holds, the edit load goes ahead only if do_mboxx returns True.
         If chk_cont() Then
             If do_mboxx(4, 4) = False Then
@@ -742,27 +742,27 @@ Partial Public Class Form1
         ex_pan.Visible = False
     End Sub
 
-    Private Sub Button34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbut.Click
+    Private Sub gbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbut.Click
         curr_sexy = 0
         Call set_moga()
     End Sub
 
-    Private Sub Button36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbut.Click
+    Private Sub rbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbut.Click
         curr_sexy = 1
         Call set_moga()
     End Sub
 
-    Private Sub Button37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sbut.Click
+    Private Sub sbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sbut.Click
         curr_sexy = 2
         Call set_moga()
     End Sub
 
-    Private Sub Button38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbut.Click
+    Private Sub cbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbut.Click
         curr_sexy = 3
         Call set_moga()
     End Sub
 
-    Private Sub Button39_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles obut.Click
+    Private Sub obut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles obut.Click
         curr_sexy = 4
         Call set_moga()
     End Sub

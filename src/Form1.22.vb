@@ -172,7 +172,7 @@ Partial Public Class Form1
         dsp_map()
     End Sub
 
-    Private Sub MenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles za_menu.Click
+    Private Sub za_menu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles za_menu.Click
         avoid = True
         set_dsp_all()
         avoid = False
@@ -180,7 +180,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub MenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sv_menu.Click
+    Private Sub sv_menu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sv_menu.Click
         store_stat = True
         store_zoom = zoom_rate
         store_x = view_x
@@ -188,7 +188,7 @@ Partial Public Class Form1
         map_menus()
     End Sub
 
-    Private Sub MenuItem22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zs_menu.Click
+    Private Sub zs_menu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles zs_menu.Click
         ' Restoring does nothing until a view has been stored by sv_menu.
         If store_stat = False Then Exit Sub
         avoid = True
@@ -205,7 +205,7 @@ Partial Public Class Form1
         got_focus(102)
     End Sub
 
-    Private Sub TextBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pp_tb3.TextChanged
+    Private Sub pp_tb3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pp_tb3.TextChanged
 
     End Sub
 
@@ -213,7 +213,7 @@ Partial Public Class Form1
         got_focus(103)
     End Sub
 
-    Private Sub TextBox4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pp_tb4.TextChanged
+    Private Sub pp_tb4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pp_tb4.TextChanged
 
     End Sub
 
@@ -376,7 +376,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub MenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles map_showh.Click
+    Private Sub map_showh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles map_showh.Click
         ' Toggles this overlay and always switches the other two off, so at most one of the three
         ' stays checked.
         If map_showh.Checked = False Then

@@ -7,7 +7,7 @@ Imports System.Drawing.Printing
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button2_Click_3(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ncb.Click
+    Private Sub ncb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ncb.Click
         ' The north value is copied to south, east and west in a single step.
         s_combo.Text = n_combo.Text
         e_combo.Text = n_combo.Text
@@ -87,7 +87,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Every edit of a field name or default marks the user-field data as changed.
     ''' </summary>
-    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fk2.TextChanged
+    Private Sub fk2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fk2.TextChanged
         ddm_changez = True
     End Sub
     ''' <summary>
@@ -476,16 +476,16 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Label8_ParentChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lk2.ParentChanged
+    Private Sub lk2_ParentChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lk2.ParentChanged
 
     End Sub
 
 
-    Private Sub tk1_ParentChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tk2.ParentChanged
+    Private Sub tk2_ParentChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tk2.ParentChanged
 
     End Sub
 
-    Private Sub TabControl1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uftc.SelectedIndexChanged
+    Private Sub uftc_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uftc.SelectedIndexChanged
         ' The tab index is used directly as a fukus code, so tab 0 to 4 maps to dk1 to dk5.
         fukus = uftc.SelectedIndex
         set_fukus()
@@ -496,14 +496,14 @@ Partial Public Class Form1
         fukus = 7
     End Sub
 
-    Private Sub TextBox4_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fk3.TextChanged
+    Private Sub fk3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fk3.TextChanged
         ddm_changez = True
     End Sub
     Private Sub fk4_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles fk4.GotFocus
         fukus = 8
     End Sub
 
-    Private Sub TextBox6_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fk4.TextChanged
+    Private Sub fk4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fk4.TextChanged
         ddm_changez = True
     End Sub
 
@@ -511,7 +511,7 @@ Partial Public Class Form1
         fukus = 9
     End Sub
 
-    Private Sub TextBox8_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fk5.TextChanged
+    Private Sub fk5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fk5.TextChanged
         ddm_changez = True
     End Sub
 
@@ -968,7 +968,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub dia_cb_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dia_md_cb.CheckStateChanged
+    Private Sub dia_md_cb_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dia_md_cb.CheckStateChanged
         ' avoid_hiba suppresses the diameter recalculation while it is True. All the
         ' diameter-related change handlers share this guard.
         If avoid_hiba = True Then
@@ -985,7 +985,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button83_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddbut.Click
+    Private Sub ddbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddbut.Click
         ' A count above 1 is required, so this button never removes the last entry. Emptying the
         ' list is left to the clear-all button.
         If (dia_md_lb.Items.Count > 1) Then
@@ -998,7 +998,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button83_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dabut.Click
+    Private Sub dabut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dabut.Click
         If Trim(Val(dia_combo.Text).ToString) = "" Then
             Exit Sub
 
@@ -1019,7 +1019,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button84_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dcbut.Click
+    Private Sub dcbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dcbut.Click
         If MsgBox("Clear All?", MsgBoxStyle.YesNo, "Dia List") = MsgBoxResult.Yes Then
             dia_md_lb.Items.Clear()
             ' Diameter figures are recalculated from the now empty list.
@@ -1091,7 +1091,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fsbd_combo.SelectedIndexChanged
+    Private Sub fsbd_combo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fsbd_combo.SelectedIndexChanged
 
     End Sub
 
