@@ -467,7 +467,7 @@ Partial Public Class Form1
     Private Sub set_nam_prefs()
         lat_tb.Text = ""
         comm_tb.Text = ""
-        do_menus()
+        place_name_panel()
     End Sub
     ''' <summary>
     ''' Copies field_erra into the preference buttons. For grouped entries only the first index is

@@ -350,7 +350,7 @@ Partial Public Class Form1
 				map_menus()
 				set_nam_prefs()
 				loadup_the_dd()
-				set_modak()
+				load_com_rec_edit()
 
 			ElseIf taby.SelectedIndex = 0 Then 'TREE LIST
 				control = 0
@@ -477,7 +477,7 @@ Partial Public Class Form1
 					tp = "You have made changes to the Comments and/or Recommendations."
 				End If
 				If MsgBox(tp & vbCrLf & "Select YES to APPLY these changes or NO to cancel and lose them.", MsgBoxStyle.YesNo, "Modifications") = MsgBoxResult.Yes Then
-					do_applya()
+					apply_com_rec_edit()
 				End If
 
 				com_designar = 0
@@ -576,7 +576,7 @@ Partial Public Class Form1
 				control = 888
 				set_nam_prefs()
 				loadup_the_dd()
-				set_modak()
+				load_com_rec_edit()
 				map_menus()
 			Else
 				lockout = True
@@ -725,7 +725,7 @@ Partial Public Class Form1
 				control = 888
 				set_nam_prefs()
 				loadup_the_dd()
-				set_modak()
+				load_com_rec_edit()
 			ElseIf taby.SelectedIndex = 0 Then
 				control = 0
 				dsp_lista()
@@ -776,7 +776,7 @@ Partial Public Class Form1
 				End If
 
 				control = 888
-				set_modak()
+				load_com_rec_edit()
 				loadup_the_dd()
 				set_nam_prefs()
 			ElseIf taby.SelectedIndex = 1 Then

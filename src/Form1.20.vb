@@ -43,7 +43,7 @@ Partial Public Class Form1
         picked_y = csy
 
         If map_mode = 43 Then 'zoom to selection
-            zoomak(csx, csy)
+            zoom_to_point(csx, csy)
 
         ElseIf map_mode = 244 Then 'stat
             picked_xx = csx
@@ -462,7 +462,7 @@ Partial Public Class Form1
         If control = 10 Then Call redisp_teebox()
 
     End Sub
-    Private Sub do_menus()
+    Private Sub place_name_panel()
         pas.Top = name_lb.Top + name_lb.Height + 5
     End Sub
     Private Sub dia_combo_GotFocus1(ByVal sender As Object, ByVal e As System.EventArgs) Handles dia_combo.GotFocus

@@ -234,11 +234,11 @@ Partial Public Class Form1
     Private Sub mn_cb_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles mn_cb.GotFocus
         Call got_focus(0)
     End Sub
-    Private Sub set_modak()
+    Private Sub load_com_rec_edit()
         cr_changes = False
         Dim v1, v2, v3 As Short
 
-        ' These totals are kept because do_applya sizes its old-to-new index maps from them after
+        ' These totals are kept because apply_com_rec_edit sizes its old-to-new index maps from them after
         ' entries have been added or deleted.
         hold_org_com_total = com_total
         hold_org_rec_total = rec_total
@@ -266,7 +266,7 @@ Partial Public Class Form1
         End If
         v1 = 0
         Dim flik As New Panel
-        ' The slots 0 to 4 follow the panels gen, base, stem, crown and other. set_moga's section
+        ' The slots 0 to 4 follow the panels gen, base, stem, crown and other. show_com_rec_section's section
         ' buttons gbut, rbut, sbut, cbut and obut use the same order.
         For v2 = 0 To 4
             gk(0, v2) = New ListBox
@@ -341,10 +341,10 @@ Partial Public Class Form1
         ' The editor always opens on comments.
         com_returna = 1
         com_designar = 1
-        Call set_moga()
+        Call show_com_rec_section()
     End Sub
 
-    Private Sub set_moga()
+    Private Sub show_com_rec_section()
         If com_designar = 1 Then
             mla.BackColor = Color.Yellow
             mla.ForeColor = Color.Black
@@ -405,11 +405,11 @@ Partial Public Class Form1
         End If
 
     End Sub
-    Private Sub do_applya()
+    Private Sub apply_com_rec_edit()
         com_designar = 0
         Dim v1 As Short
         Dim v2 As Short = 0
-        ' These maps are sized from the totals captured in set_modak, because the bracket numbers
+        ' These maps are sized from the totals captured in load_com_rec_edit, because the bracket numbers
         ' refer to positions from before editing, not to the current counts.
         ReDim commy_sbz(hold_org_com_total - 1)
         For v1 = 0 To hold_org_com_total - 1
@@ -528,7 +528,7 @@ Partial Public Class Form1
         If cds_lb.SelectedIndex < 1 Then Exit Sub
         If cds_lb.Items.Count < 2 Then Exit Sub
         cr_changes = True
-        ' The swap moves the whole text, index tag included, so do_applya can still find the
+        ' The swap moves the whole text, index tag included, so apply_com_rec_edit can still find the
         ' entry's original index after reordering.
         tp = cds_lb.Items(cds_lb.SelectedIndex - 1)
         cds_lb.Items(cds_lb.SelectedIndex - 1) = cds_lb.Items(cds_lb.SelectedIndex)
@@ -552,7 +552,7 @@ Partial Public Class Form1
     End Sub
     ''' <summary>
     ''' cds_lb is the working copy for the shown section. Every edit must be copied back here, or
-    ''' switching sections with set_moga would reload the old gk contents.
+    ''' switching sections with show_com_rec_section would reload the old gk contents.
     ''' </summary>
     Private Sub update_master()
         If gk(com_designar - 1, curr_sexy).Items.Count <> 0 Then
@@ -744,37 +744,37 @@ Partial Public Class Form1
 
     Private Sub gbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbut.Click
         curr_sexy = 0
-        Call set_moga()
+        Call show_com_rec_section()
     End Sub
 
     Private Sub rbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbut.Click
         curr_sexy = 1
-        Call set_moga()
+        Call show_com_rec_section()
     End Sub
 
     Private Sub sbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sbut.Click
         curr_sexy = 2
-        Call set_moga()
+        Call show_com_rec_section()
     End Sub
 
     Private Sub cbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbut.Click
         curr_sexy = 3
-        Call set_moga()
+        Call show_com_rec_section()
     End Sub
 
     Private Sub obut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles obut.Click
         curr_sexy = 4
-        Call set_moga()
+        Call show_com_rec_section()
     End Sub
 
     Private Sub Button40_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button40.Click
         com_designar = 1
-        Call set_moga()
+        Call show_com_rec_section()
     End Sub
 
     Private Sub Button41_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button41.Click
         com_designar = 2
-        Call set_moga()
+        Call show_com_rec_section()
     End Sub
     Friend Sub insert_namelist(ByVal jigg As String)
         Dim bi_flag As Boolean = False

@@ -16,7 +16,7 @@ Partial Public Class Form1
         name_lb.Items.RemoveAt(name_lb.SelectedIndex)
 
         insert_namelist(combined)
-        do_menus()
+        place_name_panel()
 
         nam_changez = True
 
@@ -36,7 +36,7 @@ Partial Public Class Form1
         End If
 
         insert_namelist(combined)
-        do_menus()
+        place_name_panel()
 
         nam_changez = True
     End Sub
@@ -45,7 +45,7 @@ Partial Public Class Form1
         If do_mboxx(5, 5) = False Then Exit Sub
         name_lb.Items.RemoveAt(name_lb.SelectedIndex)
         nam_changez = True
-        do_menus()
+        place_name_panel()
     End Sub
     Private Sub np_c_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles np_c.Click
         If name_lb.SelectedIndex < 0 Then Exit Sub
@@ -53,7 +53,7 @@ Partial Public Class Form1
         ' and part 2 for the common box.
         lat_tb.Text = matchak(CStr(name_lb.Items.Item(name_lb.SelectedIndex)), 1)
         comm_tb.Text = matchak(CStr(name_lb.Items.Item(name_lb.SelectedIndex)), 2)
-        do_menus()
+        place_name_panel()
     End Sub
     Private Sub np_e_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles np_e.Click
 
@@ -105,7 +105,7 @@ Partial Public Class Form1
         loadcb_com_rec(5)
         loadcb_com_rec(6)
         save_array_com_rec(True)
-        set_modak()
+        load_com_rec_edit()
 
 
     End Sub
@@ -152,7 +152,7 @@ Partial Public Class Form1
 
         ' Reloads the name list and marks it changed, so the edits from this session are replaced.
         load_sort_namez(0)
-        do_menus()
+        place_name_panel()
         nam_changez = True
 
     End Sub
@@ -226,7 +226,7 @@ Partial Public Class Form1
         ppan.Visible = False
     End Sub
 
-    Private Sub open_ppan()
+    Private Sub toggle_ppan()
         If ppan.Visible = False Then
             ' AutoScrollPosition.Y is zero or negative, so negating it puts the panel at the top
             ' of the visible part of the scrolled view.
@@ -263,11 +263,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button45_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button45.Click
-        open_ppan()
+        toggle_ppan()
     End Sub
 
     Private Sub Button47_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button47.Click
-        open_ppan()
+        toggle_ppan()
     End Sub
 
     Private Sub rb10_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rb10.CheckStateChanged
@@ -529,7 +529,7 @@ Partial Public Class Form1
                 loadarray_com_rec(4)
                 loadcb_com_rec(5)
                 loadcb_com_rec(6)
-                set_modak()
+                load_com_rec_edit()
             Catch
                 MsgBox(Err.Description, MsgBoxStyle.Information, "File Save Error")
                 connyread.Close()
@@ -539,7 +539,7 @@ Partial Public Class Form1
         End If
 
     End Sub
-    Friend Function get_bearinga(ByVal sourcex As Double, ByVal sourcey As Double, ByVal targx As Double, ByVal targy As Double) As Single
+    Friend Function get_bearing(ByVal sourcex As Double, ByVal sourcey As Double, ByVal targx As Double, ByVal targy As Double) As Single
         Dim diffx As Double, diffy As Double
         Dim rower As Double
         diffx = targx - sourcex : diffy = targy - sourcey
@@ -554,7 +554,7 @@ Partial Public Class Form1
         ' The inclusive tests also catch the axis cases: (0,-1) gives 180 and (-1,0) gives 270.
         If diffx <= 0 And diffy <= 0 Then rower = 180 + rower
         If diffx < 0 And diffy > 0 Then rower = 360 - rower
-        get_bearinga = CSng(rower)
+        get_bearing = CSng(rower)
 
     End Function
 
@@ -602,7 +602,7 @@ Partial Public Class Form1
 
                 gp_pen.Width = 2 : gp_pen.Color = Color.Orange
 
-                dbl = CSng(get_bearinga(ocsx, ocsy, e.X, e.Y))
+                dbl = CSng(get_bearing(ocsx, ocsy, e.X, e.Y))
                 ' Builds the two arrowhead strokes, 16 pixels long and 40 degrees either side of
                 ' the drag bearing.
                 bdx = CSng(Math.Sin((dbl - 40) * 0.017453292F) * 16)
@@ -694,7 +694,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Works in two calls that share temp_array. The first call copies the combo's items into
     ''' temp_array and returns True. The next call keeps only items not already stored, comparing
-    ''' without case, and returns True if any remain. Index 0 is skipped because divulgeit always
+    ''' without case, and returns True if any remain. Index 0 is skipped because fill_ddm_combo always
     ''' puts a blank entry there. A combo with one item or fewer returns False and leaves temp_array
     ''' as it was.
     ''' </summary>
@@ -733,15 +733,15 @@ Partial Public Class Form1
 
     End Function
     ''' <summary>
-    ''' divulgeit fills a combo from temp_array. Each convert_ddm call must therefore come right
-    ''' before its own divulgeit, or a combo gets the previous list.
+    ''' fill_ddm_combo fills a combo from temp_array. Each convert_ddm call must therefore come right
+    ''' before its own fill_ddm_combo, or a combo gets the previous list.
     ''' </summary>
     Private Sub unload_the_ddm()
-        u1l.Text = Trim(fk1.Text) : convert_ddm(dk1.Text) : divulgeit(u1c)
-        u2l.Text = Trim(fk2.Text) : convert_ddm(dk2.Text) : divulgeit(u2c)
-        u3l.Text = Trim(fk3.Text) : convert_ddm(dk3.Text) : divulgeit(u3c)
-        u4l.Text = Trim(fk4.Text) : convert_ddm(dk4.Text) : divulgeit(u4c)
-        u5l.Text = Trim(fk5.Text) : convert_ddm(dk5.Text) : divulgeit(u5c)
+        u1l.Text = Trim(fk1.Text) : convert_ddm(dk1.Text) : fill_ddm_combo(u1c)
+        u2l.Text = Trim(fk2.Text) : convert_ddm(dk2.Text) : fill_ddm_combo(u2c)
+        u3l.Text = Trim(fk3.Text) : convert_ddm(dk3.Text) : fill_ddm_combo(u3c)
+        u4l.Text = Trim(fk4.Text) : convert_ddm(dk4.Text) : fill_ddm_combo(u4c)
+        u5l.Text = Trim(fk5.Text) : convert_ddm(dk5.Text) : fill_ddm_combo(u5c)
 
         loasa()
     End Sub
@@ -750,7 +750,7 @@ Partial Public Class Form1
     ''' The list always starts with a blank entry, even when temp_array is empty. comp_ddmz and
     ''' loadup_the_dd both rely on that leading blank.
     ''' </summary>
-    Private Sub divulgeit(ByVal az As System.Windows.Forms.ComboBox)
+    Private Sub fill_ddm_combo(ByVal az As System.Windows.Forms.ComboBox)
         Dim gah As Short
         If az.Items.Count <> 0 Then az.Items.Clear()
         az.Items.Add("")
@@ -773,28 +773,28 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Adds a half step to the number at the start of the text. Val reads only the leading numeric
-    ''' part, so "3.5m" gives " 4" and an empty box gives " 0.5". Str puts a leading space before
+    ''' part, so "3.5m" gives " 4" and an empty box gives " .5". Str puts a leading space before
     ''' non-negative results.
     ''' </summary>
-    Private Function do_half(ByVal rum As String) As String
+    Private Function add_half(ByVal rum As String) As String
         Dim gap As Single = CSng(Val(rum) + 0.5)
-        do_half = Str(gap)
+        add_half = Str(gap)
     End Function
 
     Private Sub ehbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ehbut.Click
-        e_combo.Text = do_half(e_combo.Text)
+        e_combo.Text = add_half(e_combo.Text)
     End Sub
 
     Private Sub whbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles whbut.Click
-        w_combo.Text = do_half(w_combo.Text)
+        w_combo.Text = add_half(w_combo.Text)
     End Sub
 
     Private Sub nhbut_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nhbut.Click
-        n_combo.Text = do_half(n_combo.Text)
+        n_combo.Text = add_half(n_combo.Text)
     End Sub
 
     Private Sub shbut_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles shbut.Click
-        s_combo.Text = do_half(s_combo.Text)
+        s_combo.Text = add_half(s_combo.Text)
     End Sub
 
     Private Sub uhgt_but_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uhgt_but.Click
@@ -802,6 +802,6 @@ Partial Public Class Form1
     End Sub
 
     Private Sub phbut_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles phbut.Click
-        hgt_combo.Text = do_half(hgt_combo.Text)
+        hgt_combo.Text = add_half(hgt_combo.Text)
     End Sub
 End Class

@@ -15,7 +15,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub lhbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lhbut.Click
-        lhgt_combo.Text = do_half(lhgt_combo.Text)
+        lhgt_combo.Text = add_half(lhgt_combo.Text)
 
     End Sub
 
@@ -94,7 +94,7 @@ Partial Public Class Form1
     ''' fukus holds the last focused user-field box. Codes 0 to 4 are dk1 to dk5 and codes 5 to 9
     ''' are fk1 to fk5. Any other value moves focus nowhere.
     ''' </summary>
-    Private Sub set_fukus()
+    Private Sub refocus_user_field()
         If fukus = 0 Then
             dk1.Focus()
         End If
@@ -132,7 +132,7 @@ Partial Public Class Form1
         ' Toggling the input panel can take focus away, so the last edited box is focused again
         ' afterwards.
         flip_ip()
-        set_fukus()
+        refocus_user_field()
     End Sub
 
     Private Sub Button75_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button75.Click
@@ -141,13 +141,13 @@ Partial Public Class Form1
             Exit Sub
 
         End If
-        loane()
+        fill_aft_from_afs()
 
     End Sub
     ''' <summary>
     ''' Replaces aft with a full copy of afs in afs order. Anything that was in aft is lost.
     ''' </summary>
-    Private Sub loane()
+    Private Sub fill_aft_from_afs()
         If ((aft.Items.Count = 0) = False) Then
             aft.Items.Clear()
 
@@ -183,13 +183,13 @@ Partial Public Class Form1
 
         End If
         Dim iz As Int16
-        ' et2 is rebuilt from et1, and then aft is rebuilt from afs by loane, so this button
+        ' et2 is rebuilt from et1, and then aft is rebuilt from afs by fill_aft_from_afs, so this button
         ' resets both target lists.
         For iz = 0 To et1.Items.Count - 1
             et2.Items.Add(et1.Items(iz))
 
         Next
-        loane()
+        fill_aft_from_afs()
     End Sub
 
     Private Sub Button14_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
@@ -488,7 +488,7 @@ Partial Public Class Form1
     Private Sub uftc_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uftc.SelectedIndexChanged
         ' The tab index is used directly as a fukus code, so tab 0 to 4 maps to dk1 to dk5.
         fukus = uftc.SelectedIndex
-        set_fukus()
+        refocus_user_field()
 
     End Sub
 
@@ -635,7 +635,7 @@ Partial Public Class Form1
     Private Sub MenuItem40_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem40.Click
         ' A zero radius means circle 1 was never placed, so there is no centre to zoom to.
         If (user_circlez(0, 0) = 0) = False Then
-            zoomak(user_circlez(0, 1), user_circlez(0, 2))
+            zoom_to_point(user_circlez(0, 1), user_circlez(0, 2))
 
         End If
 
@@ -644,7 +644,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Centres the view on the given map point, then redraws with map_mode reset to 0.
     ''' </summary>
-    Private Sub zoomak(ByVal zx As Single, ByVal zy As Single)
+    Private Sub zoom_to_point(ByVal zx As Single, ByVal zy As Single)
         view_x = zx
         view_y = zy
         bilo(5)
@@ -665,7 +665,7 @@ Partial Public Class Form1
     Private Sub MenuItem43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem43.Click
         ' The same guard applies for the second circle.
         If (user_circlez(1, 0) = 0) = False Then
-            zoomak(user_circlez(1, 1), user_circlez(1, 2))
+            zoom_to_point(user_circlez(1, 1), user_circlez(1, 2))
 
         End If
     End Sub
@@ -811,7 +811,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub abg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles abg.Click
-        Call open_ppan()
+        Call toggle_ppan()
 
     End Sub
 
@@ -829,7 +829,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub abg2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles abg2.Click
-        Call open_ppan()
+        Call toggle_ppan()
 
     End Sub
 
@@ -860,7 +860,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub uhhbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uhhbut.Click
-        uhgt_combo.Text = do_half(uhgt_combo.Text)
+        uhgt_combo.Text = add_half(uhgt_combo.Text)
 
     End Sub
 
@@ -1096,7 +1096,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub fsbbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fsbbut.Click
-        fsb_combo.Text = do_half(fsb_combo.Text)
+        fsb_combo.Text = add_half(fsb_combo.Text)
 
     End Sub
 
@@ -1127,7 +1127,7 @@ Partial Public Class Form1
         ' The name list is reloaded and the menus rebuilt. nam_changez is then set so the reload
         ' counts as an unsaved change.
         load_sort_namez(2)
-        do_menus()
+        place_name_panel()
         nam_changez = True
     End Sub
 End Class
