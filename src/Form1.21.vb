@@ -27,7 +27,7 @@ Partial Public Class Form1
                     If map_but_s(ga) Then
                         Call dsp_bux(map_but_x(ga))
 
-                        If ga = 7 Then
+                        If ga = map_in Then
                             Call bilo(1)
                             If map_running Then
                                 ' While the map is running, only an event is flagged and
@@ -43,7 +43,7 @@ Partial Public Class Form1
 
                         End If
 
-                        If ga = 8 Then
+                        If ga = map_out Then
                             ' Each press multiplies zoom_rate by 1.4, so 1.0 becomes 1.4 and then
                             ' 1.96.
                             zoom_rate = zoom_rate * 1.4
@@ -58,7 +58,7 @@ Partial Public Class Form1
 
                         End If
 
-                        If ga = 0 Then
+                        If ga = map_cancel Then
                             group_tot(0) = 0
                             map_mode = 0
                             ent_box.Visible = False
@@ -81,7 +81,7 @@ Partial Public Class Form1
                         End If
 
 
-                        If ga = 1 Then
+                        If ga = map_ok Then
                             ' Modes 20 and 30 move on to 21 and 31 before confirm runs.
                             If map_mode = 20 Then
                                 Call dsp_map_extras(0)
@@ -96,7 +96,7 @@ Partial Public Class Form1
                             Exit Sub
                         End If
 
-                        If ga = 4 Then
+                        If ga = map_add_mo Then
                             ' VB's Or does not short-circuit, so getarune and getaruner are both
                             ' always called. runic stops the start only when either is False and
                             ' chk_list(0) is also False.
@@ -116,7 +116,7 @@ Partial Public Class Form1
                             Exit Sub
                         End If
 
-                        If ga = 5 Then
+                        If ga = map_add_bl Then
                             If Not getarune() Or Not getaruner() Then
                                 If Not chk_list(0) Then
                                     Call runic(0)
@@ -133,7 +133,7 @@ Partial Public Class Form1
                         End If
 
 
-                        If ga = 3 Then
+                        If ga = map_add Then
                             If Not getarune() Or Not getaruner() Then
                                 If Not chk_list(0) Then
                                     Call runic(0)
@@ -150,7 +150,7 @@ Partial Public Class Form1
                         End If
 
 
-                        If ga = 2 Then
+                        If ga = map_close Then
                             ' This repeats the first plotted point at the end of group_plot and
                             ' counts it, before confirming.
                             group_plot(0, group_tot(0), 0) = group_plot(0, 0, 0)
@@ -169,7 +169,7 @@ Partial Public Class Form1
 
                         End If
 
-                        If ga = 6 Then
+                        If ga = map_rep Then
                             If hold_cur_Total = 1 Then
                                 control = 79
                                 map_mode = 1
@@ -265,7 +265,7 @@ Partial Public Class Form1
             cds_lb.Items.Clear()
         End If
         v1 = 0
-        Dim flik As New Panel
+        Dim flik As Panel
         ' The slots 0 to 4 follow the panels gen, base, stem, crown and other. show_com_rec_section's section
         ' buttons gbut, rbut, sbut, cbut and obut use the same order.
         For v2 = 0 To 4

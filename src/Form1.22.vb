@@ -363,7 +363,7 @@ Partial Public Class Form1
         iData = Clipboard.GetDataObject()
 
         ' If the data is available in text format, append the text to the TextBox.
-        If CBool(iData.GetDataPresent(DataFormats.Text)) Then
+        If iData.GetDataPresent(DataFormats.Text) Then
             rec_tbux.Text = rec_tbux.Text & CStr(iData.GetData(DataFormats.Text))
         End If
 
@@ -543,10 +543,10 @@ Partial Public Class Form1
         Dim diffx As Double, diffy As Double
         Dim rower As Double
         diffx = targx - sourcex : diffy = targy - sourcey
-        ' Converts the slope to a bearing in degrees; 0.0174532... is one degree in radians. When
+        ' Converts the slope to a bearing in degrees; one_degree is one degree in radians. When
         ' diffy is 0 the ratio is infinite and Atan gives 90, so a purely sideways move still gets
         ' a bearing.
-        rower = Math.Atan(Math.Abs(CDbl(diffx)) / Math.Abs(CDbl(diffy))) / 0.01745329238474369
+        rower = Math.Atan(Math.Abs(diffx) / Math.Abs(diffy)) / one_degree
         ' The next three lines turn the first-quadrant angle into a full 0 to 360 bearing,
         ' measured from the positive y axis. With a difference of 1 in each axis: (1,1) gives 45,
         ' (1,-1) gives 135, (-1,-1) gives 225 and (-1,1) gives 315.
@@ -561,17 +561,14 @@ Partial Public Class Form1
     Friend Function get_double_distance(ByVal sourcex As Double, ByVal sourcey As Double, ByVal targx As Double, ByVal targy As Double) As Double
         ' Straight-line distance, for example (0,0) to (3,4) gives 5.
         targx = Math.Abs(targx - sourcex) : targy = Math.Abs(targy - sourcey)
-        get_double_distance = CDbl(Math.Pow(Math.Pow(targx, 2) + Math.Pow(targy, 2), 0.5))
-        Exit Function
+        get_double_distance = Math.Pow(Math.Pow(targx, 2) + Math.Pow(targy, 2), 0.5)
 
     End Function
 
     Friend Function get_single_distance(ByVal sourcex As Single, ByVal sourcey As Single, ByVal targx As Single, ByVal targy As Single) As Single
         targx = Math.Abs(targx - sourcex)
         targy = Math.Abs(targy - sourcey)
-        ' Computed in Double and narrowed back to Single.
-        get_single_distance = CSng(Math.Pow(Math.Pow(CDbl(targx), 2) + Math.Pow(CDbl(targy), 2), 0.5))
-        Exit Function
+        get_single_distance = CSng(Math.Pow(Math.Pow(targx, 2) + Math.Pow(targy, 2), 0.5))
 
     End Function
 
@@ -602,13 +599,13 @@ Partial Public Class Form1
 
                 gp_pen.Width = 2 : gp_pen.Color = Color.Orange
 
-                dbl = CSng(get_bearing(ocsx, ocsy, e.X, e.Y))
+                dbl = get_bearing(ocsx, ocsy, e.X, e.Y)
                 ' Builds the two arrowhead strokes, 16 pixels long and 40 degrees either side of
                 ' the drag bearing.
-                bdx = CSng(Math.Sin((dbl - 40) * 0.017453292F) * 16)
-                Dim bdy As Single = CSng(Math.Cos((dbl - 40) * 0.017453292F) * 16)
-                hyp = CSng(Math.Sin((dbl + 40) * 0.017453292F) * 16)
-                Dim hyy As Single = CSng(Math.Cos((dbl + 40) * 0.017453292F) * 16)
+                bdx = CSng(Math.Sin((dbl - 40) * one_degree) * 16)
+                Dim bdy As Single = CSng(Math.Cos((dbl - 40) * one_degree) * 16)
+                hyp = CSng(Math.Sin((dbl + 40) * one_degree) * 16)
+                Dim hyy As Single = CSng(Math.Cos((dbl + 40) * one_degree) * 16)
 
                 ' Draws ten arrowheads along the drag line, moving one ninth of the drag each
                 ' time. The tenth one (gp_short = 9) lands exactly on the release point. Note that
@@ -777,8 +774,7 @@ Partial Public Class Form1
     ''' non-negative results.
     ''' </summary>
     Private Function add_half(ByVal rum As String) As String
-        Dim gap As Single = CSng(Val(rum) + 0.5)
-        add_half = Str(gap)
+        add_half = Str(CSng(Val(rum) + 0.5))
     End Function
 
     Private Sub ehbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ehbut.Click

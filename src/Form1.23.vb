@@ -272,9 +272,7 @@ Partial Public Class Form1
     Private Sub MenuItem30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem30.Click
         sd.FilterIndex = 1
         sd.Filter = "Text files (*.txt)|*.txt"
-        Dim dlg As Integer
-        dlg = sd.ShowDialog()
-        If dlg = Windows.Forms.DialogResult.OK Then
+        If sd.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Try
                 Dim sw As New StreamWriter(sd.FileName)
                 sw.WriteLine("Date: " & dtb.Text)
@@ -362,8 +360,8 @@ Partial Public Class Form1
                 For iz = 0 To 3599
                     ' Angle 0 gives x = 0 and y = radius. Because the point is built as centre y
                     ' minus y1, the walk starts at the smallest y and goes round from there.
-                    x1 = Math.Sin(dist * 0.017453292F) * user_circlez(fata, 0)
-                    y1 = Math.Cos(dist * 0.017453292F) * user_circlez(fata, 0)
+                    x1 = Math.Sin(dist * one_degree) * user_circlez(fata, 0)
+                    y1 = Math.Cos(dist * one_degree) * user_circlez(fata, 0)
                     Dim crap As Double
                     crap = get_single_distance(user_circlez(hata, 1), user_circlez(hata, 2), user_circlez(fata, 1) + x1, user_circlez(fata, 2) - y1)
                     ' wai records which side of the large circle the last sample lay on: 0 before
