@@ -334,12 +334,12 @@ msg_err:
         If map_link_flag Then
             ' Reloads the linked map only when one is set, and only after the user agrees.
             If do_mboxx(1, 1) = False Then Exit Sub
-            kloopr(map_link_path)
+            load_plan_held(map_link_path)
         End If
 
     End Sub
 
-    Private Sub kloopr(ByVal wom As String)
+    Private Sub load_plan_held(ByVal wom As String)
 
         ' The flag makes the scrollbar ValueChanged handlers return at once while load_plan sets
         ' the bar ranges and values, so dsp_map is not run on a half-loaded plan. It is cleared
@@ -350,7 +350,7 @@ msg_err:
 
     End Sub
 
-    Private Function loagmap(ByVal cx As Byte) As Boolean
+    Private Function open_plan(ByVal cx As Byte) As Boolean
         'cx = 0 - use od /npala file
         'cx = 1 - valbefen_plan.aqf
         If map_stata Then
@@ -366,7 +366,7 @@ msg_err:
 
             ' True means only that a file was chosen, not that it loaded.
             If od.ShowDialog() = DialogResult.OK Then
-                kloopr(od.FileName)
+                load_plan_held(od.FileName)
                 Return True
             Else
                 Return False
@@ -374,7 +374,7 @@ msg_err:
         End If
 
         If cx = 1 Then
-            kloopr(sys_dir & "valbefen_plan.aqf")
+            load_plan_held(sys_dir & "valbefen_plan.aqf")
             Return True
         End If
         ' Any cx other than 0 or 1 returns Nothing, which is False for a Boolean.
@@ -401,7 +401,7 @@ msg_err:
         End If
     End Sub
 
-    Private Sub bilo(ByVal nu As Single)
+    Private Sub zoom_in(ByVal nu As Single)
         ' Zooms in by 1.4 times nu, with 1 as the floor. For example, 12.5 with nu = 1 becomes
         ' about 8.93.
         zoom_rate = zoom_rate / (1.4 * nu)

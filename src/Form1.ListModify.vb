@@ -28,7 +28,7 @@ Partial Public Class Form1
                         Call dsp_bux(map_but_x(ga))
 
                         If ga = map_in Then
-                            Call bilo(1)
+                            Call zoom_in(1)
                             If map_running Then
                                 ' While the map is running, only an event is flagged and
                                 ' set_scroll_rates is applied. The map is redrawn directly only

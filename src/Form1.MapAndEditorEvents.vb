@@ -415,7 +415,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub l_map_m_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles l_map_m.Click
-        If loagmap(0) = False Then Exit Sub
+        If open_plan(0) = False Then Exit Sub
         Call dsp_map()
 
     End Sub

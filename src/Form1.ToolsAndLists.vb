@@ -302,7 +302,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub MenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem23.Click
-        If loagmap(1) = False Then Exit Sub
+        If open_plan(1) = False Then Exit Sub
         dsp_map()
     End Sub
 

@@ -645,7 +645,7 @@ Partial Public Class Form1
     Private Sub zoom_to_point(ByVal zx As Single, ByVal zy As Single)
         view_x = zx
         view_y = zy
-        bilo(5)
+        zoom_in(5)
 
         ' avoid is held True only while the two scroll bar values are written, and is cleared
         ' straight after. The values are kept within the bars' range, so the view stops at the
