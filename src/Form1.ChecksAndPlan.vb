@@ -118,7 +118,7 @@ Partial Public Class Form1
 
         If Trim(stt) = "" Then
             tp = "Error in " & field_txt(anti)
-            tp = tp & " , no text is present.  " & vbCrLf & vbCrLf & "Tip: You can use Disable to temporarily avoid error checking."
+            tp = tp & " , no text is present.  " & gm
             MsgBox(tp, MsgBoxStyle.Critical, "Error in Edit Data")
             Return True
         End If
@@ -377,8 +377,8 @@ msg_err:
             load_plan_held(sys_dir & "valbefen_plan.aqf")
             Return True
         End If
-        ' Any cx other than 0 or 1 returns Nothing, which is False for a Boolean.
-        Return Nothing
+        ' Any cx other than 0 or 1 returns False.
+        Return False
     End Function
 
     Private Sub hsb_ValueChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles hsb.ValueChanged

@@ -169,7 +169,7 @@ Partial Public Class Form1
         map_menus()
     End Sub
     Private Sub redisp_teebox()
-        savea()
+        save_com_rec_text()
         unload_commy()
         dsp_rc()
     End Sub

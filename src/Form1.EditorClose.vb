@@ -7,10 +7,10 @@ Partial Public Class Form1
     ''' writes the tree, appending a new one. Returns False, after its message, when a check fails.
     ''' a is True for every caller (check and save).
     ''' </summary>
-    Friend Function clozakk(ByVal a As Boolean) As Boolean
+    Friend Function close_edit(ByVal a As Boolean) As Boolean
         Dim tg As Boolean
         Dim wrote As Boolean = False
-        savea()
+        save_com_rec_text()
         unload_commy()
         ' A new tree left with no type and nothing entered is not stored.
         If edit_mode = 1 AndAlso get_lett_type() = "" AndAlso chk_cont() = False Then

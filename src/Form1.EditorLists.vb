@@ -343,9 +343,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub unload_commy()
-        edi_com_z = goock(0)
-        edi_rec_z = goock(1)
-        edi_ale_z = goock(2)
+        edi_com_z = get_checked_codes(0)
+        edi_rec_z = get_checked_codes(1)
+        edi_ale_z = get_checked_codes(2)
     End Sub
 
     Private Sub ent_map()

@@ -18,7 +18,7 @@ Partial Public Class Form1
         plot_but.Enabled = main_sec.map_stata : plot_but2.Enabled = main_sec.map_stata : If main_sec.add_xyp <> 0 Then plot_but.Enabled = False : plot_but2.Enabled = False
 
         ' Rows 0 to 45 are blanked first so nothing from the previous tree survives into this one.
-        For main_sec.gp_short = 0 To 45
+        For main_sec.gp_short = 0 To main_sec.tot_fields - 1
             main_sec.ar(main_sec.gp_short, 0) = ""
         Next
 
@@ -304,10 +304,10 @@ Partial Public Class Form1
 
         ' Next is only enabled when the record has a type code.
         If main_sec.ar(0, 0) = "" Then nxt_but.Enabled = False Else nxt_but.Enabled = True
-        do_hb()
+        layout_editor()
         dsp_rc()
         Call load_commy()
-        loada()
+        load_com_rec_text()
         Call calc_height()
 
         ' Focus returns a Boolean, so tp holds "True" or "False".
@@ -324,7 +324,7 @@ Partial Public Class Form1
 
         ' The factor is pi/180, turning degrees into radians. Example: 45 degrees and 10 m give
         ' 10. Empty or non-numeric boxes read as 0.
-        waaf = Math.Tan(Val(aa_tb.Text) * 0.01745329238474369) * Val(db_tb.Text)
+        waaf = Math.Tan(Val(aa_tb.Text) * main_sec.one_degree) * Val(db_tb.Text)
 
         ' With 1.5 added the label shows "Tree Hgt: 11.5m".
         main_sec.gp_single = waaf + Val(dc_tb.Text)

@@ -889,7 +889,7 @@ Partial Public Class Form1
     Private Sub mn_cb_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mn_cb.CheckStateChanged
         ' avoid_hiba suppresses the handler while the check box is set in code.
         If avoid_hiba = True Then Exit Sub
-        Call do_hb()
+        Call layout_editor()
         Call upd_nama()
     End Sub
 

@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 Partial Public Class Form1
 	Inherits System.Windows.Forms.Form
-    Private Sub do_hb()
+    Private Sub layout_editor()
         'MAIN HOUSEKEEPING
         Dim slog As Short
         Dim cslog As Short
@@ -33,7 +33,7 @@ Partial Public Class Form1
         Else
             name_panel.Visible = False
         End If
-        ' gen_panel.Top must be set before the field loop, because dib places its markers at slog
+        ' gen_panel.Top must be set before the field loop, because place_row_buttons places its markers at slog
         ' plus gen_panel.Top. A stale Top would put them beside the wrong row.
         gen_panel.Top = satop
         uhgt_but.Height = uhgt_combo.Height
@@ -123,8 +123,8 @@ Partial Public Class Form1
         ubut2.Visible = False
         xy_pana.Visible = False
         sup_panel.Visible = False
-        ' dib counts up from this value. load_commy also uses gp_short as its loop counter, so
-        ' this reset must come before the first dib call.
+        ' place_row_buttons counts up from this value. load_commy also uses gp_short as its loop counter, so
+        ' this reset must come before the first place_row_buttons call.
         main_sec.gp_short = 0
         ' Fields appear in the order of aft, not afs. afs is indexed 0 to 17 below, so it must
         ' hold at least 18 items. With an empty aft, nothing is shown and gen_panel ends 6 high.
@@ -138,13 +138,13 @@ Partial Public Class Form1
                     age_lab.Top = slog + 1
                     age_combo.Visible = True
                     age_lab.Visible = True
-                    dib(slog)
-                    slog = CShort(slog + cslog)
+                    place_row_buttons(slog)
+                    slog = slog + cslog
                 End If
                 If afs.Items.Item(1) = aft.Items.Item(ded_X) Then
                     dia_panel.Top = slog
                     dia_panel.Visible = True
-                    dib(slog)
+                    place_row_buttons(slog)
                     slog = CShort(slog + dia_panel.Height + 2)
                 End If
                 If afs.Items.Item(2) = aft.Items.Item(ded_X) Then
@@ -154,8 +154,8 @@ Partial Public Class Form1
                     hgt_combo.Visible = True
                     hgt_lab.Visible = True
                     phbut.Visible = True
-                    dib(slog)
-                    slog = CShort(slog + cslog)
+                    place_row_buttons(slog)
+                    slog = slog + cslog
                 End If
                 If afs.Items.Item(3) = aft.Items.Item(ded_X) Then
                     uhgt_combo.Top = slog
@@ -167,13 +167,13 @@ Partial Public Class Form1
                     uh_lab.Visible = True
                     uhgt_but.Visible = True
                     uhhbut.Visible = True
-                    dib(slog)
-                    slog = CShort(slog + cslog)
+                    place_row_buttons(slog)
+                    slog = slog + cslog
                 End If
                 If afs.Items.Item(4) = aft.Items.Item(ded_X) Then
                     lwr_panal.Top = slog
                     lwr_panal.Visible = True
-                    dib(slog)
+                    place_row_buttons(slog)
                     slog = CShort(slog + lwr_panal.Height + 2)
                 End If
                 If afs.Items.Item(5) = aft.Items.Item(ded_X) Then
@@ -181,90 +181,90 @@ Partial Public Class Form1
                     cat_lab.Top = slog + 1
                     cat_combo.Visible = True
                     cat_lab.Visible = True
-                    dib(slog)
-                    slog = CShort(slog + cslog)
+                    place_row_buttons(slog)
+                    slog = slog + cslog
                 End If
                 If afs.Items.Item(6) = aft.Items.Item(ded_X) Then
                     exp_combo.Top = slog
                     le_lab.Top = slog + 1
                     exp_combo.Visible = True
                     le_lab.Visible = True
-                    dib(slog)
-                    slog = CShort(slog + cslog)
+                    place_row_buttons(slog)
+                    slog = slog + cslog
                 End If
                 If afs.Items.Item(7) = aft.Items.Item(ded_X) Then
                     pc_combo.Top = slog
                     pc_lab.Top = slog + 1
                     pc_combo.Visible = True
                     pc_lab.Visible = True
-                    dib(slog)
-                    slog = CShort(slog + cslog)
+                    place_row_buttons(slog)
+                    slog = slog + cslog
                 End If
                 If afs.Items.Item(8) = aft.Items.Item(ded_X) Then
                     br_combo.Top = slog
                     br_lab.Top = slog + 1
                     br_combo.Visible = True
                     br_lab.Visible = True
-                    dib(slog)
-                    slog = CShort(slog + cslog)
+                    place_row_buttons(slog)
+                    slog = slog + cslog
                 End If
                 If afs.Items.Item(9) = aft.Items.Item(ded_X) Then
                     den_combo.Top = slog
                     den_lab.Top = slog + 1
                     den_combo.Visible = True
                     den_lab.Visible = True
-                    dib(slog)
-                    slog = CShort(slog + cslog)
+                    place_row_buttons(slog)
+                    slog = slog + cslog
                 End If
                 If afs.Items.Item(10) = aft.Items.Item(ded_X) Then
                     tpo_tb.Top = slog
                     tpo_lab.Top = slog + 1 + 2 'v hsig. af 2 nodig om alligning tbox tov la te krijgen
                     tpo_tb.Visible = True
                     tpo_lab.Visible = True
-                    dib(slog)
-                    slog = CShort(slog + cslog)
+                    place_row_buttons(slog)
+                    slog = slog + cslog
                 End If
                 If afs.Items.Item(11) = aft.Items.Item(ded_X) Then
                     u1c.Top = slog
                     u1l.Top = slog + 1
                     u1c.Visible = True
                     u1l.Visible = True
-                    dib(slog)
-                    slog = CShort(slog + cslog)
+                    place_row_buttons(slog)
+                    slog = slog + cslog
                 End If
                 If afs.Items.Item(12) = aft.Items.Item(ded_X) Then
                     u2c.Top = slog
                     u2l.Top = slog + 1
                     u2c.Visible = True
                     u2l.Visible = True
-                    dib(slog)
-                    slog = CShort(slog + cslog)
+                    place_row_buttons(slog)
+                    slog = slog + cslog
                 End If
                 If afs.Items.Item(13) = aft.Items.Item(ded_X) Then
                     u3c.Top = slog
                     u3l.Top = slog + 1
                     u3c.Visible = True
                     u3l.Visible = True
-                    dib(slog)
-                    slog = CShort(slog + cslog)
+                    place_row_buttons(slog)
+                    slog = slog + cslog
                 End If
                 If afs.Items.Item(14) = aft.Items.Item(ded_X) Then
                     u4c.Top = slog
                     u4l.Top = slog + 1
                     u4c.Visible = True
                     u4l.Visible = True
-                    dib(slog)
-                    slog = CShort(slog + cslog)
+                    place_row_buttons(slog)
+                    slog = slog + cslog
                 End If
                 If afs.Items.Item(15) = aft.Items.Item(ded_X) Then
                     u5c.Top = slog
                     u5l.Top = slog + 1
                     u5c.Visible = True
                     u5l.Visible = True
-                    dib(slog)
-                    slog = CShort(slog + cslog)
+                    place_row_buttons(slog)
+                    slog = slog + cslog
                 End If
-                ' The two compass panels do not call dib, so they never count toward the marker
+                ' The two compass panels do not call place_row_buttons, so they never count toward the marker
                 ' rows.
                 If afs.Items.Item(16) = aft.Items.Item(ded_X) Then
                     nesw_panel.Top = slog
@@ -433,7 +433,7 @@ Partial Public Class Form1
     ''' into edit_panel coordinates. For example, with gen_panel.Top 40 and a 2nd row at slog 29,
     ''' abg.Top is 69.
     ''' </summary>
-    Private Sub dib(ByVal slog As Short)
+    Private Sub place_row_buttons(ByVal slog As Short)
         'sort of a progress/index creater..
         main_sec.gp_short = CShort(main_sec.gp_short + 1)
         If main_sec.gp_short = 2 Then
@@ -456,13 +456,13 @@ Partial Public Class Form1
     ''' <summary>
     ''' Returns False and shows message 3,21 when lat_tb is empty or whitespace only.
     ''' </summary>
-    Private Function chk_legall() As Boolean
+    Private Function chk_latin_name() As Boolean
         If Trim(lat_tb.Text) = "" Then
             main_sec.do_message(3, 21)
-            chk_legall = False
+            chk_latin_name = False
             Exit Function
         End If
-        chk_legall = True
+        chk_latin_name = True
     End Function
     Private Sub set_nam_prefs()
         lat_tb.Text = ""

@@ -82,7 +82,7 @@ Partial Public Class Form1
 
         If chk_changes() = True Then Return
         changes = False
-        newita(True)
+        new_survey(True)
     End Sub
 
     Private Sub del_but_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles del_but.Click
@@ -92,7 +92,7 @@ Partial Public Class Form1
         changes = True
         ' Deleting the only tree resets the form to an empty survey instead of removing a record.
         If total_trees = 1 Then
-            newita(False)
+            new_survey(False)
         Else
             processit(6, current_tree, pro_file_name, False)
             dsp_lista()
@@ -103,7 +103,7 @@ Partial Public Class Form1
     ''' cm chooses whether the detail fields are cleared as well. The map is cleared only while
     ''' map_stata is False.
     ''' </summary>
-    Private Sub newita(ByVal cm As Boolean)
+    Private Sub new_survey(ByVal cm As Boolean)
 
         If cm = True Then clear_details()
         If map_stata = False Then

@@ -335,7 +335,7 @@ RestZE:
             'Deal with live data not matching next
             If jrk = True Then
                 ' YES keeps jrk True and runs the merge below. NO leads to the replace path after
-                ' two more YES answers. Any other answer runs do_message(3, 20) and newita(False).
+                ' two more YES answers. Any other answer runs do_message(3, 20) and new_survey(False).
                 ' Both the replace and the other-answer path clear jrk, so the merge is skipped.
                 If MsgBox("The Loaded File Comment layout does NOT exactly match the existing Program Comments." & ControlChars.CrLf & "Select YES to Merge any Used File Comments with the Program Comments." & ControlChars.CrLf & "Or select NO for further options.", _
       MsgBoxStyle.YesNo, "Load File") = MsgBoxResult.No Then
@@ -352,12 +352,12 @@ RestZE:
                             jrk = False
                         Else
                             do_message(3, 20)
-                            newita(False)
+                            new_survey(False)
                             jrk = False
                         End If
                     Else
                         do_message(3, 20)
-                        newita(False)
+                        new_survey(False)
                         jrk = False
 
                     End If

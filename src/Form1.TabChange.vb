@@ -9,13 +9,12 @@ Imports System.Windows.Forms
 Imports System.IO
 Partial Public Class Form1
 	Inherits System.Windows.Forms.Form
-#Region "Windows Form Designer generated code "
 	''' <summary>
 	''' Builds a "?"-terminated list in the shared tp, which is overwritten. Str adds a leading
 	''' space to non-negative numbers, so index 3 gives " 3?". Any ws not handled here returns an
 	''' empty string.
 	''' </summary>
-	Friend Function goock(ByVal ws As Byte) As String
+	Friend Function get_checked_codes(ByVal ws As Byte) As String
 		Dim lup As Byte
 		tp = ""
 		' Stored values are written, not indexes; negative entries are skipped.
@@ -92,15 +91,15 @@ Partial Public Class Form1
             If acb12.CheckState = 2 Then tp = tp & "@15?"
 
 		End If
-		goock = tp
+		get_checked_codes = tp
 	End Function
-	Private Sub savea()
+	Private Sub save_com_rec_text()
 
 		edi_com = convert_cr(com_tbux.Text)
 		edi_rec = convert_cr(rec_tbux.Text)
 
 	End Sub
-	Private Sub loada()
+	Private Sub load_com_rec_text()
 
 
 		com_tbux.Text = convert_cr_bak(edi_com)
@@ -279,11 +278,10 @@ Partial Public Class Form1
 			konv = we
 		End If
     End Function
-#End Region
 	''' <summary>
 	''' Only asks the question; bv and xc are not used.
 	''' </summary>
-	Private Function higg(ByVal bv As String, ByVal xc As Byte) As Boolean
+	Private Function confirm_field_removal(ByVal bv As String, ByVal xc As Byte) As Boolean
 
 		tp = "Your changes include the removal of a Menu Field which is also used by a tree."
 		If MsgBox(tp & vbCrLf & "Select YES to continue and remove both the field AND the tree field data.", MsgBoxStyle.YesNo, "Warning") = MsgBoxResult.No Then 'issue a warning
@@ -308,7 +306,7 @@ Partial Public Class Form1
 
 		If control = 78 Then 'EDITOR closing
 			' If the editor refuses to close, the user is put back on the editor tab.
-			If Not clozakk(True) Then
+			If Not close_edit(True) Then
 				lockout = True
 				control = 10
 				etab.SelectedIndex = 0
@@ -331,7 +329,7 @@ Partial Public Class Form1
 			If from_edit Then 'for consistency - dont want to review prefs on the results screen though
 				take_prefs()
 				from_edit = 0
-				do_hb()
+				layout_editor()
 
 				control = 10
 				lockout = True
@@ -407,7 +405,7 @@ Partial Public Class Form1
 							If tp <> "" Then
 								' Declining returns to the list-modify tab with the changes still
 								' pending.
-								If higg(tp, 1) = False Then force_mod() : Exit Sub Else trunk = True
+								If confirm_field_removal(tp, 1) = False Then force_mod() : Exit Sub Else trunk = True
 							End If
 						End If
 						If trunk = False Then
@@ -415,7 +413,7 @@ Partial Public Class Form1
 							If comp_ddmz(u2c) Then
 								processit(909, 1, pro_file_name, False)
 								If tp <> "" Then
-									If higg(tp, 2) = False Then force_mod() : Exit Sub Else trunk = True
+									If confirm_field_removal(tp, 2) = False Then force_mod() : Exit Sub Else trunk = True
 								End If
 							End If
 						End If
@@ -424,7 +422,7 @@ Partial Public Class Form1
 							If comp_ddmz(u3c) Then
 								processit(909, 2, pro_file_name, False)
 								If tp <> "" Then
-									If higg(tp, 3) = False Then force_mod() : Exit Sub Else trunk = True
+									If confirm_field_removal(tp, 3) = False Then force_mod() : Exit Sub Else trunk = True
 								End If
 							End If
 						End If
@@ -433,7 +431,7 @@ Partial Public Class Form1
 							If comp_ddmz(u4c) Then
 								processit(909, 3, pro_file_name, False)
 								If tp <> "" Then
-									If higg(tp, 4) = False Then force_mod() : Exit Sub Else trunk = True
+									If confirm_field_removal(tp, 4) = False Then force_mod() : Exit Sub Else trunk = True
 								End If
 							End If
 						End If
@@ -442,7 +440,7 @@ Partial Public Class Form1
 							If comp_ddmz(u5c) Then
 								processit(909, 4, pro_file_name, False)
 								If tp <> "" Then
-									If higg(tp, 5) = False Then force_mod() : Exit Sub Else trunk = True
+									If confirm_field_removal(tp, 5) = False Then force_mod() : Exit Sub Else trunk = True
 								End If
 							End If
 						End If
@@ -460,7 +458,7 @@ Partial Public Class Form1
 			End If
 			If from_edit Then
 				from_edit = 0
-				do_hb()
+				layout_editor()
 				map_menus()
 
 				control = 10
@@ -740,7 +738,7 @@ Partial Public Class Form1
 
 		ElseIf control = 10 Then 'EDITOR
 			If taby.SelectedIndex = 0 Then
-				If clozakk(True) = False Then
+				If close_edit(True) = False Then
 					lockout = True
 					etab.SelectedIndex = 0
 					taby.SelectedIndex = 2
@@ -767,7 +765,7 @@ Partial Public Class Form1
 					Exit Sub
 				End If
 
-				If clozakk(True) = False Then
+				If close_edit(True) = False Then
 					lockout = True
 					etab.SelectedIndex = 0
 					taby.SelectedIndex = 2
@@ -780,7 +778,7 @@ Partial Public Class Form1
 				loadup_the_dd()
 				set_nam_prefs()
 			ElseIf taby.SelectedIndex = 1 Then
-				If clozakk(True) = False Then
+				If close_edit(True) = False Then
 					lockout = True
 					etab.SelectedIndex = 0 'VEG tab
 					taby.SelectedIndex = 2
@@ -815,9 +813,6 @@ Partial Public Class Form1
 		lockout = False
 		map_menus()
 	End Sub
-#Region "text boxes"
-
-#End Region
 
 
 End Class

@@ -3,7 +3,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Sub np_r_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles np_r.Click
-        If chk_legall() = False Then Exit Sub
+        If chk_latin_name() = False Then Exit Sub
         If chk_duhpA(lat_tb.Text) <> "" Then
             do_message(3, 13)
             Exit Sub
@@ -29,7 +29,7 @@ Partial Public Class Form1
         combined = Trim(lat_tb.Text) & " (" & Trim(comm_tb.Text) & ")"
     End Function
     Private Sub np_a_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles np_a.Click
-        If chk_legall() = False Then Exit Sub
+        If chk_latin_name() = False Then Exit Sub
         If chk_duhpA(lat_tb.Text) <> "" Then
             do_message(3, 13)
             Exit Sub

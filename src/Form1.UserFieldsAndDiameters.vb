@@ -974,7 +974,7 @@ Partial Public Class Form1
 
         End If
         Call upd_diam()
-        Call do_hb()
+        Call layout_editor()
 
 
     End Sub
