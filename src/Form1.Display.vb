@@ -9,27 +9,21 @@ Imports System.Drawing
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
-#Region "LOTS OF STUFF"
-
-    Private Function getas(ByVal bt As String) As String
-        getas = ""
+    Private Function get_type_name(ByVal bt As String) As String
+        get_type_name = ""
         ' Unknown codes return an empty string.
-        If bt = "S" Then getas = "Stump"
-        If bt = "M" Then getas = "Missing"
-        If bt = "R" Then getas = "Reference"
-        If bt = "B" Then getas = "Shrubbery"
-        If bt = "W" Then getas = "Woodland"
-        If bt = "K" Then getas = "Small Tree"
-        If bt = "H" Then getas = "Hedgerow"
-        If bt = "T" Then getas = "Tree"
-        If bt = "G" Then getas = "Group"
+        If bt = "S" Then get_type_name = "Stump"
+        If bt = "M" Then get_type_name = "Missing"
+        If bt = "R" Then get_type_name = "Reference"
+        If bt = "B" Then get_type_name = "Shrubbery"
+        If bt = "W" Then get_type_name = "Woodland"
+        If bt = "K" Then get_type_name = "Small Tree"
+        If bt = "H" Then get_type_name = "Hedgerow"
+        If bt = "T" Then get_type_name = "Tree"
+        If bt = "G" Then get_type_name = "Group"
     End Function
     Private Sub dsp_map() 'Display Map Routine - Main Section
-        ' Guards against re-entry, since riddle pumps events while drawing and a handler could
+        ' Guards against re-entry, since chk_draw_stop pumps events while drawing and a handler could
         ' call dsp_map again.
         If map_running = True Then Exit Sub
         threshold = 99999999
@@ -55,11 +49,11 @@ Partial Public Class Form1
             smap_x2 = view_x + apb.Width / 2 * zoom_rate
             smap_y2 = view_y + apb.Height / 2 * zoom_rate
             If map_stata = True Then
-                If dizp_treeX(True, False, False) = True Then apb.Refresh()
+                If dsp_map_trees(True, False, False) = True Then apb.Refresh()
                 dsp_entits(0)
                 ' The second tree pass runs only when the entity pass was not interrupted, so a
                 ' restarted view does not redraw trees needlessly.
-                If hava_event = 0 Then dizp_treeX(False, False, False)
+                If hava_event = 0 Then dsp_map_trees(False, False, False)
             End If
             apb.Refresh()
         End While
@@ -134,8 +128,8 @@ Partial Public Class Form1
                     bt = ar(0, 0)
                     tp = bt & ar(1, 0) & " "
                     If bt = "T" Or bt = "G" Then
-                        jux = chk_completa(0)
-                        cp = cp & ceepa(jux)
+                        missing_code = chk_completa(0)
+                        cp = cp & missing_marks(missing_code)
                         ' A tag with nothing added after "[" is dropped entirely instead of
                         ' showing "[]".
                         If cp <> "[" Then cp = cp & "]" Else cp = ""
@@ -148,10 +142,10 @@ Partial Public Class Form1
                         If stpr.Checked = True Then tp = tp & " - " & get_tpz_text()
                         tp = tp & " - " & ar(2, 0)
                     Else
-                        jux = chk_completa(1)
-                        cp = cp & ceepa(jux)
+                        missing_code = chk_completa(1)
+                        cp = cp & missing_marks(missing_code)
                         If cp <> "[" Then cp = cp & "]" Else cp = ""
-                        tp = tp & cp & " - " & getas(bt)
+                        tp = tp & cp & " - " & get_type_name(bt)
                     End If
                     alb.Items.Add(tp)
                     ' Called while this tree's record is the one just read, so the held
@@ -162,7 +156,7 @@ Partial Public Class Form1
                 ' List rows are zero-based while tree numbers start at 1.
                 If alb.Items.Count <> 0 Then alb.SelectedIndex = current_tree - 1
             End If
-            upmenu()
+            set_list_buttons()
             do_count_laba()
             Refresh()
         End If
@@ -292,7 +286,7 @@ Partial Public Class Form1
         ' end, so circles and points still appear when a large line set is cut short. Example:
         ' 1200 lines split into 500 then 700.
         If line_count < 500 Then nutty = line_count
-        ' A nonzero dubi skips both line passes, and riddle then does not pump events.
+        ' A nonzero dubi skips both line passes, and chk_draw_stop then does not pump events.
         If dubi = 0 And line_count <> 0 Then
             For gp_integer = line_start To line_start + nutty - 1
                 ix1 = ent_stak(0, gp_integer)
@@ -306,12 +300,12 @@ Partial Public Class Form1
                 If iy1 < smap_y1 And iy2 < smap_y1 Then Continue For
                 If iy1 > smap_y2 And iy2 > smap_y2 Then Continue For
                 do_a_line(ix1, iy1, ix2, iy2, ent_col, 1)
-                If riddle(dubi) = True Then apb.Refresh() : Exit Sub
+                If chk_draw_stop(dubi) = True Then apb.Refresh() : Exit Sub
             Next gp_integer
         End If
         If circle_count <> 0 Then
             For gp_integer = circle_starta To circle_starta + circle_count - 1
-                zak = True
+                in_bounds = True
                 ix1 = ent_stak(0, gp_integer)
                 iy1 = ent_stak(1, gp_integer)
                 ix2 = ent_stak(2, gp_integer) 'radius number
@@ -319,11 +313,11 @@ Partial Public Class Form1
                 If ix2 = 0 Then ix2 = 1000
                 ' Culled on the circle's bounding box, so a circle whose box touches the window is
                 ' kept even if its outline does not.
-                If ix1 + ix2 < smap_x1 Then zak = False
-                If ix1 - ix2 > smap_x2 Then zak = False
-                If iy1 + ix2 < smap_y1 Then zak = False
-                If iy1 - ix2 > smap_y2 Then zak = False
-                If zak = True Then
+                If ix1 + ix2 < smap_x1 Then in_bounds = False
+                If ix1 - ix2 > smap_x2 Then in_bounds = False
+                If iy1 + ix2 < smap_y1 Then in_bounds = False
+                If iy1 - ix2 > smap_y2 Then in_bounds = False
+                If in_bounds = True Then
                     do_a_circla(ix1, iy1, ix2, ent_col, 1)
                     If nermali = 1 Then
                         If ent_stak(3, gp_integer) <> 0 Then
@@ -332,20 +326,20 @@ Partial Public Class Form1
                             do_cent_square(ix1, iy1, 20 / divi_facta, Color.Gray, False)
                         End If
                     End If
-                    If riddle(dubi) = True Then apb.Refresh() : Exit Sub
+                    If chk_draw_stop(dubi) = True Then apb.Refresh() : Exit Sub
                 End If
             Next gp_integer
         End If
         If point_count <> 0 Then
             For gp_integer = point_start To point_start + point_count - 1
-                zak = True
+                in_bounds = True
                 ix1 = ent_stak(0, gp_integer)
                 iy1 = ent_stak(1, gp_integer)
-                If ix1 < smap_x1 Then zak = False
-                If ix1 > smap_x2 Then zak = False
-                If iy1 < smap_y1 Then zak = False
-                If iy1 > smap_y2 Then zak = False
-                If zak = True Then
+                If ix1 < smap_x1 Then in_bounds = False
+                If ix1 > smap_x2 Then in_bounds = False
+                If iy1 < smap_y1 Then in_bounds = False
+                If iy1 > smap_y2 Then in_bounds = False
+                If in_bounds = True Then
                     do_a_circla(ix1, iy1, 15, ent_col, 1)
                     If nermali = 1 Then
                         If ent_stak(3, gp_integer) <> 0 Then
@@ -354,21 +348,21 @@ Partial Public Class Form1
                             do_cent_square(ix1, iy1, 20 / divi_facta, Color.Gray, False)
                         End If
                     End If
-                    If riddle(dubi) = True Then apb.Refresh() : Exit Sub
+                    If chk_draw_stop(dubi) = True Then apb.Refresh() : Exit Sub
                 End If
             Next gp_integer
         End If
         If nermali = 1 Then
             If insert_counta <> 0 Then
                 For gp_integer = insert_starta To insert_starta + insert_counta - 1
-                    zak = True
+                    in_bounds = True
                     ix1 = ent_stak(0, gp_integer)
                     iy1 = ent_stak(1, gp_integer)
-                    If ix1 < smap_x1 Then zak = False
-                    If ix1 > smap_x2 Then zak = False
-                    If iy1 < smap_y1 Then zak = False
-                    If iy1 > smap_y2 Then zak = False
-                    If zak = True Then
+                    If ix1 < smap_x1 Then in_bounds = False
+                    If ix1 > smap_x2 Then in_bounds = False
+                    If iy1 < smap_y1 Then in_bounds = False
+                    If iy1 > smap_y2 Then in_bounds = False
+                    If in_bounds = True Then
                         do_cent_square(ix1, iy1, 40 / divi_facta, Color.DarkMagenta, False)
                     End If
                 Next gp_integer
@@ -386,7 +380,7 @@ Partial Public Class Form1
                 If iy1 < smap_y1 And iy2 < smap_y1 Then Continue For
                 If iy1 > smap_y2 And iy2 > smap_y2 Then Continue For
                 do_a_line(ix1, iy1, ix2, iy2, ent_col, 1)
-                If riddle(dubi) = True Then apb.Refresh() : Exit Sub
+                If chk_draw_stop(dubi) = True Then apb.Refresh() : Exit Sub
             Next gp_integer
         End If
         apb.Refresh()
@@ -413,13 +407,13 @@ Partial Public Class Form1
         pixel_y = (Math.Cos(sank * 0.017453292F) * nt)
     End Sub
 
-    Private Function riddle(ByVal duba As Byte) As Boolean
+    Private Function chk_draw_stop(ByVal duba As Byte) As Boolean
         'duba 0=maped duba 1=other
         If duba = 0 Then
             ' Pumping messages here lets a tap or scroll set hava_event while the map is still
             ' drawing; a nonzero value stops this pass so dsp_map can restart it.
             Application.DoEvents()
-            If hava_event <> 0 Then riddle = True : Exit Function
+            If hava_event <> 0 Then chk_draw_stop = True : Exit Function
             ' The And is bitwise, so the label and canvas update only when the low eight bits of
             ' the counter are zero, i.e. once every 256 drawn items (0, 256, 512 and so on).
             If gp_integer2 And 255 Then
@@ -432,10 +426,10 @@ Partial Public Class Form1
         ' With show_1000 checked, drawing stops after 1000 items counted across lines, circles and
         ' points in one pass; otherwise the limit is 99999999.
         If gp_integer2 >= threshold Then
-            riddle = True
+            chk_draw_stop = True
             Exit Function
         End If
-        riddle = False
+        chk_draw_stop = False
     End Function
 
     Private Sub dsp_grup(ByVal vik As Byte, ByVal goom As Short, ByVal curr As Boolean, ByVal log As Boolean)
@@ -508,7 +502,7 @@ Partial Public Class Form1
             mil.ForeColor = System.Drawing.SystemColors.InfoText
         End If
     End Sub
-    Private Sub do_labaxa() 'lower label
+    Private Sub dsp_map_label() 'lower label
         If map_stata = False Then
             set_info(0)
             mil.Text = "Select Map>Load to Load a Map File"
@@ -573,8 +567,5 @@ Partial Public Class Form1
         Next gp_short
         gp_pen.Width = 1
     End Sub
-
-
-#End Region
 
 End Class

@@ -1,13 +1,12 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    'flag for program not to return an error when form controls are set
 
     ''' <summary>
     ''' Copies between the shared tp and the box whose id is gin. Ids 1-25 are the tree fields and
     ''' 100-103 the pp_tb boxes. An id with no branch leaves both tp and the controls untouched.
     ''' </summary>
-    Private Sub get_seta(ByVal gin As Byte, ByVal geti As Boolean)
+    Private Sub copy_box_text(ByVal gin As Byte, ByVal geti As Boolean)
         'geti true = read; false = write
         Dim itc As Boolean
         itc = geti
@@ -135,11 +134,11 @@ Partial Public Class Form1
     ''' Does nothing with no box selected or a blank paste, and ppan stays open. Otherwise the
     ''' trimmed text replaces the box contents and the panel closes.
     ''' </summary>
-    Private Sub pasta(ByVal hb As String)
-        If fokus = 0 Then Exit Sub
+    Private Sub paste_text(ByVal hb As String)
+        If edit_focus = 0 Then Exit Sub
         tp = Trim(hb)
         If tp = "" Then Exit Sub
-        Call get_seta(fokus, False)
+        Call copy_box_text(edit_focus, False)
         ppan.Visible = False
     End Sub
 
@@ -149,8 +148,8 @@ Partial Public Class Form1
     ''' "&lt;" gives "12.", and then "3" gives "12.53".
     ''' </summary>
     Private Sub send_text(ByVal jun As String)
-        If fokus = 0 Then Exit Sub
-        Call get_seta(fokus, True)
+        If edit_focus = 0 Then Exit Sub
+        Call copy_box_text(edit_focus, True)
         If jun = "c" Then
             tp = ""
             jun = ""
@@ -161,14 +160,14 @@ Partial Public Class Form1
             jun = ""
         End If
         tp = tp & jun
-        Call get_seta(fokus, False)
+        Call copy_box_text(edit_focus, False)
     End Sub
 
     ''' <summary>
     ''' 0 resets every box to white. Any other id paints only that box orange and leaves the rest as
     ''' they are.
     ''' </summary>
-    Private Sub set_cc(ByVal hi As Byte)
+    Private Sub set_box_colour(ByVal hi As Byte)
         If hi = 0 Then
             gp_colour = Color.White
         Else
@@ -211,7 +210,7 @@ Partial Public Class Form1
     ''' Everything is enabled first and then switched off by rule, so the order of the checks does
     ''' not matter.
     ''' </summary>
-    Private Sub upmenu()
+    Private Sub set_list_buttons()
         ed_but.Enabled = True
         new_but.Enabled = True
         cop_but.Enabled = True
@@ -275,13 +274,13 @@ Partial Public Class Form1
             num_pan.Visible = True
         End If
         ' Resetting everything first keeps at most one box highlighted.
-        set_cc(0)
-        If ip <> 0 Then set_cc(ip)
-        fokus = ip
+        set_box_colour(0)
+        If ip <> 0 Then set_box_colour(ip)
+        edit_focus = ip
     End Sub
 
-    Private Sub loadup_namezaa(ByVal forz As Boolean)
-        avoid_hiba = True
+    Private Sub load_name_combo(ByVal forz As Boolean)
+        ignore_changes = True
         Dim tmp As String
         Dim nohit As Boolean
         tmp = name_combo.Text
@@ -302,7 +301,7 @@ Partial Public Class Form1
 
         If forz = True Then nohit = forz
 
-        ' Clearing drops the current text, so tmp restores it afterwards. avoid_hiba stays set
+        ' Clearing drops the current text, so tmp restores it afterwards. ignore_changes stays set
         ' throughout, so the change handlers ignore these edits.
         If nohit = True Then
             If name_combo.Items.Count <> 0 Then name_combo.Items.Clear()
@@ -315,7 +314,7 @@ Partial Public Class Form1
             If Trim(user_names(2)) <> "" Then name_combo.Items.Add(user_names(2))
             If Trim(user_names(3)) <> "" Then name_combo.Items.Add(user_names(3))
 
-            name_combo.Items.Add(blunk)
+            name_combo.Items.Add(list_separator)
 
 
 
@@ -338,7 +337,7 @@ Partial Public Class Form1
         End If
         name_combo.Text = tmp
 
-        avoid_hiba = False
+        ignore_changes = False
 
     End Sub
 
@@ -348,7 +347,7 @@ Partial Public Class Form1
         edi_ale_z = get_checked_codes(2)
     End Sub
 
-    Private Sub ent_map()
+    Private Sub reset_map_mode()
         group_tot(0) = 0
         map_mode = 0
 
@@ -498,7 +497,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub dsp_bux(ByVal wx As Integer)
+    Private Sub dsp_but_frame(ByVal wx As Integer)
         gp_pen.Width = 1
         gp_pen.Color = Color.Black
         ' The frame starts one pixel left of the button and is one pixel wider. Its top is at
@@ -554,7 +553,7 @@ Partial Public Class Form1
         stem_combo.Items.Add("MS")
 
     End Sub
-    Private Sub load_fsbd_combog()
+    Private Sub load_fsbd_combo()
         If fsbd_combo.Items.Count <> 0 Then fsbd_combo.Items.Clear()
         fsbd_combo.Items.Add("")
         fsbd_combo.Items.Add("N")
@@ -567,7 +566,7 @@ Partial Public Class Form1
         fsbd_combo.Items.Add("SW")
 
     End Sub
-    Private Sub load_age_comboo()
+    Private Sub load_age_combo()
         If age_combo.Items.Count <> 0 Then age_combo.Items.Clear()
         age_combo.Items.Add("")
         age_combo.Items.Add("Y")

@@ -68,7 +68,7 @@ Partial Public Class Form1
 
         'this is the multiple common name part, from box
 
-        avoid_hiba = True
+        ignore_changes = True
 
         mn_cb.Checked = False
 
@@ -107,12 +107,12 @@ Partial Public Class Form1
                 ' cleared here, so an earlier change also triggers it.
                 If main_sec.nam_changez = True Then
                     main_sec.update_lista()
-                    loadup_namezaa(True)
+                    load_name_combo(True)
                 End If
 
             End If
 
-            avoid_hiba = True
+            ignore_changes = True
 
             name_combo.Text = name_lib.Items.Item(0)
         End If
@@ -122,9 +122,9 @@ Partial Public Class Form1
 
         Call upd_nama()
 
-        avoid_hiba = False
+        ignore_changes = False
 
-        avoid_hiba = True
+        ignore_changes = True
 
         stem_combo.Text = "" : stem_combo.Text = main_sec.ar(9, 0)
         ' "SS" is shown as one stem.
@@ -172,7 +172,7 @@ Partial Public Class Form1
             End If
         End If
         Call upd_diam()
-        avoid_hiba = False
+        ignore_changes = False
 
 
         lhgt_combo.Text = main_sec.ar(5, 0)

@@ -25,7 +25,7 @@ Partial Public Class Form1
             For ga = 0 To 8
                 If e.X > map_but_x(ga) And e.X < map_but_x(ga) + map_but_size Then
                     If map_but_s(ga) Then
-                        Call dsp_bux(map_but_x(ga))
+                        Call dsp_but_frame(map_but_x(ga))
 
                         If ga = map_in Then
                             Call zoom_in(1)
@@ -368,23 +368,23 @@ Partial Public Class Form1
         obut.BackColor = cbut.BackColor
         obut.ForeColor = cbut.ForeColor
 
-        If curr_sexy = 0 Then
+        If curr_section = 0 Then
             gbut.BackColor = Color.Black
             gbut.ForeColor = Color.White
         End If
-        If curr_sexy = 1 Then
+        If curr_section = 1 Then
             rbut.BackColor = Color.Black
             rbut.ForeColor = Color.White
         End If
-        If curr_sexy = 2 Then
+        If curr_section = 2 Then
             sbut.BackColor = Color.Black
             sbut.ForeColor = Color.White
         End If
-        If curr_sexy = 3 Then
+        If curr_section = 3 Then
             cbut.BackColor = Color.Black
             cbut.ForeColor = Color.White
         End If
-        If curr_sexy = 4 Then
+        If curr_section = 4 Then
             obut.BackColor = Color.Black
             obut.ForeColor = Color.White
         End If
@@ -396,9 +396,9 @@ Partial Public Class Form1
 
         ' com_designar must be 1 (comments) or 2 (recommendations) when this runs, since it
         ' selects row com_designar - 1 of gk.
-        If gk(com_designar - 1, curr_sexy).Items.Count = 0 Then Exit Sub
-        For gh = 0 To gk(com_designar - 1, curr_sexy).Items.Count - 1
-            cds_lb.Items.Add(gk(com_designar - 1, curr_sexy).Items(gh))
+        If gk(com_designar - 1, curr_section).Items.Count = 0 Then Exit Sub
+        For gh = 0 To gk(com_designar - 1, curr_section).Items.Count - 1
+            cds_lb.Items.Add(gk(com_designar - 1, curr_section).Items(gh))
         Next gh
         If cds_lb.Items.Count <> 0 Then
             cds_lb.SelectedIndex = 0
@@ -452,13 +452,13 @@ Partial Public Class Form1
                     Else
 
                         tp = rem_numax(tp)
-                        If komax <> -1 Then
+                        If edit_orig_index <> -1 Then
                             ' This maps the entry's index from before editing to its new position
                             ' among checkbox entries only; headings are not counted in v2. For
                             ' example, "* Decay  [7]" now third among the entries gives
                             ' commy_sbz(7) = 2. Indexes whose entry was deleted stay -1, and new
                             ' entries carry no tag, so they map nothing.
-                            commy_sbz(komax) = v2
+                            commy_sbz(edit_orig_index) = v2
                         End If
                         If Len(tp) > 1 Then
                             tp = Microsoft.VisualBasic.Right(tp, Len(tp) - 2)
@@ -495,8 +495,8 @@ Partial Public Class Form1
                     Else
 
                         tp = rem_numax(tp)
-                        If komax <> -1 Then
-                            reccy_sbz(komax) = v2
+                        If edit_orig_index <> -1 Then
+                            reccy_sbz(edit_orig_index) = v2
                         End If
                         If Len(tp) > 1 Then
                             tp = Microsoft.VisualBasic.Right(tp, Len(tp) - 2)
@@ -555,24 +555,24 @@ Partial Public Class Form1
     ''' switching sections with show_com_rec_section would reload the old gk contents.
     ''' </summary>
     Private Sub update_master()
-        If gk(com_designar - 1, curr_sexy).Items.Count <> 0 Then
-            gk(com_designar - 1, curr_sexy).Items.Clear()
+        If gk(com_designar - 1, curr_section).Items.Count <> 0 Then
+            gk(com_designar - 1, curr_section).Items.Clear()
         End If
         If cds_lb.Items.Count = 0 Then
             Exit Sub
         End If
         For gp_short = 0 To cds_lb.Items.Count - 1
-            gk(com_designar - 1, curr_sexy).Items.Add(cds_lb.Items(gp_short))
+            gk(com_designar - 1, curr_section).Items.Add(cds_lb.Items(gp_short))
         Next gp_short
     End Sub
     ''' <summary>
-    ''' This returns the text before the "[" and leaves the number inside the brackets in komax as a
-    ''' second output. For "  Oak  [12]" it returns "  Oak  " and sets komax = 12. With no "[", or
-    ''' nothing before it, the text is returned and komax stays -1. Scanning stops at the first "]".
+    ''' This returns the text before the "[" and leaves the number inside the brackets in edit_orig_index as a
+    ''' second output. For "  Oak  [12]" it returns "  Oak  " and sets edit_orig_index = 12. With no "[", or
+    ''' nothing before it, the text is returned and edit_orig_index stays -1. Scanning stops at the first "]".
     ''' This also overwrites the shared tp.
     ''' </summary>
     Private Function rem_numax(ByVal vg As String) As String
-        komax = -1
+        edit_orig_index = -1
         tp = ""
         Dim bg As String = ""
         Dim ga As Short
@@ -590,7 +590,7 @@ Partial Public Class Form1
         If bg = "" Then
             bg = tp
         Else
-            komax = Val(tp)
+            edit_orig_index = Val(tp)
         End If
         rem_numax = bg
     End Function
@@ -599,16 +599,16 @@ Partial Public Class Form1
             Exit Sub
         End If
         etb.Text = cds_lb.Items(cds_lb.SelectedIndex)
-        comedi = False
-        womedi = False
+        edit_is_heading = False
+        edit_in_use = False
         ' The heading and in-use flags are recorded here so that Button33 can put back the same
-        ' prefix. For other entries, rem_numax leaves the original index in komax for Button33 to
+        ' prefix. For other entries, rem_numax leaves the original index in edit_orig_index for Button33 to
         ' re-append.
         If Mid(etb.Text, 1, 1) = ">" Then
-            comedi = True
+            edit_is_heading = True
         Else
             If Mid(etb.Text, 1, 1) = "*" Then
-                womedi = True
+                edit_in_use = True
             End If
             etb.Text = rem_numax(etb.Text)
         End If
@@ -661,9 +661,9 @@ Partial Public Class Form1
         If cds_lb.SelectedIndex < 0 Then
             Exit Sub
         End If
-        komax = -1
-        comedi = False
-        womedi = False
+        edit_orig_index = -1
+        edit_is_heading = False
+        edit_in_use = False
         etb.Text = ""
         edit_source = 1
         ex_pan.Visible = True
@@ -676,9 +676,9 @@ Partial Public Class Form1
         If cds_lb.SelectedIndex < 0 Then
             Exit Sub
         End If
-        komax = -1
-        comedi = True
-        womedi = False
+        edit_orig_index = -1
+        edit_is_heading = True
+        edit_in_use = False
         etb.Text = ""
         edit_source = 2
         ex_pan.Visible = True
@@ -701,19 +701,19 @@ Partial Public Class Form1
                 Mid(etb.Text, lja, 1) = " "
             End If
         Next
-        If comedi Then
+        If edit_is_heading Then
             etb.Text = "> " & etb.Text
         Else
-            If womedi Then
+            If edit_in_use Then
                 etb.Text = "* " & etb.Text
             Else
                 etb.Text = "  " & etb.Text
             End If
 
-            ' Only edited existing entries keep their tag. New entries have komax -1 from Button32
+            ' Only edited existing entries keep their tag. New entries have edit_orig_index -1 from Button32
             ' or Button31, so they get none and map nothing on apply.
-            If komax <> -1 Then
-                etb.Text = etb.Text & "  [" & komax & "]"
+            If edit_orig_index <> -1 Then
+                etb.Text = etb.Text & "  [" & edit_orig_index & "]"
             End If
         End If
         ' Both add modes insert the new entry ahead of the selected one.
@@ -743,27 +743,27 @@ Partial Public Class Form1
     End Sub
 
     Private Sub gbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gbut.Click
-        curr_sexy = 0
+        curr_section = 0
         Call show_com_rec_section()
     End Sub
 
     Private Sub rbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbut.Click
-        curr_sexy = 1
+        curr_section = 1
         Call show_com_rec_section()
     End Sub
 
     Private Sub sbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sbut.Click
-        curr_sexy = 2
+        curr_section = 2
         Call show_com_rec_section()
     End Sub
 
     Private Sub cbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbut.Click
-        curr_sexy = 3
+        curr_section = 3
         Call show_com_rec_section()
     End Sub
 
     Private Sub obut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles obut.Click
-        curr_sexy = 4
+        curr_section = 4
         Call show_com_rec_section()
     End Sub
 

@@ -2,7 +2,7 @@ Partial Public Class Form1
 
     Inherits System.Windows.Forms.Form
 
-    Dim moudy As Byte = 0
+    Dim tap_state As Byte = 0
     ''' <summary>
     ''' The bound is an upper index, so this holds 80 values.
     ''' </summary>
@@ -11,10 +11,10 @@ Partial Public Class Form1
     Private edi_changes As Boolean = False
     Private runethe As Boolean = True
     Friend store_stat As Boolean = False
-    Friend ceepa(3) As String
-    Private curr_sexy As Int16 = 0
-    Private avoid_hiba As Boolean = True
-    Private fokus As Int16 = 0
+    Friend missing_marks(3) As String
+    Private curr_section As Int16 = 0
+    Private ignore_changes As Boolean = True
+    Private edit_focus As Int16 = 0
     Private from_edit As Byte = 0
     Dim map_but_x(9) As Int16
     Dim map_but_s(9) As Boolean

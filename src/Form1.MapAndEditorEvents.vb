@@ -7,15 +7,15 @@ Partial Public Class Form1
         If map_stata = False Then Exit Sub
         If hava_event <> 0 Then Exit Sub
 
-        ocsx = e.X
-        ocsy = e.Y
-        ' While map_running is set, a tap only records its position and sets moudy to 2. No
+        press_px_x = e.X
+        press_px_y = e.Y
+        ' While map_running is set, a tap only records its position and sets tap_state to 2. No
         ' picking is done.
         If map_running = True Then
-            moudy = 2
+            tap_state = 2
             Exit Sub
         Else
-            moudy = 0
+            tap_state = 0
         End If
 
         ' Snap box for circle centres and map entities is ds_fact wide, so a hit must lie within
@@ -30,8 +30,8 @@ Partial Public Class Form1
         ' taken from the view centre. Example: width 240, tap x 20, zoom_rate 50, view_x 10000
         ' gives 10000 - (120 - 20) * 50 = 5000. Int rounds down, so points compared later are
         ' whole map units.
-        csx = apb.Width / 2 - ocsx
-        csy = apb.Height / 2 - ocsy
+        csx = apb.Width / 2 - press_px_x
+        csy = apb.Height / 2 - press_px_y
 
         csx = csx * zoom_rate
         csy = csy * zoom_rate
@@ -75,14 +75,14 @@ Partial Public Class Form1
             If group_tot(1) <> 0 Then
                 ix1 = group_plot(1, 0, 0)
                 iy1 = group_plot(1, 0, 1)
-                zak = True
+                in_bounds = True
                 ' The tree's first plotted point must lie inside the loaded map extents, or the
                 ' measure is refused and the mode is reset.
-                If ix1 < load_map_x1 Then zak = False
-                If ix1 > load_map_x2 Then zak = False
-                If iy1 < load_map_y1 Then zak = False
-                If iy1 > load_map_y2 Then zak = False
-                If zak = False Then
+                If ix1 < load_map_x1 Then in_bounds = False
+                If ix1 > load_map_x2 Then in_bounds = False
+                If iy1 < load_map_y1 Then in_bounds = False
+                If iy1 > load_map_y2 Then in_bounds = False
+                If in_bounds = False Then
                     Call do_message(3, 8)
                     map_mode = 0
                     map_menus()
@@ -161,21 +161,21 @@ Partial Public Class Form1
                         ' The first call runs while current_tree still names the old tree, and the
                         ' second runs after it names the new one, so the two calls must stay
                         ' around the assignment.
-                        Call dizp_treeX(0, 1, 1)
+                        Call dsp_map_trees(0, 1, 1)
                         current_tree = picka_left
                         edi_changes = True
-                        Call dizp_treeX(0, 0, 1)
+                        Call dsp_map_trees(0, 0, 1)
                         apb.Refresh()
                         map_menus()
                     Else
                         ' Tapping the tree that is already current changes nothing and is handled
                         ' like an empty tap.
-                        moudy = 1
+                        tap_state = 1
                     End If
                     Exit Sub
                 End If
             End If
-            moudy = 1
+            tap_state = 1
             Exit Sub
 
 
@@ -386,8 +386,8 @@ Partial Public Class Form1
                 Exit Sub
             End If
 
-            ' Any mode not handled above just marks the tap with moudy 1.
-            moudy = 1
+            ' Any mode not handled above just marks the tap with tap_state 1.
+            tap_state = 1
         End If
 
     End Sub
@@ -424,14 +424,14 @@ Partial Public Class Form1
         processit(0, current_tree, pro_file_name, False)
         Call load_grup(1)
         If group_tot(1) <> 0 Then
-            zak = True
+            in_bounds = True
             ' Zooming is only done when the tree's first plotted point lies inside the loaded map
             ' extents. Otherwise a message is shown.
-            If group_plot(1, 0, 0) < load_map_x1 Then zak = False
-            If group_plot(1, 0, 0) > load_map_x2 Then zak = False
-            If group_plot(1, 0, 1) < load_map_y1 Then zak = False
-            If group_plot(1, 0, 1) > load_map_y2 Then zak = False
-            If zak = True Then
+            If group_plot(1, 0, 0) < load_map_x1 Then in_bounds = False
+            If group_plot(1, 0, 0) > load_map_x2 Then in_bounds = False
+            If group_plot(1, 0, 1) < load_map_y1 Then in_bounds = False
+            If group_plot(1, 0, 1) > load_map_y2 Then in_bounds = False
+            If in_bounds = True Then
                 view_x = group_plot(1, 0, 0)
                 view_y = group_plot(1, 0, 1)
                 zoom_rate = get_zoom(15000)
@@ -887,8 +887,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub mn_cb_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mn_cb.CheckStateChanged
-        ' avoid_hiba suppresses the handler while the check box is set in code.
-        If avoid_hiba = True Then Exit Sub
+        ' ignore_changes suppresses the handler while the check box is set in code.
+        If ignore_changes = True Then Exit Sub
         Call layout_editor()
         Call upd_nama()
     End Sub
@@ -898,8 +898,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub name_combo_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles name_combo.SelectedIndexChanged
-        ' The blunk entry only clears the box and is never added to the list.
-        If name_combo.Text = blunk Then
+        ' The list_separator entry only clears the box and is never added to the list.
+        If name_combo.Text = list_separator Then
             name_combo.Text = ""
             Exit Sub
         End If

@@ -504,7 +504,7 @@ Partial Public Class Form1
         map_cok.SelectedIndex = main_sec.map_koli
         catti.SelectedIndex = main_sec.moderation
 
-        set_taxt_array()
+        load_flag_texts()
     End Sub
     Private Sub take_prefs()
         Dim ridner As Boolean = False
@@ -564,7 +564,7 @@ Partial Public Class Form1
         main_sec.field_erra(38) = rb32.Checked
         main_sec.field_erra(39) = rb33.Checked
         main_sec.map_koli = map_cok.SelectedIndex
-        set_taxt_array()
+        load_flag_texts()
         ' This runs last, so it sees the updated field_erra and map_koli.
         main_sec.processit(39, 0, main_sec.pro_file_name, False)
     End Sub

@@ -335,14 +335,14 @@ Partial Public Class Form1
 
     End Sub
     ''' <summary>
-    ''' Every path must reach bye, so that avoid_hiba is cleared again. While the flag is set,
+    ''' Every path must reach bye, so that ignore_changes is cleared again. While the flag is set,
     ''' add_to_mdlb and add_to_lb ignore input. Otherwise the text and check changes made here could
     ''' add list entries. The checks run in priority order: multi-stem, then override, then the "ur"
     ''' box.
     ''' </summary>
     Private Sub upd_diam()
 
-        avoid_hiba = True
+        ignore_changes = True
         If dia_md_cb.Checked = True Then
             stem_combo.Text = dia_md_lb.Items.Count
             dia_ov_cb.Checked = False
@@ -375,14 +375,14 @@ Partial Public Class Form1
         dia_total.Text = get_multi_vala22(Val(dia_combo.Text), stem)
 
 bye:
-        avoid_hiba = False
+        ignore_changes = False
     End Sub
     ''' <summary>
     ''' Blank entries are dropped. The new stem is selected and the total is recalculated at once.
     ''' </summary>
     Private Sub add_to_mdlb(ByVal cd As String)
 
-        If avoid_hiba = True Then Return
+        If ignore_changes = True Then Return
         If Trim(cd) = "" Then Exit Sub
         dia_md_lb.Items.Add(cd)
         dia_md_lb.SelectedIndex = dia_md_lb.Items.Count - 1
@@ -395,7 +395,7 @@ bye:
     ''' </summary>
     Private Sub add_to_lb(ByVal cd As String, ByVal buj As Boolean)
 
-        If avoid_hiba = True Then Return
+        If ignore_changes = True Then Return
         If Trim(cd) = "" Then Exit Sub
         If buj = True Then
             For i As Short = 0 To (name_lib.Items.Count - 1)

@@ -112,10 +112,10 @@ Partial Public Class Form1
         ctab.SelectedIndex = 1
         rtab.SelectedIndex = 1
         ' Index 3 = 1 + 2 combines the entries at 1 and 2, giving "GX".
-        ceepa(0) = ""
-        ceepa(1) = "G"
-        ceepa(2) = "X"
-        ceepa(3) = "GX"
+        missing_marks(0) = ""
+        missing_marks(1) = "G"
+        missing_marks(2) = "X"
+        missing_marks(3) = "GX"
         clear_details()
         clr_link_map()
         clear_plana_array()
@@ -126,8 +126,8 @@ Partial Public Class Form1
         load_pc_combo()
         load_br_combo()
         load_de_combo()
-        load_age_comboo()
-        load_fsbd_combog()
+        load_age_combo()
+        load_fsbd_combo()
         load_hgta_combo()
         load_uhgt_combo()
         runethe = True
@@ -166,7 +166,7 @@ Partial Public Class Form1
         pbax.Top = 100
         pbax.Left = 5
         com_designar = 0
-        set_taxt_array()
+        load_flag_texts()
         map_stata = False
         current_tree = 1
         total_trees = 0
@@ -193,7 +193,7 @@ Partial Public Class Form1
         num_pan.Visible = False
         nam_changez = False
         cr_changes = False
-        loadup_namezaa(True)
+        load_name_combo(True)
         If load_prefs("", 0) = False Then
             save_array_com_rec(True)
         End If
@@ -275,7 +275,7 @@ Partial Public Class Form1
         user_uhgtz(3) = ""
 
         ' Indexes 0 to 34 are fixed labels. Indexes 35 to 39 get their text from the user labels
-        ' in loasa.
+        ' in apply_user_labels.
         field_txt(0) = "Type" : field_erra(0) = True
         field_txt(1) = "Category" : field_erra(1) = True
         field_txt(2) = "Age" : field_erra(2) = True
@@ -319,7 +319,7 @@ Partial Public Class Form1
 
         ' Must run after the field arrays are filled, because it writes field_txt(35) to
         ' field_txt(39).
-        loasa()
+        apply_user_labels()
         u1.Text = "Empty 1"
         u2.Text = "Empty 2"
         u3.Text = "Empty 3"
@@ -332,17 +332,17 @@ Partial Public Class Form1
     ''' <summary>
     ''' Pushes the current user-field labels into every list that names them.
     ''' </summary>
-    Friend Sub loasa()
+    Friend Sub apply_user_labels()
         field_txt(35) = u1l.Text
         field_txt(36) = u2l.Text
         field_txt(37) = u3l.Text
         field_txt(38) = u4l.Text
         field_txt(39) = u5l.Text
-        rb29.Text = gella(1)
-        rb30.Text = gella(2)
-        rb31.Text = gella(3)
-        rb32.Text = gella(4)
-        rb33.Text = gella(5)
+        rb29.Text = user_label_text(1)
+        rb30.Text = user_label_text(2)
+        rb31.Text = user_label_text(3)
+        rb32.Text = user_label_text(4)
+        rb33.Text = user_label_text(5)
         afs.Items(11) = "U1-" + u1l.Text
         afs.Items(12) = "U2-" + u2l.Text
         afs.Items(13) = "U3-" + u3l.Text
@@ -382,9 +382,9 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Any tu other than 1 to 4 returns the U5 label, but with tu's own number. For example,
-    ''' gella(7) gives the U5 text with " (U7)".
+    ''' user_label_text(7) gives the U5 text with " (U7)".
     ''' </summary>
-    Private Function gella(ByVal tu As Short) As String
+    Private Function user_label_text(ByVal tu As Short) As String
         If tu = 1 Then Return u1l.Text & " (U" & tu & ")"
         If tu = 2 Then Return u2l.Text & " (U" & tu & ")"
         If tu = 3 Then Return u3l.Text & " (U" & tu & ")"
@@ -407,7 +407,7 @@ Partial Public Class Form1
         Return True
     End Function
 
-    Private Sub set_taxt_array()
+    Private Sub load_flag_texts()
         flag_tuxt(0) = acb1.Text
         flag_tuxt(1) = acb2.Text
         flag_tuxt(2) = acb3.Text

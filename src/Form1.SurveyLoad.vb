@@ -8,16 +8,6 @@ Imports System.Math
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "PartsMerge"
-#Region "CommonAll_Global_Vars_and_Defined_Objects"
-
-#End Region
-
-#Region "Form1_Labels_And_Menu_Defs"
-
-#End Region
-
-#Region "Defined_Constants"
     ''' <summary>
     ''' Returns 0 after a load. Returns 1 when the file cannot be read, when its first line is empty
     ''' or not one of the three accepted headers, or when the user declines the menu mismatch
@@ -91,7 +81,7 @@ RetestZ:
         'Look at the tile components that need to be analyzed against
         'the user supplied menus
 
-        qqd = ana_alista(u1c, 1)
+        qqd = compare_user_list(u1c, 1)
         ' A 0 means the lists disagree. It sets jrk, which asks do_mboxx(6, 0) before anything is
         ' copied.
         If qqd = 0 Then
@@ -117,7 +107,7 @@ RestZB:
         'Look at the tile components that need to be analyzed against
         'the user supplied menus
 
-        qqd = ana_alista(u2c, 2)
+        qqd = compare_user_list(u2c, 2)
         If qqd = 0 Then
             jrk = True
         End If
@@ -136,7 +126,7 @@ RestZC:
         'Look at the tile components that need to be analyzed against
         'the user supplied menus
 
-        qqd = ana_alista(u3c, 3)
+        qqd = compare_user_list(u3c, 3)
         If qqd = 0 Then
             jrk = True
         End If
@@ -156,7 +146,7 @@ RestZd:
         'Look at the tile components that need to be analyzed against
         'the user supplied menus
 
-        qqd = ana_alista(u4c, 4)
+        qqd = compare_user_list(u4c, 4)
         If qqd = 0 Then
             jrk = True
         End If
@@ -176,7 +166,7 @@ RestZE:
         'Look at the tile components that need to be analyzed against
         'the user supplied menus
 
-        qqd = ana_alista(u5c, 5)
+        qqd = compare_user_list(u5c, 5)
         If qqd = 0 Then
             jrk = True
         End If
@@ -291,7 +281,7 @@ RestZE:
                 Next
             End If
         End If
-        loasa()
+        apply_user_labels()
 
         ' Only files with vjo False have their comment lists compared, merged or replaced.
         If vjo = False Then
@@ -668,7 +658,7 @@ MsgBoxStyle.Information, "Load File")
         ctab.SelectedIndex = 1
         rtab.SelectedIndex = 1
         'set the text array to the beginning by default
-        set_taxt_array()
+        load_flag_texts()
         Return (0)
     End Function
 
@@ -677,7 +667,7 @@ MsgBoxStyle.Information, "Load File")
     ''' when al is empty, or when every al entry is found in a list at least as long. Returns 2 when
     ''' the list is empty, or when every list entry is found in a longer al. Returns 0 otherwise.
     ''' </summary>
-    Friend Function ana_alista(ByVal al As ComboBox, ByVal calh As Short) As Byte
+    Friend Function compare_user_list(ByVal al As ComboBox, ByVal calh As Short) As Byte
 
         Dim alro As String() = New String(1) {}
 
@@ -816,25 +806,6 @@ MsgBoxStyle.Information, "Load File")
 
         End If
 
-
     End Function
 
-#End Region
-
-#Region ""
-#End Region
-#Region ""
-#End Region
-
-#Region ""
-#End Region
-
-#Region ""
-#End Region
-
-#Region ""
-#End Region
-
-
-#End Region
 End Class

@@ -454,7 +454,7 @@ Partial Public Class Form1
 
 			If nam_changez Then
 				update_lista()
-				loadup_namezaa(True)
+				load_name_combo(True)
 			End If
 			If from_edit Then
 				from_edit = 0
@@ -675,18 +675,18 @@ Partial Public Class Form1
 
 		ElseIf control = 25 Then
 			control = 35
-			ent_map()
+			reset_map_mode()
 			map_mode = 1
 			dsp_entits(1)
 			map_menus()
 		ElseIf control = 26 Then
 			control = 36
-			ent_map()
+			reset_map_mode()
 			map_mode = 3
 			dsp_entits(1)
 		ElseIf control = 27 Then
 			control = 36
-			ent_map()
+			reset_map_mode()
 			map_mode = 2
 			dsp_map()
 

@@ -243,19 +243,19 @@ Partial Public Class Form1
 
 
     Private Sub pp_b1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pp_b1.Click
-        pasta(pp_tb1.Text)
+        paste_text(pp_tb1.Text)
     End Sub
 
     Private Sub Button38_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button38.Click
-        pasta(pp_tb2.Text)
+        paste_text(pp_tb2.Text)
     End Sub
 
     Private Sub Button39_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button39.Click
-        pasta(pp_tb3.Text)
+        paste_text(pp_tb3.Text)
     End Sub
 
     Private Sub Button42_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button42.Click
-        pasta(pp_tb4.Text)
+        paste_text(pp_tb4.Text)
     End Sub
 
     Private Sub age_combo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles age_combo.SelectedIndexChanged
@@ -587,11 +587,11 @@ Partial Public Class Form1
 
         If map_stata = False Then Exit Sub
         If hava_event <> 0 Then Exit Sub
-        If moudy = 0 Then Exit Sub
+        If tap_state = 0 Then Exit Sub
 
-        If moudy = 1 Or moudy = 2 Then
+        If tap_state = 1 Or tap_state = 2 Then
 
-            dx = e.X - ocsx : dy = e.Y - ocsy
+            dx = e.X - press_px_x : dy = e.Y - press_px_y
 
             ' A drag counts as a pan only when it moves more than 20 pixels on either axis.
             ' Shorter releases drop through to the tap handling below.
@@ -599,7 +599,7 @@ Partial Public Class Form1
 
                 gp_pen.Width = 2 : gp_pen.Color = Color.Orange
 
-                dbl = get_bearing(ocsx, ocsy, e.X, e.Y)
+                dbl = get_bearing(press_px_x, press_px_y, e.X, e.Y)
                 ' Builds the two arrowhead strokes, 16 pixels long and 40 degrees either side of
                 ' the drag bearing.
                 bdx = CSng(Math.Sin((dbl - 40) * one_degree) * 16)
@@ -609,11 +609,11 @@ Partial Public Class Form1
 
                 ' Draws ten arrowheads along the drag line, moving one ninth of the drag each
                 ' time. The tenth one (gp_short = 9) lands exactly on the release point. Note that
-                ' this moves ocsx and ocsy.
+                ' this moves press_px_x and press_px_y.
                 For gp_short = 0 To 9
-                    apb_gra.DrawLine(gp_pen, CInt(ocsx - bdx), CInt(ocsy - bdy), CInt(ocsx), CInt(ocsy))
-                    apb_gra.DrawLine(gp_pen, CInt(ocsx - hyp), CInt(ocsy - hyy), CInt(ocsx), CInt(ocsy))
-                    ocsx = ocsx + dx / 9 : ocsy = ocsy + dy / 9
+                    apb_gra.DrawLine(gp_pen, CInt(press_px_x - bdx), CInt(press_px_y - bdy), CInt(press_px_x), CInt(press_px_y))
+                    apb_gra.DrawLine(gp_pen, CInt(press_px_x - hyp), CInt(press_px_y - hyy), CInt(press_px_x), CInt(press_px_y))
+                    press_px_x = press_px_x + dx / 9 : press_px_y = press_px_y + dy / 9
 
 
                 Next
@@ -621,7 +621,7 @@ Partial Public Class Form1
                 ' The pixel drag is scaled by zoom_rate into scroll units. avoid stays True only
                 ' while the scroll bars are written, as in the zoom restore.
                 avoid = True : vsb.Value = in_bar(vsb, view_y + dy * zoom_rate) : hsb.Value = in_bar(hsb, view_x + dx * zoom_rate) : avoid = False
-                moudy = 0 : map_mode = 0
+                tap_state = 0 : map_mode = 0
                 ' While the map is running, the redraw is left to the pending event instead of
                 ' being done here. Any pending event also blocks new drags at the top of this
                 ' handler.
@@ -635,16 +635,16 @@ Partial Public Class Form1
 
 
         ' A short release in mode 2 becomes event 2 when the map is running. Otherwise it just
-        ' resets moudy.
-        If moudy = 2 Then
-            moudy = 0
+        ' resets tap_state.
+        If tap_state = 2 Then
+            tap_state = 0
             If map_running = True Then
                 hava_event = 2
                 Exit Sub
             End If
 
         End If
-        moudy = 0
+        tap_state = 0
     End Sub
 
     Private Sub loadup_the_dd()
@@ -740,7 +740,7 @@ Partial Public Class Form1
         u4l.Text = Trim(fk4.Text) : convert_ddm(dk4.Text) : fill_ddm_combo(u4c)
         u5l.Text = Trim(fk5.Text) : convert_ddm(dk5.Text) : fill_ddm_combo(u5c)
 
-        loasa()
+        apply_user_labels()
     End Sub
 
     ''' <summary>

@@ -30,11 +30,11 @@ Partial Public Class Form1
     ''' markers and labels of the second. Returns False when there are no trees. Returns True once a
     ''' drawn tree or a multi-point group has been met.
     ''' </summary>
-    Private Function dizp_treeX(ByVal sup As Boolean, ByVal bog As Boolean, ByVal conly As Boolean) As Boolean
+    Private Function dsp_map_trees(ByVal sup As Boolean, ByVal bog As Boolean, ByVal conly As Boolean) As Boolean
         Dim goout, tx2 As Boolean
         goout = False
         If total_trees = 0 Then
-            dizp_treeX = goout
+            dsp_map_trees = goout
             Exit Function
         End If
         tx2 = False
@@ -62,14 +62,14 @@ Partial Public Class Form1
                             If ar(0, 0) = "T" Then
                                 ix1 = group_plot(1, 0, 0)
                                 iy1 = group_plot(1, 0, 1)
-                                zak = True
+                                in_bounds = True
                                 ' A tree is drawn only if its point lies inside smap_x1..smap_x2
                                 ' and smap_y1..smap_y2, bounds included.
-                                If ix1 < smap_x1 Then zak = False
-                                If ix1 > smap_x2 Then zak = False
-                                If iy1 < smap_y1 Then zak = False
-                                If iy1 > smap_y2 Then zak = False
-                                If zak = True Then
+                                If ix1 < smap_x1 Then in_bounds = False
+                                If ix1 > smap_x2 Then in_bounds = False
+                                If iy1 < smap_y1 Then in_bounds = False
+                                If iy1 > smap_y2 Then in_bounds = False
+                                If in_bounds = True Then
                                     If ar(10, 0) <> "" Then
                                         If map_showc.Checked = True Then
                                             ' Spreads are metres scaled by 1000, so "4.5" becomes
@@ -152,12 +152,12 @@ Partial Public Class Form1
                 If group_tot(1) = 1 Then
                     ix1 = group_plot(1, 0, 0)
                     iy1 = group_plot(1, 0, 1)
-                    zak = True
-                    If ix1 < smap_x1 Then zak = False
-                    If ix1 > smap_x2 Then zak = False
-                    If iy1 < smap_y1 Then zak = False
-                    If iy1 > smap_y2 Then zak = False
-                    If zak = True Then
+                    in_bounds = True
+                    If ix1 < smap_x1 Then in_bounds = False
+                    If ix1 > smap_x2 Then in_bounds = False
+                    If iy1 < smap_y1 Then in_bounds = False
+                    If iy1 > smap_y2 Then in_bounds = False
+                    If in_bounds = True Then
                         goout = True
                         ' moderation 0 draws category-coloured circles, filled when sfo is
                         ' checked. moderation 1 draws shapes only for categories starting with A
@@ -244,7 +244,7 @@ Partial Public Class Form1
             End If
         Next gp_integer
         s_rr.Close()
-        dizp_treeX = goout
+        dsp_map_trees = goout
 
     End Function
     Private Sub do_a_line(ByVal mx1 As Double, ByVal my1 As Double, ByVal mx2 As Double, ByVal my2 As Double, ByVal col As System.Drawing.Color, ByVal fik As Byte)
@@ -275,7 +275,7 @@ Partial Public Class Form1
     End Function
     ''' <summary>
     ''' Enables everything, then disables by state in priority order: map running, no map, map mode,
-    ''' then control. Every exit path calls dsp_map_menu and do_labaxa, so new exits need both
+    ''' then control. Every exit path calls dsp_map_menu and dsp_map_label, so new exits need both
     ''' calls.
     ''' </summary>
     Private Sub map_menus()
@@ -318,7 +318,7 @@ Partial Public Class Form1
             file_menu.Enabled = False
             tool_menu.Enabled = False
             Call dsp_map_menu()
-            Call do_labaxa()
+            Call dsp_map_label()
             Exit Sub
         End If
         ' This block does not exit, so the later map-mode and control rules still apply.
@@ -363,7 +363,7 @@ Partial Public Class Form1
             file_menu.Enabled = False
             tool_menu.Enabled = False
             Call dsp_map_menu()
-            Call do_labaxa()
+            Call dsp_map_label()
             Exit Sub
         End If
 
@@ -384,7 +384,7 @@ Partial Public Class Form1
             tool_menu.Enabled = True
             exp_menu.Enabled = True
             Call dsp_map_menu()
-            Call do_labaxa()
+            Call dsp_map_label()
             Exit Sub
         End If
         If total_trees = 0 Then
@@ -394,13 +394,13 @@ Partial Public Class Form1
             If control = 0 Then map_menu.Enabled = False
 
             Call dsp_map_menu()
-            Call do_labaxa()
+            Call dsp_map_label()
             Exit Sub
         End If
         ' The map menu is only left enabled for control 1.
         If control <> 1 Then map_menu.Enabled = False
         Call dsp_map_menu()
-        Call do_labaxa()
+        Call dsp_map_label()
     End Sub
     
 

@@ -81,7 +81,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub fk2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles fk2.GotFocus
-        fukus = 6
+        user_field_focus = 6
     End Sub
 
     ''' <summary>
@@ -91,39 +91,39 @@ Partial Public Class Form1
         ddm_changez = True
     End Sub
     ''' <summary>
-    ''' fukus holds the last focused user-field box. Codes 0 to 4 are dk1 to dk5 and codes 5 to 9
+    ''' user_field_focus holds the last focused user-field box. Codes 0 to 4 are dk1 to dk5 and codes 5 to 9
     ''' are fk1 to fk5. Any other value moves focus nowhere.
     ''' </summary>
     Private Sub refocus_user_field()
-        If fukus = 0 Then
+        If user_field_focus = 0 Then
             dk1.Focus()
         End If
-        If fukus = 1 Then
+        If user_field_focus = 1 Then
             dk2.Focus()
         End If
-        If fukus = 2 Then
+        If user_field_focus = 2 Then
             dk3.Focus()
         End If
-        If fukus = 3 Then
+        If user_field_focus = 3 Then
             dk4.Focus()
         End If
-        If fukus = 4 Then
+        If user_field_focus = 4 Then
             dk5.Focus()
         End If
 
-        If fukus = 5 Then
+        If user_field_focus = 5 Then
             fk1.Focus()
         End If
-        If fukus = 6 Then
+        If user_field_focus = 6 Then
             fk2.Focus()
         End If
-        If fukus = 7 Then
+        If user_field_focus = 7 Then
             fk3.Focus()
         End If
-        If fukus = 8 Then
+        If user_field_focus = 8 Then
             fk4.Focus()
         End If
-        If fukus = 9 Then
+        If user_field_focus = 9 Then
             fk5.Focus()
         End If
 
@@ -484,21 +484,21 @@ Partial Public Class Form1
     End Sub
 
     Private Sub uftc_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uftc.SelectedIndexChanged
-        ' The tab index is used directly as a fukus code, so tab 0 to 4 maps to dk1 to dk5.
-        fukus = uftc.SelectedIndex
+        ' The tab index is used directly as a user_field_focus code, so tab 0 to 4 maps to dk1 to dk5.
+        user_field_focus = uftc.SelectedIndex
         refocus_user_field()
 
     End Sub
 
     Private Sub fk3_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles fk3.GotFocus
-        fukus = 7
+        user_field_focus = 7
     End Sub
 
     Private Sub fk3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fk3.TextChanged
         ddm_changez = True
     End Sub
     Private Sub fk4_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles fk4.GotFocus
-        fukus = 8
+        user_field_focus = 8
     End Sub
 
     Private Sub fk4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fk4.TextChanged
@@ -506,7 +506,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub fk5_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles fk5.GotFocus
-        fukus = 9
+        user_field_focus = 9
     End Sub
 
     Private Sub fk5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fk5.TextChanged
@@ -523,7 +523,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub fk1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles fk1.GotFocus
-        fukus = 5
+        user_field_focus = 5
     End Sub
 
     Private Sub fk1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fk1.TextChanged
@@ -531,7 +531,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub dk1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dk1.GotFocus
-        fukus = 0
+        user_field_focus = 0
     End Sub
 
     Private Sub dk1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dk1.TextChanged
@@ -539,14 +539,14 @@ Partial Public Class Form1
     End Sub
 
     Private Sub dk2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dk2.GotFocus
-        fukus = 1
+        user_field_focus = 1
     End Sub
 
     Private Sub dk2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dk2.TextChanged
         ddm_changez = True
     End Sub
     Private Sub dk3_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dk3.GotFocus
-        fukus = 2
+        user_field_focus = 2
 
     End Sub
 
@@ -556,7 +556,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub dk4_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dk4.GotFocus
-        fukus = 3
+        user_field_focus = 3
     End Sub
 
     Private Sub dk4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dk4.TextChanged
@@ -564,7 +564,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub dk5_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dk5.GotFocus
-        fukus = 4
+        user_field_focus = 4
     End Sub
 
     Private Sub dk5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dk5.TextChanged
@@ -967,9 +967,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub dia_md_cb_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dia_md_cb.CheckStateChanged
-        ' avoid_hiba suppresses the diameter recalculation while it is True. All the
+        ' ignore_changes suppresses the diameter recalculation while it is True. All the
         ' diameter-related change handlers share this guard.
-        If avoid_hiba = True Then
+        If ignore_changes = True Then
             Exit Sub
 
         End If
@@ -1027,7 +1027,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub dia_ov_cb_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dia_ov_cb.CheckStateChanged
-        If avoid_hiba = True Then
+        If ignore_changes = True Then
             Exit Sub
 
         End If
@@ -1040,7 +1040,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub stem_combo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles stem_combo.TextChanged, stem_combo.SelectedIndexChanged
-        If avoid_hiba = True Then
+        If ignore_changes = True Then
             Exit Sub
 
         End If
@@ -1049,7 +1049,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub dia_combo_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dia_combo.TextChanged
-        If avoid_hiba = True Then
+        If ignore_changes = True Then
             Exit Sub
 
         End If
@@ -1067,7 +1067,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub dia_ur_cb_CheckStateChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dia_ur_cb.CheckStateChanged
-        If avoid_hiba = True Then
+        If ignore_changes = True Then
             Exit Sub
 
         End If

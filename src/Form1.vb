@@ -217,7 +217,7 @@ Partial Public Class Form1
     Private nceen As String
     Private nueen As String
 
-    Private fukus As Short
+    Private user_field_focus As Short
 
     ''' <summary>
     ''' Starts with two line breaks, so appending it to a message leaves a blank line before the
@@ -262,10 +262,10 @@ Partial Public Class Form1
     ''' Friend, so code anywhere in the assembly can compare against the same fifteen-dash text.
     ''' Being a Const, it is compiled into each caller, so editing it means rebuilding them too.
     ''' </summary>
-    Friend Const blunk As String = "---------------"
+    Friend Const list_separator As String = "---------------"
 
-    Private comedi As Boolean
-    Private womedi As Boolean
+    Private edit_is_heading As Boolean
+    Private edit_in_use As Boolean
 
     ''' <summary>
     ''' Short arithmetic stays Short in Visual Basic. So zoomy * zoomy gives 1,048,576, which is
@@ -278,7 +278,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Short, so any count or index kept here must stay at or below 32,767.
     ''' </summary>
-    Private komax As Short
+    Private edit_orig_index As Short
 
     Private fcurr_nama As String
     Private fcurr_diam As String
@@ -308,8 +308,8 @@ Partial Public Class Form1
     Private Const map_in As Short = 7
     Private Const map_out As Short = 8
 
-    Private ocsx As Single
-    Private ocsy As Single
+    Private press_px_x As Single
+    Private press_px_y As Single
     Private csx As Single
     Private csy As Single
 
@@ -353,7 +353,7 @@ Partial Public Class Form1
     Private mode_col As System.Drawing.Color
     Private mode_strip As System.Drawing.Color
 
-    Private zak As Boolean
+    Private in_bounds As Boolean
 
     ''' <summary>
     ''' Integer covers about plus or minus 2.1 billion, so it can hold values such as kickin_sprd
@@ -387,9 +387,9 @@ Partial Public Class Form1
     Private cp As String
 
     ''' <summary>
-    ''' Byte like moudy, limited to 0 to 255.
+    ''' Byte like tap_state, limited to 0 to 255.
     ''' </summary>
-    Private jux As Byte
+    Private missing_code As Byte
     Private bt As String
 
 #End Region

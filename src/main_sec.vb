@@ -761,7 +761,7 @@ Partial Module main_sec
                 End If
             End While
             sr.Close()
-            Form1.loasa()
+            Form1.apply_user_labels()
             result = True
         Catch ex As Exception
             If sr IsNot Nothing Then sr.Close()
@@ -1550,7 +1550,7 @@ Partial Module main_sec
                 If idx < Form1.fsbd_combo.Items.Count Then result = CStr(Form1.fsbd_combo.Items(idx))
                 Return result & " " & Mid(ar(44, 0), 2)
         End Select
-        ' U1- to U5-: the user fields, matched by their prefix as loasa does.
+        ' U1- to U5-: the user fields, matched by their prefix as apply_user_labels does.
         For idx = 1 To 5
             If Mid(col, 1, 2).ToUpper() = "U" & idx Then Return ar(35 + idx, 0)
         Next
