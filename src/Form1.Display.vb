@@ -389,22 +389,22 @@ Partial Public Class Form1
     Friend Sub get_xy_dub(ByVal sank As Single, ByVal nt As Double, ByVal st As Double, ByVal et As Double, ByVal wt As Double)
         'curved equiv
         If sank < 91 Then 'opposite
-            pixel_x = (Math.Sin(sank * 0.017453292F) * et)
-            pixel_y = (Math.Cos(sank * 0.017453292F) * nt)
+            pixel_x = (Math.Sin(sank * one_degree) * et)
+            pixel_y = (Math.Cos(sank * one_degree) * nt)
             Exit Sub
         End If
         If sank < 181 Then 'trig adja
-            pixel_x = (Math.Sin(sank * 0.017453292F) * et)
-            pixel_y = (Math.Cos(sank * 0.017453292F) * st)
+            pixel_x = (Math.Sin(sank * one_degree) * et)
+            pixel_y = (Math.Cos(sank * one_degree) * st)
             Exit Sub
         End If
         If sank < 271 Then 'trig adja
-            pixel_x = (Math.Sin(sank * 0.017453292F) * wt)
-            pixel_y = (Math.Cos(sank * 0.017453292F) * st)
+            pixel_x = (Math.Sin(sank * one_degree) * wt)
+            pixel_y = (Math.Cos(sank * one_degree) * st)
             Exit Sub
         End If
-        pixel_x = (Math.Sin(sank * 0.017453292F) * wt)
-        pixel_y = (Math.Cos(sank * 0.017453292F) * nt)
+        pixel_x = (Math.Sin(sank * one_degree) * wt)
+        pixel_y = (Math.Cos(sank * one_degree) * nt)
     End Sub
 
     Private Function chk_draw_stop(ByVal duba As Byte) As Boolean

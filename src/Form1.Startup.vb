@@ -209,7 +209,7 @@ Partial Public Class Form1
                     ' leftover file is deleted.
                     If chk_ida() = 0 Then
                         changes = True
-                        countem(46, pro_file_name)
+                        countem(tot_fields, pro_file_name)
                         processit(35, 0, pro_file_name, False)
                         dsp_lista()
                         auto_map_load()
@@ -230,7 +230,7 @@ Partial Public Class Form1
 
         MsgBox(tp, MsgBoxStyle.OkOnly, "ValbeFen")
         ' The Single is concatenated as text, giving "ValbeFen V2.04".
-        Me.Text = "ValbeFen V" & 2.04F
+        Me.Text = "ValbeFen V" & version
         map_menus()
     End Sub
 

@@ -43,10 +43,10 @@ Partial Public Class Form1
 
                 ' This case and the next have empty bodies. VB cases do not fall through, so both
                 ' leave vjo False.
-                Case "AQF_CS2AZ6_6"
+                Case file_idd
 
-                Case "AQF_CS2AZ6_5"
-                Case "AQF_KK388_0_1"
+                Case old_file_id
+                Case file_ae
                     vjo = True
 
                 Case Else
@@ -198,7 +198,7 @@ RestZE:
         'and initialize our new program file to desired
         'starting conditions
         group_tot(0) = 0
-        countem(46, pro_file_name)
+        countem(tot_fields, pro_file_name)
         'Copy the passed file name to the main file for
         'direct return to user!
         processit(35, 0, pro_file_name, vjo)

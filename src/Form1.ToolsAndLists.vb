@@ -83,7 +83,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub MenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem16.Click
-        tp = "ValbeFen V" & 2.04F & vbCrLf & vbCrLf
+        tp = "ValbeFen V" & version & vbCrLf & vbCrLf
         tp = tp & "Design and Programming by" & vbCrLf
         tp = tp & "Dana Whitfield" & vbCrLf & vbCrLf
         tp = tp & "Copyright 2009/2012" & vbCrLf & vbCrLf

@@ -11,18 +11,17 @@ Partial Public Class Form1
     ''' </summary>
     Friend Sub get_csp_nomod(ByVal sank As Single)
         If sank < 91 Then
-            ' 0.0174532924 converts degrees to radians.
-            pixel_x = Math.Sin(sank * 0.0174532924F) * east
-            pixel_y = Math.Cos(sank * 0.0174532924F) * north
+            pixel_x = Math.Sin(sank * one_degree) * east
+            pixel_y = Math.Cos(sank * one_degree) * north
         ElseIf sank < 181 Then
-            pixel_x = Math.Sin(sank * 0.0174532924F) * east
-            pixel_y = Math.Cos(sank * 0.0174532924F) * south
+            pixel_x = Math.Sin(sank * one_degree) * east
+            pixel_y = Math.Cos(sank * one_degree) * south
         ElseIf sank < 271 Then
-            pixel_x = Math.Sin(sank * 0.0174532924F) * west
-            pixel_y = Math.Cos(sank * 0.0174532924F) * south
+            pixel_x = Math.Sin(sank * one_degree) * west
+            pixel_y = Math.Cos(sank * one_degree) * south
         Else
-            pixel_x = Math.Sin(sank * 0.0174532924F) * west
-            pixel_y = Math.Cos(sank * 0.0174532924F) * north
+            pixel_x = Math.Sin(sank * one_degree) * west
+            pixel_y = Math.Cos(sank * one_degree) * north
         End If
     End Sub
     ''' <summary>
@@ -547,7 +546,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Function chk_ida() As Byte
         If processit(34, 0, pro_file_name, False) = 0 Then
-            If last_read_id = "AQF_CS2AZ6_6" Or last_read_id = "AQF_CS2AZ6_5" Then
+            If last_read_id = file_idd Or last_read_id = old_file_id Then
                 chk_ida = 0
             Else
                 Call do_message(3, 17)
