@@ -219,26 +219,14 @@ Partial Public Class Form1
 
     Private user_field_focus As Short
 
-    ''' <summary>
-    ''' Starts with two line breaks, so appending it to a message leaves a blank line before the
-    ''' tip. As a Const it is folded into each place it is used.
-    ''' </summary>
     Private Const gm As String = ControlChars.CrLf & ControlChars.CrLf & "Tip: You can use Disable to temporarily avoid error checking."
 
-    ''' <summary>
-    ''' Default caption texts, one for each numbered user slot. As Private constants they can be
-    ''' read only inside this class.
-    ''' </summary>
     Private Const u1l_defs As String = "User 1"
     Private Const u2l_defs As String = "User 2"
     Private Const u3l_defs As String = "User 3"
     Private Const u4l_defs As String = "User 4"
     Private Const u5l_defs As String = "User 5"
 
-    ''' <summary>
-    ''' Single keeps only about seven significant digits; for example, 16,777,217 is stored as
-    ''' 16,777,216. Large coordinates therefore lose their fractional part.
-    ''' </summary>
     Friend store_zoom As Single
     Friend store_x As Single
     Friend store_y As Single
@@ -258,26 +246,13 @@ Partial Public Class Form1
     Private picked_xx As Double
     Private picked_yy As Double
 
-    ''' <summary>
-    ''' Friend, so code anywhere in the assembly can compare against the same fifteen-dash text.
-    ''' Being a Const, it is compiled into each caller, so editing it means rebuilding them too.
-    ''' </summary>
     Friend Const list_separator As String = "---------------"
 
     Private edit_is_heading As Boolean
     Private edit_in_use As Boolean
 
-    ''' <summary>
-    ''' Short arithmetic stays Short in Visual Basic. So zoomy * zoomy gives 1,048,576, which is
-    ''' past the Short limit of 32,767 and raises OverflowException unless one side is widened
-    ''' first. Being a Friend Const, its value is copied into every use at compile time, so a change
-    ''' needs a rebuild of all callers.
-    ''' </summary>
     Friend Const zoomy As Short = 1024
 
-    ''' <summary>
-    ''' Short, so any count or index kept here must stay at or below 32,767.
-    ''' </summary>
     Private edit_orig_index As Short
 
     Private fcurr_nama As String
@@ -285,19 +260,11 @@ Partial Public Class Form1
 
     '' MAP STUFF ''
     Private boon As Short
-    ''' <summary>
-    ''' map_but_size is a Short while map_but_scaler is a Single. Multiplying them yields a Single,
-    ''' which must be converted back, with rounding, before it can be stored as a Short size.
-    ''' </summary>
     Private map_but_size As Short
     Private map_but_scaler As Single
     Private edit_source As Byte
 
-    ''' <summary>
-    ''' The mode codes run from 0 to 8, and each must keep a distinct value or two modes can no
-    ''' longer be told apart. A Short can hold any value from -32,768 to 32,767, so nothing here
-    ''' stops an unlisted code from being stored.
-    ''' </summary>
+    ' The nine map toolbar buttons, by their index in map_but_x and map_but_s.
     Private Const map_cancel As Short = 0
     Private Const map_ok As Short = 1
     Private Const map_close As Short = 2
@@ -315,25 +282,13 @@ Partial Public Class Form1
 
     Private picked_type As Boolean
 
-    ''' <summary>
-    ''' Declared Integer because 70000 is above the Short maximum of 32,767. Assigning it to any of
-    ''' the Short fields in this class would throw OverflowException.
-    ''' </summary>
     Private Const kickin_sprd As Integer = 70000
 
-    ''' <summary>
-    ''' Double carries about fifteen significant digits, far more than the Single fields, so mixing
-    ''' the two in one calculation rounds the result to Single precision.
-    ''' </summary>
     Private smap_x1 As Double
     Private smap_y1 As Double
     Private smap_x2 As Double
     Private smap_y2 As Double
 
-    ''' <summary>
-    ''' These coordinate pairs are Double. Copying them into Single or Short fields rounds them, and
-    ''' for Short it throws once they pass 32,767.
-    ''' </summary>
     Private ix1 As Double
     Private iy1 As Double
     Private ix2 As Double
@@ -347,48 +302,25 @@ Partial Public Class Form1
     Private iix2 As Double
     Private iiy2 As Double
 
-    ''' <summary>
-    ''' Until assigned, these hold the default Color value, which equals Color.Empty.
-    ''' </summary>
     Private mode_col As System.Drawing.Color
     Private mode_strip As System.Drawing.Color
 
     Private in_bounds As Boolean
 
-    ''' <summary>
-    ''' Integer covers about plus or minus 2.1 billion, so it can hold values such as kickin_sprd
-    ''' that do not fit in a Short.
-    ''' </summary>
     Private isay As Integer
 
-    ''' <summary>
-    ''' Each of these is a Short. Differences such as east minus west are also computed as Short and
-    ''' overflow if they pass 32,767.
-    ''' </summary>
     Private north As Short
     Private south As Short
     Private east As Short
     Private west As Short
 
-    ''' <summary>
-    ''' Single values here lose precision in the same way as the stored zoom and position values.
-    ''' </summary>
     Private pixel_x As Single
     Private pixel_y As Single
 
-    ''' <summary>
-    ''' Integer, so values beyond the Short range fit here.
-    ''' </summary>
     Private moox As Integer
 
-    ''' <summary>
-    ''' Starts as Nothing like the other String fields.
-    ''' </summary>
     Private cp As String
 
-    ''' <summary>
-    ''' Byte like tap_state, limited to 0 to 255.
-    ''' </summary>
     Private missing_code As Byte
     Private bt As String
 
