@@ -284,8 +284,8 @@ Partial Public Class Form1
             map_but_s(k) = True
         Next k
         ' Buttons 1 and 2 stay off unless a group in map mode 20 or 30 has enough points.
-        map_but_s(2) = False
-        map_but_s(1) = False
+        map_but_s(map_close) = False
+        map_but_s(map_ok) = False
         vsb.Enabled = True
         hsb.Enabled = True
         list_menu.Enabled = True
@@ -342,20 +342,20 @@ Partial Public Class Form1
 
 
         If map_mode <> 0 Then
-            map_but_s(3) = False
-            map_but_s(4) = False
-            map_but_s(5) = False
-            map_but_s(6) = False
+            map_but_s(map_add) = False
+            map_but_s(map_add_mo) = False
+            map_but_s(map_add_bl) = False
+            map_but_s(map_rep) = False
             If map_mode = 20 Then
                 ' Mode 20 needs more than one point for button 1 and more than two for button 2.
                 ' Mode 30 only offers button 1.
-                If group_tot(0) > 1 Then map_but_s(1) = True
-                If group_tot(0) > 2 Then map_but_s(2) = True
+                If group_tot(0) > 1 Then map_but_s(map_ok) = True
+                If group_tot(0) > 2 Then map_but_s(map_close) = True
             End If
             If map_mode = 30 Then
-                If group_tot(0) > 1 Then map_but_s(1) = True
+                If group_tot(0) > 1 Then map_but_s(map_ok) = True
             End If
-            map_but_s(0) = True
+            map_but_s(map_cancel) = True
             map_menu.Enabled = False
             exp_menu.Enabled = False
             list_menu.Enabled = False
@@ -366,9 +366,9 @@ Partial Public Class Form1
             Exit Sub
         End If
 
-        map_but_s(0) = False
+        map_but_s(map_cancel) = False
         If hold_cur_total = 0 Then
-            map_but_s(6) = False
+            map_but_s(map_rep) = False
             ztree.Enabled = False
         End If
         ' These menus stay off from here unless control is 0.
@@ -458,7 +458,6 @@ Partial Public Class Form1
 
             update_map = True
             load_avtree(True, 0)
-            Exit Sub
         End If
 
     End Sub
@@ -467,7 +466,6 @@ Partial Public Class Form1
         ' Shows position, total and file, for example "3/12   survey.aqs".
         main_lab.Text = current_tree & "/" & total_trees & "   " & main_file_name
         main_lab.Refresh()
-        Exit Sub
     End Sub
     ''' <summary>
     ''' fc 0, 1 and 2 pick the message. Any other value shows nothing.
