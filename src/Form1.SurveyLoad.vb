@@ -60,7 +60,6 @@ Partial Public Class Form1
             MsgBox(Err.Description, vbCritical, "File Load Error 2")
             Return (1)
         End Try
-retest:
         'This part determines which comments were used
         'in the save file
         processit(351, 0, jo, vjo)
@@ -73,7 +72,6 @@ retest:
 
         jrk = False
         Dim qqd As Byte
-RetestZ:
         ' ReDim gives five False flags, and only the checks below set one True. A True flag means
         ' that combo and label are reloaded after the copy.
         ReDim br(4)
@@ -102,7 +100,6 @@ RetestZ:
 
         End If
         Dim qq As Short
-RestZB:
 
         'Look at the tile components that need to be analyzed against
         'the user supplied menus
@@ -121,7 +118,6 @@ RestZB:
             End If
         End If
 
-RestZC:
 
         'Look at the tile components that need to be analyzed against
         'the user supplied menus
@@ -141,7 +137,6 @@ RestZC:
 
         End If
 
-RestZd:
 
         'Look at the tile components that need to be analyzed against
         'the user supplied menus
@@ -161,7 +156,6 @@ RestZd:
 
         End If
 
-RestZE:
 
         'Look at the tile components that need to be analyzed against
         'the user supplied menus
@@ -589,7 +583,6 @@ lUp2:
                         Next
                         m_hold = m_hold + 1
                     Next
-no_load_rec:
                     save_array_com_rec(True)
 
                     loadarray_com_rec(3)
