@@ -4,7 +4,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Indexes 0 to 8 map to one letter each. No selection (-1) or any other index gives "".
     ''' </summary>
-    Private Function get_lett_type() As String
+    Private Function get_type_letter() As String
 
         If typ_combo.SelectedIndex = 0 Then
             Return "T"
@@ -49,7 +49,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' True as soon as any field holds text. The text is not trimmed, so a lone space counts.
     ''' </summary>
-    Private Function chk_cont() As Boolean
+    Private Function chk_edit_has_text() As Boolean
 
         If tag_tb.Text <> "" Then Return True
         If cat_combo.Text <> "" Then Return True
@@ -89,7 +89,7 @@ Partial Public Class Form1
 
     End Function
 
-    Friend Sub get_dizzp()
+    Friend Sub set_field_shown()
         'simple sub to make sure dizzpa array matches items listed 
         'in AFT list box (aft.items.item(index)).. afs.items.item(index)
 
@@ -127,7 +127,7 @@ Partial Public Class Form1
 
     End Function
 
-    Private Function chk_numa_range(ByVal stt As String, ByVal anti As Byte, ByVal lower As Integer, ByVal upper As Integer) As Boolean
+    Private Function chk_num_range(ByVal stt As String, ByVal anti As Byte, ByVal lower As Integer, ByVal upper As Integer) As Boolean
 
         ' Val reads the leading number only, so text such as "abc" counts as 0. Both bounds are
         ' inclusive. Returns True when out of range.
@@ -161,7 +161,7 @@ Partial Public Class Form1
             Return stt
         End If
 
-        ' boon is a class field and is shared with chk_numa_legal's loop.
+        ' boon is a class field and is shared with chk_num_chars's loop.
         For boon = 1 To Len(stt)
             If Mid(stt, boon, 1) = ">" Then Return Mid(stt, 1, boon - 1)
         Next
@@ -175,7 +175,7 @@ Partial Public Class Form1
     ''' Returns True on error, after showing a message. An anti of 100 gives the generic label
     ''' "Number String." instead of field_txt.
     ''' </summary>
-    Private Function chk_numa_legal(ByVal stt As String, ByVal anti As Byte, ByVal posa As Byte) As Boolean
+    Private Function chk_num_chars(ByVal stt As String, ByVal anti As Byte, ByVal posa As Byte) As Boolean
         'purpose of this sub is to make sure that the
         'characters compose a workable number - posa must be 1 or 2 0 means ignore
 
@@ -229,8 +229,8 @@ cont_loop:
         store_stat = False
         ' All plan, map-size and link state is cleared before the file is read, so a failed load
         ' leaves nothing from the earlier map.
-        Call clear_plana_array()
-        Call clr_mapa_xywh()
+        Call clear_plan_entities()
+        Call clr_map_extent()
         Call clr_link_map()
 
         Dim gpiloop As Byte = 0
@@ -242,7 +242,7 @@ cont_loop:
 
         ' gpiloop records the last stage reached and is shown in the error message under msg_err.
         gpiloop = 3
-        If loada_aqf(pfile) <> 0 Then
+        If load_aqf(pfile) <> 0 Then
             gpiloop = 4
             Call do_message(3, 7)
             Return 1
@@ -304,8 +304,8 @@ msg_err:
 
         MsgBox("Error in load_plan: " & gpiloop)
 
-        Call clear_plana_array()
-        Call clr_mapa_xywh()
+        Call clear_plan_entities()
+        Call clr_map_extent()
         Call clr_link_map()
 
         Return 1

@@ -50,7 +50,7 @@ Partial Public Class Form1
             smap_y2 = view_y + apb.Height / 2 * zoom_rate
             If map_stata = True Then
                 If dsp_map_trees(True, False, False) = True Then apb.Refresh()
-                dsp_entits(0)
+                dsp_plan_entities(0)
                 ' The second tree pass runs only when the entity pass was not interrupted, so a
                 ' restarted view does not redraw trees needlessly.
                 If hava_event = 0 Then dsp_map_trees(False, False, False)
@@ -113,7 +113,7 @@ Partial Public Class Form1
     Private Sub dsp_lista() 'Display Tree List
         ' The list is rebuilt only while its tab is showing; map_menus runs either way.
         If taby.SelectedIndex = 0 Then
-            get_dizzp()
+            set_field_shown()
             If alb.Items.Count <> 0 Then alb.Items.Clear()
             If total_trees <> 0 Then
                 s_rr = New IO.StreamReader(pro_file_name)
@@ -122,13 +122,13 @@ Partial Public Class Form1
                     get_seggy_curr(0)
                     cp = "["
                     ' D and U come from the first and second characters of field 42.
-                    If get_daka(ar(42, 0), 1) = "Y" Then cp = cp & "D"
-                    If get_daka(ar(42, 0), 2) = "U" Then cp = cp & "U"
-                    load_grup(0) 'no current
+                    If get_flag_char(ar(42, 0), 1) = "Y" Then cp = cp & "D"
+                    If get_flag_char(ar(42, 0), 2) = "U" Then cp = cp & "U"
+                    load_group(0) 'no current
                     bt = ar(0, 0)
                     tp = bt & ar(1, 0) & " "
                     If bt = "T" Or bt = "G" Then
-                        missing_code = chk_completa(0)
+                        missing_code = get_missing_code(0)
                         cp = cp & missing_marks(missing_code)
                         ' A tag with nothing added after "[" is dropped entirely instead of
                         ' showing "[]".
@@ -142,7 +142,7 @@ Partial Public Class Form1
                         If stpr.Checked = True Then tp = tp & " - " & get_tpz_text()
                         tp = tp & " - " & ar(2, 0)
                     Else
-                        missing_code = chk_completa(1)
+                        missing_code = get_missing_code(1)
                         cp = cp & missing_marks(missing_code)
                         If cp <> "[" Then cp = cp & "]" Else cp = ""
                         tp = tp & cp & " - " & get_type_name(bt)
@@ -150,31 +150,31 @@ Partial Public Class Form1
                     alb.Items.Add(tp)
                     ' Called while this tree's record is the one just read, so the held
                     ' current-item details match it.
-                    If current_tree = moox Then load_avtree(False, 0)
+                    If current_tree = moox Then hold_tree_details(False, 0)
                 Next moox
                 s_rr.Close()
                 ' List rows are zero-based while tree numbers start at 1.
                 If alb.Items.Count <> 0 Then alb.SelectedIndex = current_tree - 1
             End If
             set_list_buttons()
-            do_count_laba()
+            dsp_count_label()
             Refresh()
         End If
         map_menus()
     End Sub
-    Private Sub redisp_teebox()
+    Private Sub redisp_com_rec()
         save_com_rec_text()
-        unload_commy()
-        dsp_rc()
+        save_checked_codes()
+        dsp_com_rec_summary()
     End Sub
 
-    Private Sub load_avtree(ByVal biz As Boolean, ByVal bun As Byte)
+    Private Sub hold_tree_details(ByVal biz As Boolean, ByVal bun As Byte)
         'biz means currently selected
         'might have to reprocess
         If biz = True Then
             ' Reloads the current tree from the file and forces group 0, whatever bun was passed.
             processit(0, current_tree, pro_file_name, 0)
-            load_grup(0)
+            load_group(0)
             bun = 0
         End If
         hold_cur_total = group_tot(bun)
@@ -189,7 +189,7 @@ Partial Public Class Form1
         map_menus()
         If wot = 0 Then
             If map_mode = 20 Or map_mode = 30 Then
-                dsp_grup(1, 0, 0, 0)
+                dsp_group(1, 0, 0, 0)
 
             End If
             apb.Refresh()
@@ -197,13 +197,13 @@ Partial Public Class Form1
         End If
         If wot = 1 Then
             If map_mode = 20 Or map_mode = 30 Then
-                dsp_grup(0, 0, 0, 0)
+                dsp_group(0, 0, 0, 0)
             End If
             apb.Refresh()
             Exit Sub
         End If
     End Sub
-    Private Sub do_a_cent_circla(ByVal mx1 As Double, ByVal my1 As Double _
+    Private Sub do_cent_circle(ByVal mx1 As Double, ByVal my1 As Double _
      , ByVal mx2 As Single, ByVal col As Color, ByVal fik As Byte)
         ' Moves the centre to the top-left of the bounding box; the diameter becomes
         ' 2*radius/zoom_rate pixels, never below 2. Example: radius 200 at zoom_rate 10 gives a 40
@@ -248,7 +248,7 @@ Partial Public Class Form1
         apb_gra.DrawLine(gp_pen, CInt(x1), CInt(y1), CInt(x2), CInt(y2)) 'cross
         apb_gra.DrawLine(gp_pen, CInt(x2), CInt(y1), CInt(x1), CInt(y2))
     End Sub
-    Private Sub dsp_entits(ByVal dubi As Byte)
+    Private Sub dsp_plan_entities(ByVal dubi As Byte)
         Dim blo As Boolean
         Dim nermali As Byte = 0 'i'm always normal
         ' Modes 1, 3 and 30 mark centres with squares and show insert positions; other modes draw
@@ -262,7 +262,7 @@ Partial Public Class Form1
             circ_col = Color.Red
             If blo = True Then circ_col = Color.DarkSeaGreen
             If user_circlez(gp_integer, 0) <> 0 Then
-                do_a_cent_circla(user_circlez(gp_integer, 1), user_circlez(gp_integer, 2), 200 _
+                do_cent_circle(user_circlez(gp_integer, 1), user_circlez(gp_integer, 2), 200 _
                 , circ_col, 2 / divi_facta)
                 do_a_circla(user_circlez(gp_integer, 1), user_circlez(gp_integer, 2), user_circlez(gp_integer, 0), circ_col, 2 / divi_facta)
                 ' The radius is shown in metres as value/1000, e.g. 2500 gives "C1(2.5m)".
@@ -432,14 +432,14 @@ Partial Public Class Form1
         chk_draw_stop = False
     End Function
 
-    Private Sub dsp_grup(ByVal vik As Byte, ByVal goom As Short, ByVal curr As Boolean, ByVal log As Boolean)
+    Private Sub dsp_group(ByVal vik As Byte, ByVal goom As Short, ByVal curr As Boolean, ByVal log As Boolean)
         ' Group block size shrinks as zoom_rate grows and is capped at 30/divi_facta. Example:
         ' divi_facta 1, zoom_rate 100 gives 24.
         gp_single = 2400 / divi_facta / zoom_rate
         If gp_single > 30 / divi_facta Then gp_single = 30 / divi_facta
         If group_tot(goom) > 0 Then
             gp_colour = Color.DarkGoldenrod
-            If goom = 1 Then gp_colour = get_cat_cola(ar(8, 0))
+            If goom = 1 Then gp_colour = get_cat_colour(ar(8, 0))
             For thj As Short = 0 To group_tot(goom) - 1
                 ix1 = group_plot(goom, thj, 0)
                 iy1 = group_plot(goom, thj, 1)
@@ -463,7 +463,7 @@ Partial Public Class Form1
             If curr = True Then
                 ' A zero biz skips reprocessing, so the held details come from group goom and the
                 ' record already loaded.
-                load_avtree(0, goom)
+                hold_tree_details(0, goom)
                 mode_col = Color.Red
                 mode_strip = Color.Black
                 gp_colour2 = Color.Black
@@ -542,7 +542,7 @@ Partial Public Class Form1
 
 
 
-    Private Sub dsp_sprd(ByVal mx1 As Single, ByVal my1 As Single, ByVal col As Color)
+    Private Sub dsp_spread(ByVal mx1 As Single, ByVal my1 As Single, ByVal col As Color)
         x1 = (mx1 - view_x) / zoom_rate
         y1 = (my1 - view_y) / zoom_rate
         x1 += (apb.Width / 2)
@@ -553,12 +553,12 @@ Partial Public Class Form1
         gp_pen.Width = 2 / divi_facta
         ' The loop starts from the 360 degree point, so the first segment joins 360 to 0 and the
         ' 24 segments close the outline.
-        get_csp_nomod(360)
+        get_spread_point(360)
         mx1 = x1 + pixel_x / zoom_rate
         ' Screen y grows downward, so the north offset is subtracted.
         my1 = y1 - pixel_y / zoom_rate
         For gp_short = 0 To 360 Step 15
-            get_csp_nomod(gp_short)
+            get_spread_point(gp_short)
             x2 = x1 + pixel_x / zoom_rate
             y2 = y1 - pixel_y / zoom_rate
             apb_gra.DrawLine(gp_pen, CInt(x2), CInt(y2), CInt(mx1), CInt(my1))

@@ -11,15 +11,15 @@ Partial Public Class Form1
         Dim tg As Boolean
         Dim wrote As Boolean = False
         save_com_rec_text()
-        unload_commy()
+        save_checked_codes()
         ' A new tree left with no type and nothing entered is not stored.
-        If edit_mode = 1 AndAlso get_lett_type() = "" AndAlso chk_cont() = False Then
+        If edit_mode = 1 AndAlso get_type_letter() = "" AndAlso chk_edit_has_text() = False Then
             add_xyp = 0
             edit_mode = 0
             Return True
         End If
 
-        ar(0, 0) = get_lett_type()
+        ar(0, 0) = get_type_letter()
         ar(1, 0) = Trim(tag_tb.Text)
         ar(2, 0) = String.Join(",", name_lib.Items.Cast(Of Object)())
         ar(3, 0) = Trim(age_combo.Text)
@@ -76,7 +76,7 @@ Partial Public Class Form1
             If edi_bad(ar(1, 0), 3, 0) Then Return False
             ' Trees and groups are checked on the fields the editor shows, other types on type and
             ' tag only.
-            get_dizzp()
+            set_field_shown()
             tg = (ar(0, 0) = "T" Or ar(0, 0) = "G")
             If tg Then
                 If pref_tab_np.Checked AndAlso edi_bad(ar(2, 0), 4, 0) Then Return False
@@ -153,8 +153,8 @@ Partial Public Class Form1
     Private Function edi_bad(ByVal stt As String, ByVal anti As Byte, ByVal upper As Integer) As Boolean
         If field_erra(anti) = False Then Return False
         If upper = 0 Then Return chk_text_present(stt, anti)
-        If chk_numa_legal(stt, anti, 1) Then Return True
-        Return chk_numa_range(stt, anti, 0, upper)
+        If chk_num_chars(stt, anti, 1) Then Return True
+        Return chk_num_range(stt, anti, 0, upper)
     End Function
 
 End Class

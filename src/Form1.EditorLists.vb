@@ -341,7 +341,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub unload_commy()
+    Private Sub save_checked_codes()
         edi_com_z = get_checked_codes(0)
         edi_rec_z = get_checked_codes(1)
         edi_ale_z = get_checked_codes(2)
@@ -353,7 +353,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub load_hgta_combo()
+    Private Sub load_hgt_combo()
         Dim tgl As Byte
         tgl = 0
         ' A full rebuild is done whenever any of the four user heights is blank. When all four are
@@ -428,7 +428,7 @@ Partial Public Class Form1
             End While
 
             ' Fixed heights here run from 8 to 40. Otherwise this follows the same layout and
-            ' padding rules as load_hgta_combo.
+            ' padding rules as load_hgt_combo.
             For tgl = 8 To 40
 
                 uhgt_combo.Items.Add(tgl)
@@ -613,10 +613,10 @@ Partial Public Class Form1
     ''' <summary>
     ''' Only the first slot of each row is zeroed here.
     ''' </summary>
-    Private Sub clr_user_circlez()
+    Private Sub clr_user_circles()
         user_circlez(0, 0) = 0
         user_circlez(1, 0) = 0
-        Call clr_user_crossoverz()
+        Call clr_user_crossovers()
     End Sub
 
 End Class

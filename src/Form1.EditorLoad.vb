@@ -22,7 +22,7 @@ Partial Public Class Form1
             main_sec.ar(main_sec.gp_short, 0) = ""
         Next
 
-        ' Set before the load; the record may overwrite it, and get_daka reads the flag characters
+        ' Set before the load; the record may overwrite it, and get_flag_char reads the flag characters
         ' from it below.
         main_sec.ar(42, 0) = "#####"
         If from = 0 Then
@@ -106,7 +106,7 @@ Partial Public Class Form1
                 ' The list is rebuilt once after the loop rather than per name. The flag is not
                 ' cleared here, so an earlier change also triggers it.
                 If main_sec.nam_changez = True Then
-                    main_sec.update_lista()
+                    main_sec.save_name_list()
                     load_name_combo(True)
                 End If
 
@@ -120,7 +120,7 @@ Partial Public Class Form1
         ' More than one name ticks the multiple-name box.
         If name_lib.Items.Count > 1 Then mn_cb.Checked = True
 
-        Call upd_nama()
+        Call upd_name_count()
 
         ignore_changes = False
 
@@ -129,7 +129,7 @@ Partial Public Class Form1
         stem_combo.Text = "" : stem_combo.Text = main_sec.ar(9, 0)
         ' "SS" is shown as one stem.
         If Trim(stem_combo.Text.ToUpper) = "SS" Then stem_combo.Text = "1"
-        If main_sec.get_daka(main_sec.ar(42, 0), 1) = "Y" Then dis_cb.Checked = True
+        If main_sec.get_flag_char(main_sec.ar(42, 0), 1) = "Y" Then dis_cb.Checked = True
 
 
 
@@ -140,7 +140,7 @@ Partial Public Class Form1
         dia_combo.Text = ""
 
         Dim waw As String, yyj As Integer
-        waw = main_sec.get_daka(main_sec.ar(42, 0), 2)
+        waw = main_sec.get_flag_char(main_sec.ar(42, 0), 2)
 
         ' Diameter mode comes from flag character 2. Anything other than M, O, U or S becomes S
         ' for one stem, else U; an empty stem box reads as 0 and so gives U.
@@ -236,7 +236,7 @@ Partial Public Class Form1
             If main_sec.ar(27, 0) = "B" Then mxy_combo.SelectedIndex = 1
             If main_sec.ar(27, 0) = "M" Then mxy_combo.SelectedIndex = 0
 
-            main_sec.load_grup(1)
+            main_sec.load_group(1)
 
             x_tb.Text = ""
             y_tb.Text = ""
@@ -266,7 +266,7 @@ Partial Public Class Form1
         ' untick it.
         dis_cb.Checked = False
 
-        If main_sec.get_daka(main_sec.ar(42, 0), 1) = "Y" Then dis_cb.Checked = True
+        If main_sec.get_flag_char(main_sec.ar(42, 0), 1) = "Y" Then dis_cb.Checked = True
 
         den_combo.Text = ""
         If main_sec.ar(43, 0) = "1" Then den_combo.SelectedIndex = 1
@@ -305,8 +305,8 @@ Partial Public Class Form1
         ' Next is only enabled when the record has a type code.
         If main_sec.ar(0, 0) = "" Then nxt_but.Enabled = False Else nxt_but.Enabled = True
         layout_editor()
-        dsp_rc()
-        Call load_commy()
+        dsp_com_rec_summary()
+        Call load_checked_codes()
         load_com_rec_text()
         Call calc_height()
 

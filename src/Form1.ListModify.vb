@@ -9,8 +9,8 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Sub pa_but_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pa_but.Click
-        ' When chk_cont holds, the edit load goes ahead only if do_mboxx returns True.
-        If chk_cont() Then
+        ' When chk_edit_has_text holds, the edit load goes ahead only if do_mboxx returns True.
+        If chk_edit_has_text() Then
             If do_mboxx(4, 4) = False Then
                 Exit Sub
             End If
@@ -110,7 +110,7 @@ Partial Public Class Form1
                             control = 171
                             map_mode = 3
                             group_tot(0) = 0
-                            Call dsp_entits(1)
+                            Call dsp_plan_entities(1)
                             Call map_menus()
 
                             Exit Sub
@@ -143,7 +143,7 @@ Partial Public Class Form1
 
                             control = 120
                             map_mode = 1
-                            Call dsp_entits(1)
+                            Call dsp_plan_entities(1)
                             Call map_menus()
 
                             Exit Sub
@@ -173,7 +173,7 @@ Partial Public Class Form1
                             If hold_cur_Total = 1 Then
                                 control = 79
                                 map_mode = 1
-                                Call dsp_entits(1)
+                                Call dsp_plan_entities(1)
                                 Call map_menus()
 
                                 Exit Sub
@@ -193,7 +193,7 @@ Partial Public Class Form1
                             If hold_cur_Total > 1 And hold_cur_Mxy = "M" Then
                                 control = 81
                                 map_mode = 3
-                                Call dsp_entits(1)
+                                Call dsp_plan_entities(1)
                                 Call map_menus()
 
                                 Exit Sub
@@ -451,7 +451,7 @@ Partial Public Class Form1
                         paja_y = paja_y + 1
                     Else
 
-                        tp = rem_numax(tp)
+                        tp = split_index_tag(tp)
                         If edit_orig_index <> -1 Then
                             ' This maps the entry's index from before editing to its new position
                             ' among checkbox entries only; headings are not counted in v2. For
@@ -494,7 +494,7 @@ Partial Public Class Form1
                         paja_y = paja_y + 1
                     Else
 
-                        tp = rem_numax(tp)
+                        tp = split_index_tag(tp)
                         If edit_orig_index <> -1 Then
                             reccy_sbz(edit_orig_index) = v2
                         End If
@@ -571,7 +571,7 @@ Partial Public Class Form1
     ''' nothing before it, the text is returned and edit_orig_index stays -1. Scanning stops at the first "]".
     ''' This also overwrites the shared tp.
     ''' </summary>
-    Private Function rem_numax(ByVal vg As String) As String
+    Private Function split_index_tag(ByVal vg As String) As String
         edit_orig_index = -1
         tp = ""
         Dim bg As String = ""
@@ -592,7 +592,7 @@ Partial Public Class Form1
         Else
             edit_orig_index = Val(tp)
         End If
-        rem_numax = bg
+        split_index_tag = bg
     End Function
     Private Sub Button29_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button29.Click
         If cds_lb.SelectedIndex < 0 Then
@@ -602,7 +602,7 @@ Partial Public Class Form1
         edit_is_heading = False
         edit_in_use = False
         ' The heading and in-use flags are recorded here so that Button33 can put back the same
-        ' prefix. For other entries, rem_numax leaves the original index in edit_orig_index for Button33 to
+        ' prefix. For other entries, split_index_tag leaves the original index in edit_orig_index for Button33 to
         ' re-append.
         If Mid(etb.Text, 1, 1) = ">" Then
             edit_is_heading = True
@@ -610,7 +610,7 @@ Partial Public Class Form1
             If Mid(etb.Text, 1, 1) = "*" Then
                 edit_in_use = True
             End If
-            etb.Text = rem_numax(etb.Text)
+            etb.Text = split_index_tag(etb.Text)
         End If
 
 
@@ -691,7 +691,7 @@ Partial Public Class Form1
             Exit Sub
         End If
         Dim lja As Short
-        ' Brackets typed by the user become spaces, so that rem_numax only ever sees the index tag
+        ' Brackets typed by the user become spaces, so that split_index_tag only ever sees the index tag
         ' added below.
         For lja = 1 To Len(etb.Text)
             If Mid(etb.Text, lja, 1) = "[" Then

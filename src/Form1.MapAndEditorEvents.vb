@@ -71,7 +71,7 @@ Partial Public Class Form1
             Exit Sub
         ElseIf map_mode = 243 Then 'stat
             processit(0, current_tree, pro_file_name, False)
-            load_grup(1)
+            load_group(1)
             If group_tot(1) <> 0 Then
                 ix1 = group_plot(1, 0, 0)
                 iy1 = group_plot(1, 0, 1)
@@ -116,7 +116,7 @@ Partial Public Class Form1
                 Call get_headr(1, 0, False, False)
                 For gp_integer = 1 To total_trees
                     Call get_seggy_curr(0)
-                    load_grup(1)
+                    load_group(1)
                     If group_tot(1) <> 0 Then
 
                         ix1 = group_plot(1, 0, 0)
@@ -419,10 +419,10 @@ Partial Public Class Form1
         Call dsp_map()
 
     End Sub
-    Private Sub zoom_ctree()
+    Private Sub zoom_to_tree()
 
         processit(0, current_tree, pro_file_name, False)
-        Call load_grup(1)
+        Call load_group(1)
         If group_tot(1) <> 0 Then
             in_bounds = True
             ' Zooming is only done when the tree's first plotted point lies inside the loaded map
@@ -452,14 +452,14 @@ Partial Public Class Form1
 
     End Sub
     Private Sub ztree_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ztree.Click
-        zoom_ctree()
+        zoom_to_tree()
 
     End Sub
     Private Sub etab_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles etab.SelectedIndexChanged
         ppan.Visible = 0
         Call map_menus()
         ' The tree box is redisplayed on a tab change only when control is 10.
-        If control = 10 Then Call redisp_teebox()
+        If control = 10 Then Call redisp_com_rec()
 
     End Sub
     Private Sub place_name_panel()
@@ -578,14 +578,14 @@ Partial Public Class Form1
     End Sub
 
     Private Sub plot_but_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles plot_but.Click
-        If get_lett_type() = "" Then
+        If get_type_letter() = "" Then
             Call do_message(3, 22)
             Exit Sub
         End If
 
         ' A type letter is required. The current entry values are kept in hold_cur_* before the
         ' screen switches to the map tab.
-        hold_cur_type = get_lett_type()
+        hold_cur_type = get_type_letter()
         hold_cur_tagt = hold_cur_type & tag_tb.Text
         hold_cur_name = name_combo.Text
         hold_cur_cat = cat_combo.Text
@@ -723,12 +723,12 @@ Partial Public Class Form1
 
     End Sub
     Private Sub plot_but2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles plot_but2.Click
-        If get_lett_type() = "" Then
+        If get_type_letter() = "" Then
             Call do_message(3, 22)
             Exit Sub
         End If
         control = 26
-        hold_cur_type = get_lett_type()
+        hold_cur_type = get_type_letter()
         hold_cur_tagt = hold_cur_type & tag_tb.Text
         hold_cur_name = name_combo.Text
         hold_cur_cat = cat_combo.Text
@@ -870,8 +870,8 @@ Partial Public Class Form1
         ' once.
         If do_mboxx(12, 1) = False Then Exit Sub
         map_stata = False
-        clear_plana_array()
-        clr_mapa_xywh()
+        clear_plan_entities()
+        clr_map_extent()
         clr_link_map()
         store_stat = False
         Call dsp_map()
@@ -890,7 +890,7 @@ Partial Public Class Form1
         ' ignore_changes suppresses the handler while the check box is set in code.
         If ignore_changes = True Then Exit Sub
         Call layout_editor()
-        Call upd_nama()
+        Call upd_name_count()
     End Sub
 
     Private Sub name_combo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles name_combo.GotFocus
@@ -913,7 +913,7 @@ Partial Public Class Form1
         If name_lib.Items.Count > 1 Then
             If name_lib.SelectedIndex >= 0 Then name_lib.Items.RemoveAt(name_lib.SelectedIndex)
         End If
-        Call upd_nama()
+        Call upd_name_count()
     End Sub
 
     Private Sub Button26_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button26.Click

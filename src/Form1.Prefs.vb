@@ -123,7 +123,7 @@ Partial Public Class Form1
         ubut2.Visible = False
         xy_pana.Visible = False
         sup_panel.Visible = False
-        ' place_row_buttons counts up from this value. load_commy also uses gp_short as its loop counter, so
+        ' place_row_buttons counts up from this value. load_checked_codes also uses gp_short as its loop counter, so
         ' this reset must come before the first place_row_buttons call.
         main_sec.gp_short = 0
         ' Fields appear in the order of aft, not afs. afs is indexed 0 to 17 below, so it must
@@ -464,7 +464,7 @@ Partial Public Class Form1
         End If
         chk_latin_name = True
     End Function
-    Private Sub set_nam_prefs()
+    Private Sub clear_name_boxes()
         lat_tb.Text = ""
         comm_tb.Text = ""
         place_name_panel()
@@ -570,11 +570,11 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Clears every comment, recommendation and alert box first. load_upa only ever sets states, so
+    ''' Clears every comment, recommendation and alert box first. set_code_boxes only ever sets states, so
     ''' without this, states from the previously edited record would remain. Empty strings leave
     ''' everything unchecked.
     ''' </summary>
-    Private Sub load_commy()
+    Private Sub load_checked_codes()
         ' Reuses main_sec.gp_short as the loop counter. When com_total or rec_total is 0, the loop
         ' body does not run.
         For main_sec.gp_short = 0 To main_sec.com_total - 1
@@ -601,18 +601,18 @@ Partial Public Class Form1
         um2.CheckState = CheckState.Unchecked
         um3.CheckState = CheckState.Unchecked
 
-        load_upa(main_sec.edi_com_z, 0)
-        load_upa(main_sec.edi_rec_z, 1)
-        load_upa(main_sec.edi_ale_z, 2)
+        set_code_boxes(main_sec.edi_com_z, 0)
+        set_code_boxes(main_sec.edi_rec_z, 1)
+        set_code_boxes(main_sec.edi_ale_z, 2)
     End Sub
     ''' <summary>
-    ''' load_upa_part2 fills flag_def, flag_orpr and flag_orpr_text from jaz, and the boxes are then
+    ''' parse_codes fills flag_def, flag_orpr and flag_orpr_text from jaz, and the boxes are then
     ''' set from those values. A value of 1 gives Checked, 2 gives Indeterminate, and any other
     ''' value leaves the box unchanged. Since nothing is cleared here, states from the three calls
     ''' accumulate.
     ''' </summary>
-    Private Sub load_upa(ByVal jaz As String, ByVal voodoo As Byte)
-        main_sec.load_upa_part2(jaz, voodoo)
+    Private Sub set_code_boxes(ByVal jaz As String, ByVal voodoo As Byte)
+        main_sec.parse_codes(jaz, voodoo)
         If jaz <> "" Then
             If main_sec.flag_orpr = 1 Then orpr.CheckState = CheckState.Checked
             ' Overwritten by each non-empty call, so the text from the last non-empty string is

@@ -9,7 +9,7 @@ Partial Public Class Form1
     ''' slots, so the last slot stays empty. When a combo is empty, only the count is updated and
     ''' the previous list is left as it was.
     ''' </summary>
-    Friend Sub tran_alist()
+    Friend Sub copy_user_lists()
 
         ddm1_tit = u1l.Text
         ddm1_count = u1c.Items.Count
@@ -108,7 +108,7 @@ Partial Public Class Form1
         If cm = True Then clear_details()
         If map_stata = False Then
             clr_link_map()
-            clear_plana_array()
+            clear_plan_entities()
             clear_map_screen()
         End If
         main_file_name = ""
@@ -313,7 +313,7 @@ Partial Public Class Form1
         Try
             aux_file_name = sd.FileName
             processit(8, current_tree, pro_file_name, False)
-            dont_forget()
+            remind_save()
         Catch
             MsgBox(Err.Description, MsgBoxStyle.Information, "File Error")
         End Try
@@ -329,7 +329,7 @@ Partial Public Class Form1
         dsp_lista()
     End Sub
 
-    Private Sub upd_nama()
+    Private Sub upd_name_count()
 
         tn_lab.Text = "Total Names: " & name_lib.Items.Count
 
@@ -347,7 +347,7 @@ Partial Public Class Form1
             stem_combo.Text = dia_md_lb.Items.Count
             dia_ov_cb.Checked = False
             dia_ur_cb.Checked = False
-            dia_total.Text = get_multi_vala()
+            dia_total.Text = calc_md_lb_dia()
             GoTo bye
         End If
 
@@ -372,7 +372,7 @@ Partial Public Class Form1
         End If
 
         If stem_combo.Text.ToUpper = "MS" Then dia_total.Text = "error" : GoTo bye
-        dia_total.Text = get_multi_vala22(Val(dia_combo.Text), stem)
+        dia_total.Text = calc_equal_stems_dia(Val(dia_combo.Text), stem)
 
 bye:
         ignore_changes = False
@@ -409,7 +409,7 @@ bye:
             name_lib.Items.Add(cd)
         End If
 
-        upd_nama()
+        upd_name_count()
 
     End Sub
 
@@ -420,7 +420,7 @@ bye:
     Friend Function calc_diama() As Integer
 
         Dim gp_tex As String
-        gp_tex = get_daka(ar(42, 0), 2)
+        gp_tex = get_flag_char(ar(42, 0), 2)
         If gp_tex = "M" Then Return get_mult_dia(False, ar(7, 0))
         If gp_tex = "O" Then Return get_mult_dia(False, ar(7, 0))
         If gp_tex = "U" Then Return 0
@@ -435,7 +435,7 @@ bye:
         End If
         If st_okb = 0 Then Return 0
         If st_okb = 1 Then Return get_mult_dia(False, ar(7, 0))
-        Return get_multi_vala22(Val(ar(7, 0)), st_okb)
+        Return calc_equal_stems_dia(Val(ar(7, 0)), st_okb)
 
 
     End Function
@@ -481,7 +481,7 @@ bye:
     ''' Same rule as get_mult_dia, but it reads the stems already in dia_md_lb. An empty list
     ''' returns 0 before Sqrt is reached.
     ''' </summary>
-    Private Function get_multi_vala() As Integer
+    Private Function calc_md_lb_dia() As Integer
 
         Dim mott As Double = 0
         Dim iman As Short

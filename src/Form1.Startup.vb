@@ -5,7 +5,7 @@ Partial Public Class Form1
         ent_box.Visible = False
         org_s_top = s_combo.Top
         org_e_top = e_combo.Top
-        clr_user_circlez()
+        clr_user_circles()
         therune = False
         map_koli = 1
         ' Must end in "/" because every file name below is appended directly.
@@ -118,9 +118,9 @@ Partial Public Class Form1
         missing_marks(3) = "GX"
         clear_details()
         clr_link_map()
-        clear_plana_array()
-        set_default_prefa()
-        user_defa(False)
+        clear_plan_entities()
+        set_default_prefs()
+        reset_user_fields(False)
         load_st_combo()
         load_le_combo()
         load_pc_combo()
@@ -128,7 +128,7 @@ Partial Public Class Form1
         load_de_combo()
         load_age_combo()
         load_fsbd_combo()
-        load_hgta_combo()
+        load_hgt_combo()
         load_uhgt_combo()
         runethe = True
         ' The numbers are converted to text, so the boxes show "25", "17" and "2".
@@ -171,7 +171,7 @@ Partial Public Class Form1
         current_tree = 1
         total_trees = 0
         main_file_name = ""
-        clr_mapa_xywh()
+        clr_map_extent()
         ' The working lists are seeded from their source copies only when missing, so user edits
         ' survive restarts. A missing source file makes Copy throw here, outside any Try.
         If IO.File.Exists(com_file) = False Then
@@ -189,7 +189,7 @@ Partial Public Class Form1
         loadarray_com_rec(4)
         loadcb_com_rec(5)
         loadcb_com_rec(6)
-        load_sort_namez(1)
+        load_name_list(1)
         num_pan.Visible = False
         nam_changez = False
         cr_changes = False
@@ -205,9 +205,9 @@ Partial Public Class Form1
         Try
             If IO.File.Exists(pro_file_name) Then
                 If MsgBox("A survey file is still active, do you wish to open?", MsgBoxStyle.YesNo, "System Restore") = MsgBoxResult.Yes Then
-                    ' Only a zero result from chk_ida reopens the leftover survey; otherwise the
+                    ' Only a zero result from chk_file_id reopens the leftover survey; otherwise the
                     ' leftover file is deleted.
-                    If chk_ida() = 0 Then
+                    If chk_file_id() = 0 Then
                         changes = True
                         countem(tot_fields, pro_file_name)
                         processit(35, 0, pro_file_name, False)
@@ -234,7 +234,7 @@ Partial Public Class Form1
         map_menus()
     End Sub
 
-    Private Sub set_default_prefa()
+    Private Sub set_default_prefs()
         ' Resets every preference to its default. It assumes afs has at least 17 items and et1 has
         ' at least 39.
         rs1m.Value = 12
@@ -429,7 +429,7 @@ Partial Public Class Form1
     ''' hc 0 reads the source list, hc 2 asks for a text file, and any other value reads the working
     ''' list. Cancelling the dialog leaves the list untouched.
     ''' </summary>
-    Private Sub load_sort_namez(ByVal hc As Byte)
+    Private Sub load_name_list(ByVal hc As Byte)
         Dim tex As String
         Dim ziname As String = name_file
         If hc = 0 Then ziname = name_sfile
@@ -467,7 +467,7 @@ Partial Public Class Form1
                 End If
             Loop
             sf.Close()
-            sortem()
+            sort_names()
         Catch ex As Exception
             ' On any read error the list is left empty rather than partly filled.
             If name_lb.Items.Count Then name_lb.Items.Clear()
@@ -578,7 +578,7 @@ Partial Public Class Form1
     Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         If nam_changez Then
             If MsgBox("You have made changes to the Name listing. Do you wish to update the list for future use?", MsgBoxStyle.YesNo, "Tree Name List") = MsgBoxResult.Yes Then
-                update_lista()
+                save_name_list()
             End If
         End If
 

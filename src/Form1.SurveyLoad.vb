@@ -176,7 +176,7 @@ Partial Public Class Form1
         End If
 
 
-        ' Declining returns 1 before tran_alist and the file copy, so the program file stays as it
+        ' Declining returns 1 before copy_user_lists and the file copy, so the program file stays as it
         ' was.
         If jrk = True Then
             If do_mboxx(6, 0) = False Then
@@ -185,7 +185,7 @@ Partial Public Class Form1
         End If
 
         'Now with a green flag ...WE GO!!
-        tran_alist()
+        copy_user_lists()
         clr_link_map()
         ' Now Copy the user save file into the program file
         File.Copy(jo, pro_file_name, True)
@@ -644,7 +644,7 @@ MsgBoxStyle.Information, "Load File")
 
         'Clear Place Array To Help Protect against
         'a possible crash on loading
-        clear_plana_array()
+        clear_plan_entities()
         clear_map_screen()
         auto_map_load()
 

@@ -106,7 +106,7 @@ Partial Public Class Form1
 		rec_tbux.Text = convert_cr_bak(edi_rec)
 
 	End Sub
-	Private Sub dsp_rc()
+	Private Sub dsp_com_rec_summary()
 		comm_tb_x.Text = get_scrn_txt(0, False)
 	End Sub
 
@@ -319,10 +319,10 @@ Partial Public Class Form1
 			lockout = True
 			taby.SelectedIndex = 1 'go on and show the map
 			lockout = False
-			zoom_ctree()
+			zoom_to_tree()
 		ElseIf control = 77 Then 'Map closing
 			control = 1
-			zoom_ctree()
+			zoom_to_tree()
 
 		ElseIf control = 500 Then 'PREFS -closing
 			' Prefs opened from the editor always return to the editor, whichever tab was picked.
@@ -346,8 +346,8 @@ Partial Public Class Form1
 				control = 888
 				take_prefs()
 				map_menus()
-				set_nam_prefs()
-				loadup_the_dd()
+				clear_name_boxes()
+				load_ddm_boxes()
 				load_com_rec_edit()
 
 			ElseIf taby.SelectedIndex = 0 Then 'TREE LIST
@@ -398,7 +398,7 @@ Partial Public Class Form1
 					If total_trees > 0 Then 'nothing to modify anyway and this is pointless
 						trunk = False
 						convert_ddm(dk1.Text) 'check for removal
-						If comp_ddmz(u1c) Then
+						If find_removed_items(u1c) Then
 							' processit leaves in tp the tree data that uses the removed field; an
 							' empty tp means no tree uses it.
 							processit(909, 0, pro_file_name, False)
@@ -410,7 +410,7 @@ Partial Public Class Form1
 						End If
 						If trunk = False Then
 							convert_ddm(dk2.Text) 'check for removal
-							If comp_ddmz(u2c) Then
+							If find_removed_items(u2c) Then
 								processit(909, 1, pro_file_name, False)
 								If tp <> "" Then
 									If confirm_field_removal(tp, 2) = False Then force_mod() : Exit Sub Else trunk = True
@@ -419,7 +419,7 @@ Partial Public Class Form1
 						End If
 						If trunk = False Then
 							convert_ddm(dk3.Text) 'check for removal
-							If comp_ddmz(u3c) Then
+							If find_removed_items(u3c) Then
 								processit(909, 2, pro_file_name, False)
 								If tp <> "" Then
 									If confirm_field_removal(tp, 3) = False Then force_mod() : Exit Sub Else trunk = True
@@ -428,7 +428,7 @@ Partial Public Class Form1
 						End If
 						If trunk = False Then
 							convert_ddm(dk4.Text) 'check for removal
-							If comp_ddmz(u4c) Then
+							If find_removed_items(u4c) Then
 								processit(909, 3, pro_file_name, False)
 								If tp <> "" Then
 									If confirm_field_removal(tp, 4) = False Then force_mod() : Exit Sub Else trunk = True
@@ -437,7 +437,7 @@ Partial Public Class Form1
 						End If
 						If trunk = False Then
 							convert_ddm(dk5.Text) 'check for removal
-							If comp_ddmz(u5c) Then
+							If find_removed_items(u5c) Then
 								processit(909, 4, pro_file_name, False)
 								If tp <> "" Then
 									If confirm_field_removal(tp, 5) = False Then force_mod() : Exit Sub Else trunk = True
@@ -446,14 +446,14 @@ Partial Public Class Form1
 						End If
 
 					End If
-					unload_the_ddm()
+					apply_ddm_boxes()
 				End If
 			End If 'ddm_changez
 			' Runs whether or not the drop-down changes were applied.
 			processit(39, 0, pro_file_name, False) 'extra checks for tree menus found (from ddm)
 
 			If nam_changez Then
-				update_lista()
+				save_name_list()
 				load_name_combo(True)
 			End If
 			If from_edit Then
@@ -572,8 +572,8 @@ Partial Public Class Form1
 
 			ElseIf taby.SelectedIndex = 4 Then
 				control = 888
-				set_nam_prefs()
-				loadup_the_dd()
+				clear_name_boxes()
+				load_ddm_boxes()
 				load_com_rec_edit()
 				map_menus()
 			Else
@@ -677,13 +677,13 @@ Partial Public Class Form1
 			control = 35
 			reset_map_mode()
 			map_mode = 1
-			dsp_entits(1)
+			dsp_plan_entities(1)
 			map_menus()
 		ElseIf control = 26 Then
 			control = 36
 			reset_map_mode()
 			map_mode = 3
-			dsp_entits(1)
+			dsp_plan_entities(1)
 		ElseIf control = 27 Then
 			control = 36
 			reset_map_mode()
@@ -721,8 +721,8 @@ Partial Public Class Form1
 				map_menus()
 			ElseIf taby.SelectedIndex = 4 Then
 				control = 888
-				set_nam_prefs()
-				loadup_the_dd()
+				clear_name_boxes()
+				load_ddm_boxes()
 				load_com_rec_edit()
 			ElseIf taby.SelectedIndex = 0 Then
 				control = 0
@@ -761,7 +761,7 @@ Partial Public Class Form1
 				' from_edit = 2 goes to the list-modify tab without closing the editor.
 				If from_edit = 2 Then 'user did not modify tree but did modify users drop down selections
 					control = 888
-					set_nam_prefs()
+					clear_name_boxes()
 					Exit Sub
 				End If
 
@@ -775,8 +775,8 @@ Partial Public Class Form1
 
 				control = 888
 				load_com_rec_edit()
-				loadup_the_dd()
-				set_nam_prefs()
+				load_ddm_boxes()
+				clear_name_boxes()
 			ElseIf taby.SelectedIndex = 1 Then
 				If close_edit(True) = False Then
 					lockout = True

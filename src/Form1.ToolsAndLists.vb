@@ -4,7 +4,7 @@ Partial Public Class Form1
 
     Private Sub np_r_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles np_r.Click
         If chk_latin_name() = False Then Exit Sub
-        If chk_duhpA(lat_tb.Text) <> "" Then
+        If find_latin_name(lat_tb.Text) <> "" Then
             do_message(3, 13)
             Exit Sub
         End If
@@ -30,7 +30,7 @@ Partial Public Class Form1
     End Function
     Private Sub np_a_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles np_a.Click
         If chk_latin_name() = False Then Exit Sub
-        If chk_duhpA(lat_tb.Text) <> "" Then
+        If find_latin_name(lat_tb.Text) <> "" Then
             do_message(3, 13)
             Exit Sub
         End If
@@ -51,8 +51,8 @@ Partial Public Class Form1
         If name_lb.SelectedIndex < 0 Then Exit Sub
         ' Loads the selected entry back into the two edit boxes, using part 1 for the Latin box
         ' and part 2 for the common box.
-        lat_tb.Text = matchak(CStr(name_lb.Items.Item(name_lb.SelectedIndex)), 1)
-        comm_tb.Text = matchak(CStr(name_lb.Items.Item(name_lb.SelectedIndex)), 2)
+        lat_tb.Text = get_name_part(CStr(name_lb.Items.Item(name_lb.SelectedIndex)), 1)
+        comm_tb.Text = get_name_part(CStr(name_lb.Items.Item(name_lb.SelectedIndex)), 2)
         place_name_panel()
     End Sub
     Private Sub np_e_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles np_e.Click
@@ -151,7 +151,7 @@ Partial Public Class Form1
         If do_mboxx(13, 0) = False Then Exit Sub
 
         ' Reloads the name list and marks it changed, so the edits from this session are replaced.
-        load_sort_namez(0)
+        load_name_list(0)
         place_name_panel()
         nam_changez = True
 
@@ -226,7 +226,7 @@ Partial Public Class Form1
         ppan.Visible = False
     End Sub
 
-    Private Sub toggle_ppan()
+    Private Sub toggle_paste_panel()
         If ppan.Visible = False Then
             ' AutoScrollPosition.Y is zero or negative, so negating it puts the panel at the top
             ' of the visible part of the scrolled view.
@@ -263,11 +263,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button45_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button45.Click
-        toggle_ppan()
+        toggle_paste_panel()
     End Sub
 
     Private Sub Button47_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button47.Click
-        toggle_ppan()
+        toggle_paste_panel()
     End Sub
 
     Private Sub rb10_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rb10.CheckStateChanged
@@ -315,7 +315,7 @@ Partial Public Class Form1
         control = 78
         taby.SelectedIndex = 1
     End Sub
-    Private Sub flip_ip()
+    Private Sub toggle_keyboard()
         If ip.Enabled = True Then
             ip.Enabled = False
         Else
@@ -324,35 +324,35 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button49_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button49.Click
-        flip_ip()
+        toggle_keyboard()
     End Sub
     Private Sub Button52_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button52.Click
-        flip_ip()
+        toggle_keyboard()
     End Sub
     Private Sub Button53_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button53.Click
-        flip_ip() : com_tbux.Focus()
+        toggle_keyboard() : com_tbux.Focus()
     End Sub
     Private Sub Button54_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button54.Click
-        flip_ip() : rec_tbux.Focus()
+        toggle_keyboard() : rec_tbux.Focus()
     End Sub
     Private Sub Button59_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button59.Click
-        flip_ip()
+        toggle_keyboard()
     End Sub
     Private Sub Button77_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button77.Click
-        flip_ip()
+        toggle_keyboard()
     End Sub
     Private Sub Button58_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button58.Click
-        flip_ip()
+        toggle_keyboard()
     End Sub
 
     Private Sub Button60_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button60.Click
-        flip_ip()
+        toggle_keyboard()
     End Sub
     Private Sub Button61_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button61.Click
-        flip_ip()
+        toggle_keyboard()
     End Sub
     Private Sub Button62_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button62.Click
-        flip_ip()
+        toggle_keyboard()
     End Sub
     Private Sub Button57_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button57.Click
         Clipboard.SetDataObject(rec_tbux.Text)
@@ -393,7 +393,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button64_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button64.Click
-        flip_ip()
+        toggle_keyboard()
     End Sub
 
     Private Sub MenuItem25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem25.Click
@@ -414,7 +414,7 @@ Partial Public Class Form1
             Try
                 aux_file_name = sd.FileName
                 processit(88, current_tree, pro_file_name, False)
-                dont_forget()
+                remind_save()
             Catch
                 MsgBox(Err.Description, MsgBoxStyle.Information, "File Error")
             End Try
@@ -647,7 +647,7 @@ Partial Public Class Form1
         tap_state = 0
     End Sub
 
-    Private Sub loadup_the_dd()
+    Private Sub load_ddm_boxes()
         fk1.Text = u1l.Text : dk1.Text = ""
         If u1c.Items.Count > 0 Then
             For gp_integer = 0 To u1c.Items.Count - 1
@@ -695,7 +695,7 @@ Partial Public Class Form1
     ''' puts a blank entry there. A combo with one item or fewer returns False and leaves temp_array
     ''' as it was.
     ''' </summary>
-    Private Function comp_ddmz(ByVal zig As System.Windows.Forms.ComboBox) As Boolean
+    Private Function find_removed_items(ByVal zig As System.Windows.Forms.ComboBox) As Boolean
 
         Dim aha As Short, gaaa() As String, gah As Short
         If zig.Items.Count > 1 Then
@@ -703,7 +703,7 @@ Partial Public Class Form1
                 ReDim temp_array(zig.Items.Count)
                 For aha = 1 To CShort(zig.Items.Count - 1)
                     temp_array(temp_array_count) = zig.Items(aha) : temp_array_count = CShort(temp_array_count + 1)
-                Next : comp_ddmz = True
+                Next : find_removed_items = True
                 Exit Function
             End If
             If temp_array_count <> 0 Then
@@ -723,7 +723,7 @@ Partial Public Class Form1
                 For aha = 0 To CShort(zig.Items.Count - 2)
                     If gaaa(aha) <> "" Then temp_array(temp_array_count) = gaaa(aha) : temp_array_count = CShort(temp_array_count + 1)
                 Next
-                If temp_array_count <> 0 Then comp_ddmz = True : Exit Function
+                If temp_array_count <> 0 Then find_removed_items = True : Exit Function
 
             End If
         End If
@@ -733,7 +733,7 @@ Partial Public Class Form1
     ''' fill_ddm_combo fills a combo from temp_array. Each convert_ddm call must therefore come right
     ''' before its own fill_ddm_combo, or a combo gets the previous list.
     ''' </summary>
-    Private Sub unload_the_ddm()
+    Private Sub apply_ddm_boxes()
         u1l.Text = Trim(fk1.Text) : convert_ddm(dk1.Text) : fill_ddm_combo(u1c)
         u2l.Text = Trim(fk2.Text) : convert_ddm(dk2.Text) : fill_ddm_combo(u2c)
         u3l.Text = Trim(fk3.Text) : convert_ddm(dk3.Text) : fill_ddm_combo(u3c)
@@ -744,8 +744,8 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' The list always starts with a blank entry, even when temp_array is empty. comp_ddmz and
-    ''' loadup_the_dd both rely on that leading blank.
+    ''' The list always starts with a blank entry, even when temp_array is empty. find_removed_items and
+    ''' load_ddm_boxes both rely on that leading blank.
     ''' </summary>
     Private Sub fill_ddm_combo(ByVal az As System.Windows.Forms.ComboBox)
         Dim gah As Short

@@ -9,7 +9,7 @@ Partial Public Class Form1
     ''' rest. Sine drives x and cosine drives y, so 0 degrees points north. For example, 45 degrees
     ''' with east 2000 and north 1000 gives pixel_x about 1414 and pixel_y about 707.
     ''' </summary>
-    Friend Sub get_csp_nomod(ByVal sank As Single)
+    Friend Sub get_spread_point(ByVal sank As Single)
         If sank < 91 Then
             pixel_x = Math.Sin(sank * one_degree) * east
             pixel_y = Math.Cos(sank * one_degree) * north
@@ -39,7 +39,7 @@ Partial Public Class Form1
         tx2 = False
         ' Map modes 20 and 30 draw the group being built before any trees.
         If map_mode = 20 Or map_mode = 30 Then
-            dsp_grup(0, 0, False, bog)
+            dsp_group(0, 0, False, bog)
         End If
         If sup = True Then
             If map_showuc.Checked = True Or map_showc.Checked = True Or map_showr.Checked = True Then
@@ -55,7 +55,7 @@ Partial Public Class Form1
                         If gp_integer <> current_tree Then tx2 = False
                     End If
                     If tx2 = True Then
-                        load_grup(1)
+                        load_group(1)
                         goout = True
                         If group_tot(1) = 1 Then
                             If ar(0, 0) = "T" Then
@@ -87,7 +87,7 @@ Partial Public Class Form1
                                                 south = Int(Val(ar(11, 0)) * 1000)
                                                 east = Int(Val(ar(12, 0)) * 1000)
                                                 west = Int(Val(ar(13, 0)) * 1000)
-                                                dsp_sprd(ix1, iy1, Drawing.Color.Green)
+                                                dsp_spread(ix1, iy1, Drawing.Color.Green)
                                             End If
                                             ' The axis lines are drawn for both the circle and the
                                             ' irregular outline.
@@ -110,13 +110,13 @@ Partial Public Class Form1
                                                     south = Int(Val(ar(19, 0)) * 1000)
                                                     east = Int(Val(ar(20, 0)) * 1000)
                                                     west = Int(Val(ar(21, 0)) * 1000)
-                                                    dsp_sprd(ix1, iy1, Drawing.Color.Maroon)
+                                                    dsp_spread(ix1, iy1, Drawing.Color.Maroon)
                                                 End If
                                             End If
                                         End If
                                         If map_showr.Checked = True Then
-                                            ix2 = get_tpzz(True)
-                                            ' A zero from get_tpzz means there is no radius to
+                                            ix2 = get_tpz_radius(True)
+                                            ' A zero from get_tpz_radius means there is no radius to
                                             ' draw.
                                             If ix2 <> 0 Then
                                                 do_a_circla(ix1, iy1, ix2, Drawing.Color.Magenta, 2 / divi_facta)
@@ -140,14 +140,14 @@ Partial Public Class Form1
             Call get_seggy_curr(0)
             ' The current tree is loaded before and after its record is drawn, with the second
             ' argument 0 and then 1.
-            If current_tree = gp_integer Then load_avtree(False, 0)
+            If current_tree = gp_integer Then hold_tree_details(False, 0)
             tx2 = True
             If conly = True Then
                 If gp_integer <> current_tree Then tx2 = False
             End If
             If tx2 = True Then
                 do_strip = True
-                load_grup(1)
+                load_group(1)
                 If group_tot(1) = 1 Then
                     ix1 = group_plot(1, 0, 0)
                     iy1 = group_plot(1, 0, 1)
@@ -163,10 +163,10 @@ Partial Public Class Form1
                         ' or Z. The doubled codes AA and ZZ add a second shape.
                         If moderation = 0 Then
                             If sfo.Checked = True Then
-                                do_af_fcircle(ix1, iy1, (blobb_size / zoom_rate), get_cat_cola(ar(8, 0)))
+                                do_af_fcircle(ix1, iy1, (blobb_size / zoom_rate), get_cat_colour(ar(8, 0)))
                             Else
                                 gp_pen.Width = Int(5 / divi_facta)
-                                do_af_cat_circle(ix1, iy1, (blobb_size / zoom_rate), get_cat_cola(ar(8, 0)))
+                                do_af_cat_circle(ix1, iy1, (blobb_size / zoom_rate), get_cat_colour(ar(8, 0)))
                             End If
                         End If
                         If moderation = 1 Then
@@ -183,7 +183,7 @@ Partial Public Class Form1
                         ' The current tree is labelled red on black, or black on white when bog is
                         ' set. Other trees are always black on white.
                         If gp_integer = current_tree Then
-                            load_avtree(False, 1)
+                            hold_tree_details(False, 1)
                             mode_col = Drawing.Color.Red
                             mode_strip = Drawing.Color.Black
                             do_strip = True
@@ -213,7 +213,7 @@ Partial Public Class Form1
                         End If
                         If map_showr.Checked = True Then
                             mode_col = Drawing.Color.DarkOrange
-                            ix2 = get_tpzz(True)
+                            ix2 = get_tpz_radius(True)
                             If ix2 <> 0 Then
                                 ' Converts back to metres at two decimals, so 5250 shows as
                                 ' "5.25m".
@@ -223,20 +223,20 @@ Partial Public Class Form1
                     End If
                 End If
                 ' Groups of more than one point skip the view-bounds test. An ar(27,0) of "B"
-                ' selects the first dsp_grup argument.
+                ' selects the first dsp_group argument.
                 If group_tot(1) > 1 Then
                     goout = True
                     If ar(27, 0) = "B" Then
                         If gp_integer = current_tree Then
-                            Call dsp_grup(1, 1, True, bog)
+                            Call dsp_group(1, 1, True, bog)
                         Else
-                            Call dsp_grup(1, 1, False, bog)
+                            Call dsp_group(1, 1, False, bog)
                         End If
                     Else
                         If gp_integer = current_tree Then
-                            Call dsp_grup(0, 1, True, bog)
+                            Call dsp_group(0, 1, True, bog)
                         Else
-                            Call dsp_grup(0, 1, False, bog)
+                            Call dsp_group(0, 1, False, bog)
                         End If
                     End If
                 End If
@@ -263,7 +263,7 @@ Partial Public Class Form1
         ' gp_pen is shared, so its width goes back to 1 for later drawing.
         gp_pen.Width = 1
     End Sub
-    Private Function get_cat_cola(ByVal dr As String) As System.Drawing.Color
+    Private Function get_cat_colour(ByVal dr As String) As System.Drawing.Color
         ' Both an empty and an unrecognised category give dark magenta.
         If dr = "" Then Return Drawing.Color.DarkMagenta
         If Mid(dr, 1, 1) = "A" Then Return Drawing.Color.Green
@@ -454,14 +454,14 @@ Partial Public Class Form1
         If current_tree <> (alb.SelectedIndex + 1) Then
             current_tree = alb.SelectedIndex + 1
 
-            Call do_count_laba()
+            Call dsp_count_label()
 
             update_map = True
-            load_avtree(True, 0)
+            hold_tree_details(True, 0)
         End If
 
     End Sub
-    Private Sub do_count_laba()
+    Private Sub dsp_count_label()
 
         ' Shows position, total and file, for example "3/12   survey.aqs".
         main_lab.Text = current_tree & "/" & total_trees & "   " & main_file_name
@@ -509,7 +509,7 @@ Partial Public Class Form1
         End If
 
         ' Runs even when the dialog was cancelled.
-        Call do_count_laba()
+        Call dsp_count_label()
 
     End Sub
 
@@ -542,18 +542,18 @@ Partial Public Class Form1
     ''' Returns 0 only when the read succeeds and the id is one of the two accepted values.
     ''' Otherwise it returns 1 after message 17 for an unknown id or 18 for a failed read.
     ''' </summary>
-    Private Function chk_ida() As Byte
+    Private Function chk_file_id() As Byte
         If processit(34, 0, pro_file_name, False) = 0 Then
             If last_read_id = file_idd Or last_read_id = old_file_id Then
-                chk_ida = 0
+                chk_file_id = 0
             Else
                 Call do_message(3, 17)
-                chk_ida = 1
+                chk_file_id = 1
                 Exit Function
             End If
         Else
             Call do_message(3, 18)
-            chk_ida = 1
+            chk_file_id = 1
             Exit Function
         End If
 

@@ -131,7 +131,7 @@ Partial Public Class Form1
     Private Sub Button72_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button72.Click
         ' Toggling the input panel can take focus away, so the last edited box is focused again
         ' afterwards.
-        flip_ip()
+        toggle_keyboard()
         refocus_user_field()
     End Sub
 
@@ -293,7 +293,7 @@ Partial Public Class Form1
         map_menus()
 
     End Sub
-    Private Sub clr_user_crossoverz()
+    Private Sub clr_user_crossovers()
         user_circlez(0, 3) = 0
         user_circlez(0, 4) = 0
 
@@ -304,11 +304,11 @@ Partial Public Class Form1
     Private Sub Button78_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button78.Click
         ' A True result from either check stops the entry with nothing stored. Only text that
         ' parses and falls within 1 to 250 gets past both.
-        If chk_numa_legal(ert.Text, 100, 1) Then
+        If chk_num_chars(ert.Text, 100, 1) Then
             Exit Sub
 
         End If
-        If chk_numa_range(ert.Text, 100, 1, 250) Then
+        If chk_num_range(ert.Text, 100, 1, 250) Then
             Exit Sub
 
         End If
@@ -321,7 +321,7 @@ Partial Public Class Form1
         user_circlez(map_mode - 310, 2) = picked_yy
         ' Old crossing points are wiped before anything else. A circle that moves so that it no
         ' longer overlaps the other then keeps no stale points.
-        clr_user_crossoverz()
+        clr_user_crossovers()
         ' A radius of 0 means that circle has not been placed, so crossings are only looked for
         ' once both circles exist.
         If (user_circlez(0, 0) = 0) = False And (user_circlez(1, 0) = 0) = False Then
@@ -452,14 +452,14 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button80_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button80.Click
-        Call flip_ip()
+        Call toggle_keyboard()
 
     End Sub
 
     Private Sub MenuItem41_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem41.Click
         ' Both circles are removed and circle-entry mode is left. The map is then redrawn without
         ' them.
-        clr_user_circlez()
+        clr_user_circles()
         ent_box.Visible = False
         ip.Enabled = False
         map_mode = 0
@@ -518,7 +518,7 @@ Partial Public Class Form1
             Exit Sub
 
         End If
-        loadup_the_dd()
+        load_ddm_boxes()
 
     End Sub
 
@@ -580,7 +580,7 @@ Partial Public Class Form1
 
         End If
         ' Only the editable fields are reset here. The labels and combos keep their contents.
-        user_defa(True)
+        reset_user_fields(True)
 
 
     End Sub
@@ -588,7 +588,7 @@ Partial Public Class Form1
     ''' fc False puts the five labels back to their default names and empties their pick lists. fc
     ''' True resets the editable field names and clears the default text boxes.
     ''' </summary>
-    Private Sub user_defa(ByVal fc As Boolean)
+    Private Sub reset_user_fields(ByVal fc As Boolean)
         If fc = False Then
             u1l.Text = u1l_defs
             If u1c.Items.Count > 0 Then
@@ -733,7 +733,7 @@ Partial Public Class Form1
 
         End If
         ' The lists are redrawn after the defaults are applied.
-        set_default_prefa()
+        set_default_prefs()
         dsp_lista()
 
 
@@ -809,12 +809,12 @@ Partial Public Class Form1
     End Sub
 
     Private Sub abg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles abg.Click
-        Call toggle_ppan()
+        Call toggle_paste_panel()
 
     End Sub
 
     Private Sub aby_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aby.Click
-        flip_ip()
+        toggle_keyboard()
 
     End Sub
 
@@ -827,12 +827,12 @@ Partial Public Class Form1
     End Sub
 
     Private Sub abg2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles abg2.Click
-        Call toggle_ppan()
+        Call toggle_paste_panel()
 
     End Sub
 
     Private Sub aby2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles aby2.Click
-        Call flip_ip()
+        Call toggle_keyboard()
     End Sub
 
     Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
@@ -882,7 +882,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button82_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button82.Click
-        flip_ip()
+        toggle_keyboard()
 
     End Sub
 
@@ -1008,9 +1008,9 @@ Partial Public Class Form1
     Private Sub Button87_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button87.Click
         If MsgBox("Clear All?", MsgBoxStyle.YesNo, "Name List") = MsgBoxResult.Yes Then
             name_lib.Items.Clear()
-            ' upd_nama runs after clearing so that whatever depends on the name list follows the
+            ' upd_name_count runs after clearing so that whatever depends on the name list follows the
             ' empty list.
-            upd_nama()
+            upd_name_count()
 
         End If
 
@@ -1124,7 +1124,7 @@ Partial Public Class Form1
         End If
         ' The name list is reloaded and the menus rebuilt. nam_changez is then set so the reload
         ' counts as an unsaved change.
-        load_sort_namez(2)
+        load_name_list(2)
         place_name_panel()
         nam_changez = True
     End Sub

@@ -262,7 +262,7 @@ Partial Module main_sec
     Friend Const gurr_fsb As Short = 44
     Friend Const gurr_sp6 As Short = 45
 
-    Friend Sub load_upa_part2(ByVal jaz As String, ByVal voodoo As Byte)
+    Friend Sub parse_codes(ByVal jaz As String, ByVal voodoo As Byte)
         commy_cbx_count = 0
         reccy_cbx_count = 0
         Dim is_alt As Boolean
@@ -771,7 +771,7 @@ Partial Module main_sec
         Return result
     End Function
 
-    Friend Sub sortem()
+    Friend Sub sort_names()
         Dim swapped As Boolean = True
         If Form1.name_lb.Items.Count > 2 Then
             While swapped
@@ -802,7 +802,7 @@ Partial Module main_sec
         map_link_path = ""
     End Sub
 
-    Friend Function get_nut(ByVal jaz As String, ByVal woch As Byte) As String
+    Friend Function get_codes_text(ByVal jaz As String, ByVal woch As Byte) As String
         Dim token As String
         Dim result As String = ""
         If jaz <> "" Then
@@ -811,13 +811,13 @@ Partial Module main_sec
                 If Mid(jaz, gp_short, 1) = "?" Then
                     If woch = 2 Then
                         If Mid(token, 1, 1) <> "@" Then
-                            token = get_tubz(CShort(Val(token)), woch)
+                            token = get_code_label(CShort(Val(token)), woch)
                             If token <> "" Then
                                 result = result & token & ". "
                             End If
                         End If
                     Else
-                        token = get_tubz(CShort(Val(token)), woch)
+                        token = get_code_label(CShort(Val(token)), woch)
                         If token <> "" Then
                             result = result & token & ". "
                         End If
@@ -836,14 +836,14 @@ Partial Module main_sec
         File.Delete(pcme)
     End Sub
 
-    Friend Function get_daka(ByVal fg As String, ByVal fis As Short) As String
+    Friend Function get_flag_char(ByVal fg As String, ByVal fis As Short) As String
         If Len(fg) < fis Then
             Return ""
         End If
         Return Mid(fg, fis, 1).ToUpper()
     End Function
 
-    Friend Function chk_completa(ByVal ct As Byte) As Byte
+    Friend Function get_missing_code(ByVal ct As Byte) As Byte
         Dim missing As Byte = 0
         Dim xy_missing As Byte = 0
         If ar(0, 0) = "" Then
@@ -946,9 +946,9 @@ Partial Module main_sec
         tp = ""
         If vip = 0 Or vip = 3 Then
             If woof Then
-                tp &= get_nut(ar(35, 0), 2)
+                tp &= get_codes_text(ar(35, 0), 2)
             Else
-                tp &= get_nut(edi_ale_z, 2)
+                tp &= get_codes_text(edi_ale_z, 2)
             End If
         End If
         If vip = 0 And Not tp = "" Then
@@ -956,10 +956,10 @@ Partial Module main_sec
         End If
         If vip = 0 Or vip = 1 Then
             If woof Then
-                tp &= get_nut(ar(33, 0), 0)
+                tp &= get_codes_text(ar(33, 0), 0)
                 tp &= ar(31, 0)
             Else
-                tp &= get_nut(edi_com_z, 0)
+                tp &= get_codes_text(edi_com_z, 0)
                 tp &= convert_cr_bak(edi_com)
             End If
         End If
@@ -969,17 +969,17 @@ Partial Module main_sec
         End If
         If vip = 0 Or vip = 2 Then
             If woof Then
-                tp &= get_nut(ar(34, 0), 1)
+                tp &= get_codes_text(ar(34, 0), 1)
                 tp &= ar(32, 0)
             Else
-                tp &= get_nut(edi_rec_z, 1)
+                tp &= get_codes_text(edi_rec_z, 1)
                 tp &= convert_cr_bak(edi_rec)
             End If
         End If
         Return tp
     End Function
 
-    Friend Sub load_grup(ByVal goom As Byte)
+    Friend Sub load_group(ByVal goom As Byte)
         Dim pos As Short
         Dim axis As Byte = 0
         Dim token As String = ""
@@ -1182,7 +1182,7 @@ Partial Module main_sec
         Return 1
     End Function
 
-    Friend Sub dont_forget()
+    Friend Sub remind_save()
         If changes Then
             MsgBox("Dont forget to save your Schedule with the [File-Save] drop down menu.", MsgBoxStyle.Information, "Save File")
         End If
@@ -1303,7 +1303,7 @@ Partial Module main_sec
                                         If ar(36 + k, 1) <> "" AndAlso Not in_menu(ar(36 + k, 1), k) Then ar(36 + k, 1) = ""
                                     Next
                                 End If
-                                If a = 445 And get_daka(ar(42, 1), 2) = "U" Then
+                                If a = 445 And get_flag_char(ar(42, 1), 2) = "U" Then
                                     ' Unresolved becomes OvR: the diameter is used as given.
                                     ar(42, 1) = Left(ar(42, 1) & "#####", 5)
                                     Mid(ar(42, 1), 2, 1) = "O"
@@ -1340,7 +1340,7 @@ Partial Module main_sec
                             If a = 7 AndAlso b >= 0 AndAlso b <= 8 AndAlso ar(0, 1) = Mid("TGSMRBWKH", b + 1, 1) Then
                                 If Val(ar(1, 1)) > result Then result = CInt(Val(ar(1, 1)))
                             End If
-                            If a = 444 And get_daka(ar(42, 1), 2) = "U" Then result = result + 1
+                            If a = 444 And get_flag_char(ar(42, 1), 2) = "U" Then result = result + 1
                             If a = 509 Then
                                 mark_qlist(ar(33, 1), commy_cbx)
                                 mark_qlist(ar(34, 1), reccy_cbx)
@@ -1511,7 +1511,7 @@ Partial Module main_sec
                 For Each n As String In Split(ar(2, 0), ",")
                     If Trim(n) = "" Then Continue For
                     If result <> "" Then result &= "; "
-                    If col = "Name" Then result &= matchak(n, 0) Else result &= matchak(n, 1)
+                    If col = "Name" Then result &= get_name_part(n, 0) Else result &= get_name_part(n, 1)
                 Next
                 Return result
             Case "Diameter"
@@ -1520,14 +1520,14 @@ Partial Module main_sec
                 If idx = 0 Then Return ""
                 Return CStr(idx)
             Case "Comments"
-                Return Replace(get_nut(ar(33, 0), 0) & ar(31, 0), "^", " ")
+                Return Replace(get_codes_text(ar(33, 0), 0) & ar(31, 0), "^", " ")
             Case "Recommendations"
-                Return Replace(get_nut(ar(34, 0), 1) & ar(32, 0), "^", " ")
+                Return Replace(get_codes_text(ar(34, 0), 1) & ar(32, 0), "^", " ")
             Case "Flags"
-                Return Replace(get_nut(ar(35, 0), 2), "^", " ")
+                Return Replace(get_codes_text(ar(35, 0), 2), "^", " ")
             Case "RPR", "RPR - 2", "RPA", "RPA - 2"
                 Try
-                    gp_double = get_tpzz(Mid(col, 4) <> " - 2") / 1000
+                    gp_double = get_tpz_radius(Mid(col, 4) <> " - 2") / 1000
                 Catch ex As Exception
                     Return ""
                 End Try
@@ -2227,7 +2227,7 @@ Partial Module main_sec
         Return 0
     End Function
 
-    Friend Function matchak(ByVal fc As String, ByVal wig As Byte) As String
+    Friend Function get_name_part(ByVal fc As String, ByVal wig As Byte) As String
         Dim pos As Short
         Dim prev_part As String = ""
         Dim ch As String = ""
@@ -2289,7 +2289,7 @@ Partial Module main_sec
         End Try
     End Sub
 
-    Friend Sub update_lista()
+    Friend Sub save_name_list()
         Try
             File.Copy(name_file, name_file2, True)
         Catch ex As Exception
@@ -2309,11 +2309,11 @@ Partial Module main_sec
         End Try
     End Sub
 
-    Friend Function chk_duhpA(ByVal wam As String) As String
+    Friend Function find_latin_name(ByVal wam As String) As String
         wam = Trim(wam)
         Dim idx As Integer
         For idx = 0 To Form1.name_lb.Items.Count - 1
-            tp = matchak(CStr(Form1.name_lb.Items(idx)), 1)
+            tp = get_name_part(CStr(Form1.name_lb.Items(idx)), 1)
             If wam.ToUpper() = tp.ToUpper() Then
                 Return CStr(Form1.name_lb.Items(idx))
             End If
@@ -2333,7 +2333,7 @@ Partial Module main_sec
         Return result
     End Function
 
-    Friend Function get_tpzz(ByVal uh As Boolean) As Short
+    Friend Function get_tpz_radius(ByVal uh As Boolean) As Short
         If Not ar(7, 0) = "" And Not ar(9, 0) = "" Then
             Dim tpz As Integer
             Dim max_m As Short
@@ -2361,10 +2361,10 @@ Partial Module main_sec
     End Function
 
     Friend Function get_tpz_text() As String
-        Return CStr(Math.Round(get_tpzz(True) / 1000, 1)) & "m"
+        Return CStr(Math.Round(get_tpz_radius(True) / 1000, 1)) & "m"
     End Function
 
-    Friend Function get_tubz(ByVal nano As Short, ByVal wich As Byte) As String
+    Friend Function get_code_label(ByVal nano As Short, ByVal wich As Byte) As String
         If wich = 2 Then
             If nano > 15 Then
                 Return ""
@@ -2471,19 +2471,19 @@ Partial Module main_sec
         Return total
     End Function
 
-    Friend Sub clr_mapa_xywh()
+    Friend Sub clr_map_extent()
         load_map_x1 = 0
         load_map_x2 = 0
         load_map_y1 = 0
         load_map_y2 = 0
     End Sub
 
-    Friend Sub clear_plana_array()
+    Friend Sub clear_plan_entities()
         ent_stak_total = 0
         ReDim ent_stak(3, 0)
     End Sub
 
-    Friend Function loada_aqf(ByVal cux As String) As Byte
+    Friend Function load_aqf(ByVal cux As String) As Byte
         Dim br As BinaryReader
         Dim stage As String
         Dim ent_idx As Integer
@@ -2541,8 +2541,8 @@ Partial Module main_sec
                         line_start = ent_idx
                         line_count = 0
                     End If
-                    update_siza(x1, y1, 0)
-                    update_siza(x2, y2, 0)
+                    grow_map_extent(x1, y1, 0)
+                    grow_map_extent(x2, y2, 0)
                     ent_stak(0, ent_idx) = x1
                     ent_stak(1, ent_idx) = y1
                     ent_stak(2, ent_idx) = x2
@@ -2558,7 +2558,7 @@ Partial Module main_sec
                         circle_starta = ent_idx
                         circle_count = 0
                     End If
-                    update_siza(x1, y1, x2)
+                    grow_map_extent(x1, y1, x2)
                     ent_stak(0, ent_idx) = x1
                     ent_stak(1, ent_idx) = y1
                     ent_stak(2, ent_idx) = x2
@@ -2576,7 +2576,7 @@ Partial Module main_sec
                         point_start = ent_idx
                         point_count = 0
                     End If
-                    update_siza(x1, y1, 0)
+                    grow_map_extent(x1, y1, 0)
                     ent_stak(0, ent_idx) = x1
                     ent_stak(1, ent_idx) = y1
                     ent_stak(3, ent_idx) = 0
@@ -2650,7 +2650,7 @@ Partial Module main_sec
                         insert_starta = ent_idx
                         insert_counta = 0
                     End If
-                    update_siza(x1, y1, 0)
+                    grow_map_extent(x1, y1, 0)
                     ent_stak(0, ent_idx) = x1
                     ent_stak(1, ent_idx) = y1
                     ent_stak(3, ent_idx) = 1
@@ -2666,8 +2666,8 @@ Partial Module main_sec
                         line_start = ent_idx
                         line_count = 0
                     End If
-                    update_siza(x1, y1, 0)
-                    update_siza(x2, y2, 0)
+                    grow_map_extent(x1, y1, 0)
+                    grow_map_extent(x2, y2, 0)
                     ent_stak(0, ent_idx) = x1
                     ent_stak(1, ent_idx) = y1
                     ent_stak(2, ent_idx) = x2
@@ -2683,7 +2683,7 @@ Partial Module main_sec
                         circle_starta = ent_idx
                         circle_count = 0
                     End If
-                    update_siza(x1, y1, x2)
+                    grow_map_extent(x1, y1, x2)
                     ent_stak(0, ent_idx) = x1
                     ent_stak(1, ent_idx) = y1
                     ent_stak(2, ent_idx) = x2
@@ -2701,7 +2701,7 @@ Partial Module main_sec
                         point_start = ent_idx
                         point_count = 0
                     End If
-                    update_siza(x1, y1, 0)
+                    grow_map_extent(x1, y1, 0)
                     ent_stak(0, ent_idx) = x1
                     ent_stak(1, ent_idx) = y1
                     ent_stak(3, ent_idx) = 0
@@ -2737,7 +2737,7 @@ read_err:
         Return 1
     End Function
 
-    Private Sub update_siza(ByVal ex1 As Double, ByVal ey1 As Double, ByVal ez1 As Double)
+    Private Sub grow_map_extent(ByVal ex1 As Double, ByVal ey1 As Double, ByVal ez1 As Double)
         If Not load_map_stata Then
             load_map_x1 = ex1
             load_map_x2 = ex1
@@ -2759,7 +2759,7 @@ read_err:
         load_map_stata = True
     End Sub
 
-    Friend Function get_multi_vala22(ByVal fg As Double, ByVal jp As Short) As Integer
+    Friend Function calc_equal_stems_dia(ByVal fg As Double, ByVal jp As Short) As Integer
         If jp < 0 Then
             Return 0
         End If
