@@ -90,11 +90,11 @@ Partial Public Class Form1
     End Function
 
     Friend Sub set_field_shown()
-        'simple sub to make sure dizzpa array matches items listed 
+        'simple sub to make sure field_shown array matches items listed 
         'in AFT list box (aft.items.item(index)).. afs.items.item(index)
 
         For gp_short = 0 To 17
-            dizzpa(gp_short) = False
+            field_shown(gp_short) = False
         Next
 
         If aft.Items.Count = 0 Then Exit Sub
@@ -104,7 +104,7 @@ Partial Public Class Form1
             For gp_byte = 0 To 17
                 ' afs must hold at least 18 items. Flag n is set when afs item n matches any item
                 ' in aft.
-                If afs.Items.Item(gp_byte) = aft.Items.Item(gp_short) Then dizzpa(gp_byte) = True
+                If afs.Items.Item(gp_byte) = aft.Items.Item(gp_short) Then field_shown(gp_byte) = True
             Next
 
         Next
@@ -118,7 +118,7 @@ Partial Public Class Form1
 
         If Trim(stt) = "" Then
             tp = "Error in " & field_txt(anti)
-            tp = tp & " , no text is present.  " & gm
+            tp = tp & " , no text is present.  " & tip_text
             MsgBox(tp, MsgBoxStyle.Critical, "Error in Edit Data")
             Return True
         End If
@@ -285,7 +285,7 @@ cont_loop:
         End If
 
         gpiloop = 10
-        map_stata = True
+        map_loaded = True
         map_mode = 0
 
 
@@ -353,7 +353,7 @@ msg_err:
     Private Function open_plan(ByVal cx As Byte) As Boolean
         'cx = 0 - use od /npala file
         'cx = 1 - valbefen_plan.aqf
-        If map_stata Then
+        If map_loaded Then
             ' Asks before replacing a map that is already open. A No leaves the current map in
             ' place.
             If do_mboxx(11, 1) = False Then Return False
@@ -383,10 +383,10 @@ msg_err:
 
     Private Sub hsb_ValueChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles hsb.ValueChanged
         If avoid Then Exit Sub
-        ' While a map draw is running, a scroll only sets hava_event to 1, so dsp_map is not
+        ' While a map draw is running, a scroll only sets draw_interrupt to 1, so dsp_map is not
         ' entered a second time.
         If map_running Then
-            hava_event = 1
+            draw_interrupt = 1
         Else
             Call dsp_map()
         End If
@@ -395,7 +395,7 @@ msg_err:
     Private Sub vsb_ValueChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles vsb.ValueChanged
         If avoid Then Exit Sub
         If map_running Then
-            hava_event = 1
+            draw_interrupt = 1
         Else
             Call dsp_map()
         End If

@@ -31,15 +31,15 @@ Partial Public Class Form1
         ' If both are checked, 5000 applies.
         If show_5000.Checked = True Then threshold = 5000
         ' Starts at 1 so the loop always runs at least once.
-        hava_event = 1
+        draw_interrupt = 1
         map_running = True
         map_menus()
-        ' Loops until a pass finishes without hava_event being set again during drawing; each
+        ' Loops until a pass finishes without draw_interrupt being set again during drawing; each
         ' restart reads the scroll bars anew so the latest view is drawn.
-        While hava_event = 1
+        While draw_interrupt = 1
             apb_gra.Clear(Color.White)
 
-            hava_event = 0
+            draw_interrupt = 0
             view_x = hsb.Value
             view_y = vsb.Value
             ' The visible map window in map units, centred on the scroll values. Example: width
@@ -48,16 +48,16 @@ Partial Public Class Form1
             smap_y1 = view_y - apb.Height / 2 * zoom_rate
             smap_x2 = view_x + apb.Width / 2 * zoom_rate
             smap_y2 = view_y + apb.Height / 2 * zoom_rate
-            If map_stata = True Then
+            If map_loaded = True Then
                 If dsp_map_trees(True, False, False) = True Then apb.Refresh()
                 dsp_plan_entities(0)
                 ' The second tree pass runs only when the entity pass was not interrupted, so a
                 ' restarted view does not redraw trees needlessly.
-                If hava_event = 0 Then dsp_map_trees(False, False, False)
+                If draw_interrupt = 0 Then dsp_map_trees(False, False, False)
             End If
             apb.Refresh()
         End While
-        hava_event = 0
+        draw_interrupt = 0
         map_running = False
         map_menus()
     End Sub
@@ -185,7 +185,7 @@ Partial Public Class Form1
         hold_cur_mxy = ar(27, 0)
     End Sub
     Private Sub dsp_map_extras(ByVal wot As Short)
-        If map_stata = False Then Exit Sub
+        If map_loaded = False Then Exit Sub
         map_menus()
         If wot = 0 Then
             If map_mode = 20 Or map_mode = 30 Then
@@ -276,9 +276,9 @@ Partial Public Class Form1
         Next gp_integer
         If ent_stak_total = 0 Then Exit Sub
         ent_col = Color.Black
-        If map_koli = 1 Then ent_col = Color.DimGray
-        If map_koli = 2 Then ent_col = Color.Brown
-        If map_koli = 3 Then ent_col = Color.CadetBlue
+        If plan_colour = 1 Then ent_col = Color.DimGray
+        If plan_colour = 2 Then ent_col = Color.Brown
+        If plan_colour = 3 Then ent_col = Color.CadetBlue
         If dubi = 0 Then set_info(2)
         gp_integer2 = 0
         Dim nutty As Integer = 500
@@ -410,10 +410,10 @@ Partial Public Class Form1
     Private Function chk_draw_stop(ByVal duba As Byte) As Boolean
         'duba 0=maped duba 1=other
         If duba = 0 Then
-            ' Pumping messages here lets a tap or scroll set hava_event while the map is still
+            ' Pumping messages here lets a tap or scroll set draw_interrupt while the map is still
             ' drawing; a nonzero value stops this pass so dsp_map can restart it.
             Application.DoEvents()
-            If hava_event <> 0 Then chk_draw_stop = True : Exit Function
+            If draw_interrupt <> 0 Then chk_draw_stop = True : Exit Function
             ' The And is bitwise, so the label and canvas update only when the low eight bits of
             ' the counter are zero, i.e. once every 256 drawn items (0, 256, 512 and so on).
             If gp_integer2 And 255 Then
@@ -503,7 +503,7 @@ Partial Public Class Form1
         End If
     End Sub
     Private Sub dsp_map_label() 'lower label
-        If map_stata = False Then
+        If map_loaded = False Then
             set_info(0)
             mil.Text = "Select Map>Load to Load a Map File"
             mil.Refresh() 'reset labaxa

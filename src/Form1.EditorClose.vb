@@ -80,8 +80,8 @@ Partial Public Class Form1
             tg = (ar(0, 0) = "T" Or ar(0, 0) = "G")
             If tg Then
                 If pref_tab_np.Checked AndAlso edi_bad(ar(2, 0), 4, 0) Then Return False
-                If dizzpa(0) AndAlso edi_bad(ar(3, 0), 2, 0) Then Return False
-                If dizzpa(1) Then
+                If field_shown(0) AndAlso edi_bad(ar(3, 0), 2, 0) Then Return False
+                If field_shown(1) Then
                     If edi_bad(ar(9, 0), 8, 0) Then Return False
                     If ar(9, 0).ToUpper = "MS" And dia_ov_cb.Checked = False Then
                         do_message(2, 4)
@@ -93,9 +93,9 @@ Partial Public Class Form1
                         Return False
                     End If
                 End If
-                If dizzpa(2) AndAlso edi_bad(ar(4, 0), 5, height_upper_limit) Then Return False
-                If dizzpa(3) AndAlso edi_bad(ar(6, 0), 23, height_upper_limit) Then Return False
-                If dizzpa(4) Then
+                If field_shown(2) AndAlso edi_bad(ar(4, 0), 5, height_upper_limit) Then Return False
+                If field_shown(3) AndAlso edi_bad(ar(6, 0), 23, height_upper_limit) Then Return False
+                If field_shown(4) Then
                     If ar(5, 0) = "" Then
                         If ar(44, 0) = "" AndAlso edi_bad("", 6, 0) Then Return False
                     ElseIf edi_bad(ar(5, 0), 6, lheight_upper_limit) Then
@@ -106,19 +106,19 @@ Partial Public Class Form1
                         Return False
                     End If
                 End If
-                If dizzpa(5) AndAlso edi_bad(ar(8, 0), 1, 0) Then Return False
-                If dizzpa(6) AndAlso edi_bad(ar(29, 0), 20, 0) Then Return False
-                If dizzpa(7) AndAlso edi_bad(ar(28, 0), 19, 0) Then Return False
-                If dizzpa(8) AndAlso edi_bad(ar(41, 0), 32, 0) Then Return False
-                If dizzpa(9) AndAlso edi_bad(ar(43, 0), 33, 0) Then Return False
-                If dizzpa(10) AndAlso edi_bad(ar(30, 0), 21, 0) Then Return False
+                If field_shown(5) AndAlso edi_bad(ar(8, 0), 1, 0) Then Return False
+                If field_shown(6) AndAlso edi_bad(ar(29, 0), 20, 0) Then Return False
+                If field_shown(7) AndAlso edi_bad(ar(28, 0), 19, 0) Then Return False
+                If field_shown(8) AndAlso edi_bad(ar(41, 0), 32, 0) Then Return False
+                If field_shown(9) AndAlso edi_bad(ar(43, 0), 33, 0) Then Return False
+                If field_shown(10) AndAlso edi_bad(ar(30, 0), 21, 0) Then Return False
                 For gp_byte = 11 To 15
-                    If dizzpa(gp_byte) AndAlso edi_bad(ar(25 + gp_byte, 0), 24 + gp_byte, 0) Then Return False
+                    If field_shown(gp_byte) AndAlso edi_bad(ar(25 + gp_byte, 0), 24 + gp_byte, 0) Then Return False
                 Next
                 ' Crown spreads: N S E W (9-12) and the ultimate ones (24-27) on the NESW panel,
                 ' the diagonals (13-16, 28-31) on the NE/SE panel.
                 For gp_byte = 0 To 15
-                    If dizzpa(16 + (gp_byte \ 4) Mod 2) AndAlso edi_bad(ar(10 + gp_byte, 0), If(gp_byte < 8, 9, 16) + gp_byte, crown_upper_limit) Then Return False
+                    If field_shown(16 + (gp_byte \ 4) Mod 2) AndAlso edi_bad(ar(10 + gp_byte, 0), If(gp_byte < 8, 9, 16) + gp_byte, crown_upper_limit) Then Return False
                 Next
             End If
             If pref_tab_xyp.Checked AndAlso edi_bad(ar(26, 0), 17, 0) Then Return False

@@ -229,11 +229,11 @@ Partial Public Class Form1
             zam_but.Enabled = False
         End If
 
-        ' Zoom also needs map_stata, even when trees exist.
-        If map_stata = False Then zam_but.Enabled = False
+        ' Zoom also needs map_loaded, even when trees exist.
+        If map_loaded = False Then zam_but.Enabled = False
 
         ' Restore is offered only while the backup file exists on disk.
-        If System.IO.File.Exists(bak_file_nama) Then
+        If System.IO.File.Exists(bak_file_name) Then
             nres_but.Enabled = True
         Else
             nres_but.Enabled = False
@@ -358,24 +358,24 @@ Partial Public Class Form1
         tgl = 0
         ' A full rebuild is done whenever any of the four user heights is blank. When all four are
         ' set, only slots 1-4 are overwritten, so the list must already have been built.
-        If user_hgtza(0) = "" Or user_hgtza(1) = "" Or user_hgtza(2) = "" Or user_hgtza(3) = "" Then
+        If user_heights(0) = "" Or user_heights(1) = "" Or user_heights(2) = "" Or user_heights(3) = "" Then
             If hgt_combo.Items.Count <> 0 Then hgt_combo.Items.Clear()
 
             hgt_combo.Items.Add("")
-            If user_hgtza(0) <> "" Then
-                hgt_combo.Items.Add(user_hgtza(0))
+            If user_heights(0) <> "" Then
+                hgt_combo.Items.Add(user_heights(0))
                 tgl = tgl + 1
             End If
-            If user_hgtza(1) <> "" Then
-                hgt_combo.Items.Add(user_hgtza(1))
+            If user_heights(1) <> "" Then
+                hgt_combo.Items.Add(user_heights(1))
                 tgl = tgl + 1
             End If
-            If user_hgtza(2) <> "" Then
-                hgt_combo.Items.Add(user_hgtza(2))
+            If user_heights(2) <> "" Then
+                hgt_combo.Items.Add(user_heights(2))
                 tgl = tgl + 1
             End If
-            If user_hgtza(3) <> "" Then
-                hgt_combo.Items.Add(user_hgtza(3))
+            If user_heights(3) <> "" Then
+                hgt_combo.Items.Add(user_heights(3))
                 tgl = tgl + 1
             End If
             ' With any user heights the padding puts the first numeric height at index 6. With
@@ -392,10 +392,10 @@ Partial Public Class Form1
 
             Next
         Else
-            hgt_combo.Items.Item(1) = user_hgtza(0)
-            hgt_combo.Items.Item(2) = user_hgtza(1)
-            hgt_combo.Items.Item(3) = user_hgtza(2)
-            hgt_combo.Items.Item(4) = user_hgtza(3)
+            hgt_combo.Items.Item(1) = user_heights(0)
+            hgt_combo.Items.Item(2) = user_heights(1)
+            hgt_combo.Items.Item(3) = user_heights(2)
+            hgt_combo.Items.Item(4) = user_heights(3)
         End If
 
     End Sub
@@ -403,24 +403,24 @@ Partial Public Class Form1
     Private Sub load_uhgt_combo()
         Dim tgl As Byte
         tgl = 0
-        If user_uhgtz(0) = "" Or user_uhgtz(1) = "" Or user_uhgtz(2) = "" Or user_uhgtz(3) = "" Then
+        If user_uheights(0) = "" Or user_uheights(1) = "" Or user_uheights(2) = "" Or user_uheights(3) = "" Then
             If uhgt_combo.Items.Count <> 0 Then uhgt_combo.Items.Clear()
 
             uhgt_combo.Items.Add("")
-            If user_uhgtz(0) <> "" Then
-                uhgt_combo.Items.Add(user_uhgtz(0))
+            If user_uheights(0) <> "" Then
+                uhgt_combo.Items.Add(user_uheights(0))
                 tgl = tgl + 1
             End If
-            If user_uhgtz(1) <> "" Then
-                uhgt_combo.Items.Add(user_uhgtz(1))
+            If user_uheights(1) <> "" Then
+                uhgt_combo.Items.Add(user_uheights(1))
                 tgl = tgl + 1
             End If
-            If user_uhgtz(2) <> "" Then
-                uhgt_combo.Items.Add(user_uhgtz(2))
+            If user_uheights(2) <> "" Then
+                uhgt_combo.Items.Add(user_uheights(2))
                 tgl = tgl + 1
             End If
-            If user_uhgtz(3) <> "" Then
-                uhgt_combo.Items.Add(user_uhgtz(3))
+            If user_uheights(3) <> "" Then
+                uhgt_combo.Items.Add(user_uheights(3))
                 tgl = tgl + 1
             End If
             While tgl <> 0 And uhgt_combo.Items.Count < 6
@@ -435,10 +435,10 @@ Partial Public Class Form1
 
             Next
         Else
-            uhgt_combo.Items.Item(1) = user_uhgtz(0)
-            uhgt_combo.Items.Item(2) = user_uhgtz(1)
-            uhgt_combo.Items.Item(3) = user_uhgtz(2)
-            uhgt_combo.Items.Item(4) = user_uhgtz(3)
+            uhgt_combo.Items.Item(1) = user_uheights(0)
+            uhgt_combo.Items.Item(2) = user_uheights(1)
+            uhgt_combo.Items.Item(3) = user_uheights(2)
+            uhgt_combo.Items.Item(4) = user_uheights(3)
         End If
 
     End Sub

@@ -14,8 +14,8 @@ Partial Public Class Form1
             pa_but.Enabled = True : pa_but.Text = "Paste: " & main_sec.ar(0, 2) & main_sec.ar(1, 2)
             If Len(main_sec.ar(2, 2)) > 5 Then pa_but.Text = pa_but.Text & " " & Mid(main_sec.ar(2, 2), 1, 6)
         End If
-        ' The plot buttons follow map_stata but are always disabled while add_xyp is nonzero.
-        plot_but.Enabled = main_sec.map_stata : plot_but2.Enabled = main_sec.map_stata : If main_sec.add_xyp <> 0 Then plot_but.Enabled = False : plot_but2.Enabled = False
+        ' The plot buttons follow map_loaded but are always disabled while add_xyp is nonzero.
+        plot_but.Enabled = main_sec.map_loaded : plot_but2.Enabled = main_sec.map_loaded : If main_sec.add_xyp <> 0 Then plot_but.Enabled = False : plot_but2.Enabled = False
 
         ' Rows 0 to 45 are blanked first so nothing from the previous tree survives into this one.
         For main_sec.gp_short = 0 To main_sec.tot_fields - 1
@@ -100,12 +100,12 @@ Partial Public Class Form1
                     ' A name that reads back empty after assignment is not in the combo's list, so
                     ' it is inserted and the list marked changed.
                     name_combo.Text = name_lib.Items.Item(ix)
-                    If name_combo.Text = "" Then insert_namelist(name_lib.Items.Item(ix)) : main_sec.nam_changez = True
+                    If name_combo.Text = "" Then insert_namelist(name_lib.Items.Item(ix)) : main_sec.names_changed = True
 
                 Next
                 ' The list is rebuilt once after the loop rather than per name. The flag is not
                 ' cleared here, so an earlier change also triggers it.
-                If main_sec.nam_changez = True Then
+                If main_sec.names_changed = True Then
                     main_sec.save_name_list()
                     load_name_combo(True)
                 End If

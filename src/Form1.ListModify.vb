@@ -33,7 +33,7 @@ Partial Public Class Form1
                                 ' While the map is running, only an event is flagged and
                                 ' set_scroll_rates is applied. The map is redrawn directly only
                                 ' when it is not running.
-                                hava_event = 1
+                                draw_interrupt = 1
                                 Call set_scroll_rates()
                             Else
                                 Call set_scroll_rates()
@@ -48,7 +48,7 @@ Partial Public Class Form1
                             ' 1.96.
                             zoom_rate = zoom_rate * 1.4
                             If map_running Then
-                                hava_event = 1
+                                draw_interrupt = 1
                                 Call set_scroll_rates()
                             Else
                                 Call set_scroll_rates()
@@ -269,7 +269,7 @@ Partial Public Class Form1
         ' The slots 0 to 4 follow the panels gen, base, stem, crown and other. show_com_rec_section's section
         ' buttons gbut, rbut, sbut, cbut and obut use the same order.
         For v2 = 0 To 4
-            gk(0, v2) = New ListBox
+            section_lists(0, v2) = New ListBox
             If v2 = 0 Then
                 flik = paja_gen
             End If
@@ -288,7 +288,7 @@ Partial Public Class Form1
             For v3 = 0 To flik.Controls.Count - 1
                 ' Controls that are neither a Label nor a CheckBox are skipped and get no index.
                 If TypeOf flik.Controls(v3) Is Label Then
-                    gk(0, v2).Items.Add("> " & flik.Controls(v3).Text)
+                    section_lists(0, v2).Items.Add("> " & flik.Controls(v3).Text)
                 End If
 
                 If TypeOf flik.Controls(v3) Is CheckBox Then
@@ -296,9 +296,9 @@ Partial Public Class Form1
                     ' position in the whole comment list, not within its section. A 1 in commy_cbx
                     ' marks the entry "*".
                     If commy_cbx(v1) = 1 Then
-                        gk(0, v2).Items.Add("* " & flik.Controls(v3).Text & "  [" & v1 & "]")
+                        section_lists(0, v2).Items.Add("* " & flik.Controls(v3).Text & "  [" & v1 & "]")
                     Else
-                        gk(0, v2).Items.Add("  " & flik.Controls(v3).Text & "  [" & v1 & "]")
+                        section_lists(0, v2).Items.Add("  " & flik.Controls(v3).Text & "  [" & v1 & "]")
                     End If
                     v1 = v1 + 1
                 End If
@@ -307,7 +307,7 @@ Partial Public Class Form1
 
         v1 = 0
         For v2 = 0 To 4
-            gk(1, v2) = New ListBox
+            section_lists(1, v2) = New ListBox
             If v2 = 0 Then
                 flik = kaja_gen
             End If
@@ -325,14 +325,14 @@ Partial Public Class Form1
             End If
             For v3 = 0 To flik.Controls.Count - 1
                 If TypeOf flik.Controls(v3) Is Label Then
-                    gk(1, v2).Items.Add("> " & flik.Controls(v3).Text)
+                    section_lists(1, v2).Items.Add("> " & flik.Controls(v3).Text)
                 End If
 
                 If TypeOf flik.Controls(v3) Is CheckBox Then
                     If reccy_cbx(v1) = 1 Then
-                        gk(1, v2).Items.Add("* " & flik.Controls(v3).Text & "  [" & v1 & "]")
+                        section_lists(1, v2).Items.Add("* " & flik.Controls(v3).Text & "  [" & v1 & "]")
                     Else
-                        gk(1, v2).Items.Add("  " & flik.Controls(v3).Text & "  [" & v1 & "]")
+                        section_lists(1, v2).Items.Add("  " & flik.Controls(v3).Text & "  [" & v1 & "]")
                     End If
                     v1 = v1 + 1
                 End If
@@ -395,10 +395,10 @@ Partial Public Class Form1
         Dim gh As Short
 
         ' com_designar must be 1 (comments) or 2 (recommendations) when this runs, since it
-        ' selects row com_designar - 1 of gk.
-        If gk(com_designar - 1, curr_section).Items.Count = 0 Then Exit Sub
-        For gh = 0 To gk(com_designar - 1, curr_section).Items.Count - 1
-            cds_lb.Items.Add(gk(com_designar - 1, curr_section).Items(gh))
+        ' selects row com_designar - 1 of section_lists.
+        If section_lists(com_designar - 1, curr_section).Items.Count = 0 Then Exit Sub
+        For gh = 0 To section_lists(com_designar - 1, curr_section).Items.Count - 1
+            cds_lb.Items.Add(section_lists(com_designar - 1, curr_section).Items(gh))
         Next gh
         If cds_lb.Items.Count <> 0 Then
             cds_lb.SelectedIndex = 0
@@ -427,8 +427,8 @@ Partial Public Class Form1
         ' Each list keeps its five sections apart with a "#" slot between sections and none after
         ' the last, hence the extra 4. For example, sections holding 3, 2, 0, 4 and 1 entries give
         ' 10 + 4 = 14 slots.
-        perm_comm_array_count = gk(0, 0).Items.Count + gk(0, 1).Items.Count + gk(0, 2).Items.Count + gk(0, 3).Items.Count + gk(0, 4).Items.Count + 4
-        perm_recc_array_count = gk(1, 0).Items.Count + gk(1, 1).Items.Count + gk(1, 2).Items.Count + gk(1, 3).Items.Count + gk(1, 4).Items.Count + 4
+        perm_comm_array_count = section_lists(0, 0).Items.Count + section_lists(0, 1).Items.Count + section_lists(0, 2).Items.Count + section_lists(0, 3).Items.Count + section_lists(0, 4).Items.Count + 4
+        perm_recc_array_count = section_lists(1, 0).Items.Count + section_lists(1, 1).Items.Count + section_lists(1, 2).Items.Count + section_lists(1, 3).Items.Count + section_lists(1, 4).Items.Count + 4
         ReDim perm_comm_array(perm_comm_array_count - 1)
         ReDim perm_recc_array(perm_recc_array_count - 1)
 
@@ -436,9 +436,9 @@ Partial Public Class Form1
         v2 = 0
         Dim v3 As Short
         For v3 = 0 To 4
-            If gk(0, v3).Items.Count <> 0 Then
-                For v1 = 0 To gk(0, v3).Items.Count - 1
-                    tp = gk(0, v3).Items(v1)
+            If section_lists(0, v3).Items.Count <> 0 Then
+                For v1 = 0 To section_lists(0, v3).Items.Count - 1
+                    tp = section_lists(0, v3).Items(v1)
                     If Mid(tp, 1, 1) = ">" Then
                         If Len(tp) > 1 Then
                             ' This drops the two-character prefix ("> ", "* " or two spaces)
@@ -481,9 +481,9 @@ Partial Public Class Form1
         v2 = 0
 
         For v3 = 0 To 4
-            If gk(1, v3).Items.Count <> 0 Then
-                For v1 = 0 To gk(1, v3).Items.Count - 1
-                    tp = gk(1, v3).Items(v1)
+            If section_lists(1, v3).Items.Count <> 0 Then
+                For v1 = 0 To section_lists(1, v3).Items.Count - 1
+                    tp = section_lists(1, v3).Items(v1)
                     If Mid(tp, 1, 1) = ">" Then
                         If Len(tp) > 1 Then
                             tp = Microsoft.VisualBasic.Right(tp, Len(tp) - 2)
@@ -552,17 +552,17 @@ Partial Public Class Form1
     End Sub
     ''' <summary>
     ''' cds_lb is the working copy for the shown section. Every edit must be copied back here, or
-    ''' switching sections with show_com_rec_section would reload the old gk contents.
+    ''' switching sections with show_com_rec_section would reload the old section_lists contents.
     ''' </summary>
     Private Sub update_master()
-        If gk(com_designar - 1, curr_section).Items.Count <> 0 Then
-            gk(com_designar - 1, curr_section).Items.Clear()
+        If section_lists(com_designar - 1, curr_section).Items.Count <> 0 Then
+            section_lists(com_designar - 1, curr_section).Items.Clear()
         End If
         If cds_lb.Items.Count = 0 Then
             Exit Sub
         End If
         For gp_short = 0 To cds_lb.Items.Count - 1
-            gk(com_designar - 1, curr_section).Items.Add(cds_lb.Items(gp_short))
+            section_lists(com_designar - 1, curr_section).Items.Add(cds_lb.Items(gp_short))
         Next gp_short
     End Sub
     ''' <summary>

@@ -27,7 +27,7 @@ Partial Public Class Form1
     Friend stringSize As SizeF = New SizeF
     Dim threshold As Integer = 500
     Dim map_running As Boolean = False
-    Dim hava_event As Byte = 0
+    Dim draw_interrupt As Byte = 0
 
     Public Sub New()
         InitializeComponent()

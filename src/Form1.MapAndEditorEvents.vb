@@ -4,8 +4,8 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
     Private Sub apb_MouseDown1(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles apb.MouseDown
         ' Taps are ignored when no map is loaded or while another event is being handled.
-        If map_stata = False Then Exit Sub
-        If hava_event <> 0 Then Exit Sub
+        If map_loaded = False Then Exit Sub
+        If draw_interrupt <> 0 Then Exit Sub
 
         press_px_x = e.X
         press_px_y = e.Y
@@ -866,10 +866,10 @@ Partial Public Class Form1
     End Sub
 
     Private Sub MenuItem8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
-        ' Unloading needs confirmation. Setting map_stata to False also makes map taps exit at
+        ' Unloading needs confirmation. Setting map_loaded to False also makes map taps exit at
         ' once.
         If do_mboxx(12, 1) = False Then Exit Sub
-        map_stata = False
+        map_loaded = False
         clear_plan_entities()
         clr_map_extent()
         clr_link_map()

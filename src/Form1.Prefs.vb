@@ -501,7 +501,7 @@ Partial Public Class Form1
         rb31.Checked = main_sec.field_erra(37)
         rb32.Checked = main_sec.field_erra(38)
         rb33.Checked = main_sec.field_erra(39)
-        map_cok.SelectedIndex = main_sec.map_koli
+        map_cok.SelectedIndex = main_sec.plan_colour
         catti.SelectedIndex = main_sec.moderation
 
         load_flag_texts()
@@ -563,9 +563,9 @@ Partial Public Class Form1
         main_sec.field_erra(37) = rb31.Checked
         main_sec.field_erra(38) = rb32.Checked
         main_sec.field_erra(39) = rb33.Checked
-        main_sec.map_koli = map_cok.SelectedIndex
+        main_sec.plan_colour = map_cok.SelectedIndex
         load_flag_texts()
-        ' This runs last, so it sees the updated field_erra and map_koli.
+        ' This runs last, so it sees the updated field_erra and plan_colour.
         main_sec.processit(39, 0, main_sec.pro_file_name, False)
     End Sub
 

@@ -74,8 +74,8 @@ Partial Public Class Form1
         ' A missing backup file or a failed copy is ignored, so saving goes on without a backup.
         On Error Resume Next
 
-        File.Delete(bak_file_nama)
-        File.Copy(pro_file_name, bak_file_nama, True)
+        File.Delete(bak_file_name)
+        File.Copy(pro_file_name, bak_file_name, True)
     End Sub
 
     Private Sub new_menu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles new_menu.Click
@@ -101,12 +101,12 @@ Partial Public Class Form1
     End Sub
     ''' <summary>
     ''' cm chooses whether the detail fields are cleared as well. The map is cleared only while
-    ''' map_stata is False.
+    ''' map_loaded is False.
     ''' </summary>
     Private Sub new_survey(ByVal cm As Boolean)
 
         If cm = True Then clear_details()
-        If map_stata = False Then
+        If map_loaded = False Then
             clr_link_map()
             clear_plan_entities()
             clear_map_screen()

@@ -7,7 +7,7 @@ Partial Public Class Form1
         org_e_top = e_combo.Top
         clr_user_circles()
         therune = False
-        map_koli = 1
+        plan_colour = 1
         ' Must end in "/" because every file name below is appended directly.
         sys_dir = "/Program Files/valbefen/"
         moderation = 0
@@ -19,7 +19,7 @@ Partial Public Class Form1
         recc_file_source = sys_dir & "aq_rec_source.cxy"
         pro_file_name = sys_dir & "aq_source.aqq"
         prot_file_name = sys_dir & "aq_temp.tmp"
-        bak_file_nama = sys_dir & "aq_bak.bak"
+        bak_file_name = sys_dir & "aq_bak.bak"
         name_file = sys_dir & "aq_names.cxy"
         name_sfile = sys_dir & "aq_names_source.cxy"
         name_file2 = sys_dir & "aq_names_bak.cxy"
@@ -167,7 +167,7 @@ Partial Public Class Form1
         pbax.Left = 5
         com_designar = 0
         load_flag_texts()
-        map_stata = False
+        map_loaded = False
         current_tree = 1
         total_trees = 0
         main_file_name = ""
@@ -191,7 +191,7 @@ Partial Public Class Form1
         loadcb_com_rec(6)
         load_name_list(1)
         num_pan.Visible = False
-        nam_changez = False
+        names_changed = False
         cr_changes = False
         load_name_combo(True)
         If load_prefs("", 0) = False Then
@@ -265,14 +265,14 @@ Partial Public Class Form1
         user_names(1) = ""
         user_names(2) = ""
         user_names(3) = ""
-        user_hgtza(0) = ""
-        user_hgtza(1) = ""
-        user_hgtza(2) = ""
-        user_hgtza(3) = ""
-        user_uhgtz(0) = ""
-        user_uhgtz(1) = ""
-        user_uhgtz(2) = ""
-        user_uhgtz(3) = ""
+        user_heights(0) = ""
+        user_heights(1) = ""
+        user_heights(2) = ""
+        user_heights(3) = ""
+        user_uheights(0) = ""
+        user_uheights(1) = ""
+        user_uheights(2) = ""
+        user_uheights(3) = ""
 
         ' Indexes 0 to 34 are fixed labels. Indexes 35 to 39 get their text from the user labels
         ' in apply_user_labels.
@@ -408,21 +408,21 @@ Partial Public Class Form1
     End Function
 
     Private Sub load_flag_texts()
-        flag_tuxt(0) = acb1.Text
-        flag_tuxt(1) = acb2.Text
-        flag_tuxt(2) = acb3.Text
-        flag_tuxt(3) = acb4.Text
-        flag_tuxt(4) = acb5.Text
-        flag_tuxt(5) = acb6.Text
-        flag_tuxt(6) = acb7.Text
-        flag_tuxt(7) = acb8.Text
-        flag_tuxt(8) = um1.Text
-        flag_tuxt(9) = um2.Text
-        flag_tuxt(10) = um3.Text
-        flag_tuxt(11) = acb9.Text
-        flag_tuxt(12) = acb10.Text
-        flag_tuxt(13) = acb11.Text
-        flag_tuxt(14) = acb12.Text
+        flag_text(0) = acb1.Text
+        flag_text(1) = acb2.Text
+        flag_text(2) = acb3.Text
+        flag_text(3) = acb4.Text
+        flag_text(4) = acb5.Text
+        flag_text(5) = acb6.Text
+        flag_text(6) = acb7.Text
+        flag_text(7) = acb8.Text
+        flag_text(8) = um1.Text
+        flag_text(9) = um2.Text
+        flag_text(10) = um3.Text
+        flag_text(11) = acb9.Text
+        flag_text(12) = acb10.Text
+        flag_text(13) = acb11.Text
+        flag_text(14) = acb12.Text
     End Sub
 
     ''' <summary>
@@ -576,7 +576,7 @@ Partial Public Class Form1
 
 
     Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        If nam_changez Then
+        If names_changed Then
             If MsgBox("You have made changes to the Name listing. Do you wish to update the list for future use?", MsgBoxStyle.YesNo, "Tree Name List") = MsgBoxResult.Yes Then
                 save_name_list()
             End If

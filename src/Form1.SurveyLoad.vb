@@ -640,7 +640,7 @@ MsgBoxStyle.Information, "Load File")
         'now see if this is the real initial load and if so
         'we then want to autoload the data if its there
 
-        map_stata = False
+        map_loaded = False
 
         'Clear Place Array To Help Protect against
         'a possible crash on loading

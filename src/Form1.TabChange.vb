@@ -390,7 +390,7 @@ Partial Public Class Form1
 				map_menus()
 			End If
 		ElseIf control = 888 Then 'modify dropdown menu system
-			If ddm_changez Then
+			If ddm_changed Then
 				tp = "You have made changes to the User Drop Down menu's."
 				If MsgBox(tp & vbCrLf & "Select YES to APPLY these changes or NO to cancel and lose them.", MsgBoxStyle.YesNo, "Modifications") = MsgBoxResult.Yes Then
 					' Removals are checked one menu at a time, dk1 to dk5. After the first
@@ -448,11 +448,11 @@ Partial Public Class Form1
 					End If
 					apply_ddm_boxes()
 				End If
-			End If 'ddm_changez
+			End If 'ddm_changed
 			' Runs whether or not the drop-down changes were applied.
 			processit(39, 0, pro_file_name, False) 'extra checks for tree menus found (from ddm)
 
-			If nam_changez Then
+			If names_changed Then
 				save_name_list()
 				load_name_combo(True)
 			End If
@@ -691,7 +691,7 @@ Partial Public Class Form1
 			dsp_map()
 
 		ElseIf control = 1 Then 'Map FULL/ENTITY  in alternate versions of the original control--------------MAP
-			If map_running Then hava_event = 2 : map_menus()
+			If map_running Then draw_interrupt = 2 : map_menus()
 			If taby.SelectedIndex = 3 Then
 				control = 500
 				set_prefs()

@@ -18,7 +18,7 @@ Partial Public Class Form1
         insert_namelist(combined)
         place_name_panel()
 
-        nam_changez = True
+        names_changed = True
 
     End Sub
     ''' <summary>
@@ -38,13 +38,13 @@ Partial Public Class Form1
         insert_namelist(combined)
         place_name_panel()
 
-        nam_changez = True
+        names_changed = True
     End Sub
     Private Sub np_d_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles np_d.Click
         If name_lb.SelectedIndex < 0 Then Exit Sub
         If do_mboxx(5, 5) = False Then Exit Sub
         name_lb.Items.RemoveAt(name_lb.SelectedIndex)
-        nam_changez = True
+        names_changed = True
         place_name_panel()
     End Sub
     Private Sub np_c_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles np_c.Click
@@ -153,7 +153,7 @@ Partial Public Class Form1
         ' Reloads the name list and marks it changed, so the edits from this session are replaced.
         load_name_list(0)
         place_name_panel()
-        nam_changez = True
+        names_changed = True
 
     End Sub
 
@@ -585,8 +585,8 @@ Partial Public Class Form1
         Dim dbl As Single, bdx As Single, hyp As Single
         Dim dx As Single, dy As Single
 
-        If map_stata = False Then Exit Sub
-        If hava_event <> 0 Then Exit Sub
+        If map_loaded = False Then Exit Sub
+        If draw_interrupt <> 0 Then Exit Sub
         If tap_state = 0 Then Exit Sub
 
         If tap_state = 1 Or tap_state = 2 Then
@@ -625,7 +625,7 @@ Partial Public Class Form1
                 ' While the map is running, the redraw is left to the pending event instead of
                 ' being done here. Any pending event also blocks new drags at the top of this
                 ' handler.
-                If map_running = True Then hava_event = 1 : set_scroll_rates() : Exit Sub
+                If map_running = True Then draw_interrupt = 1 : set_scroll_rates() : Exit Sub
 
                 set_scroll_rates()
                 dsp_map()
@@ -639,7 +639,7 @@ Partial Public Class Form1
         If tap_state = 2 Then
             tap_state = 0
             If map_running = True Then
-                hava_event = 2
+                draw_interrupt = 2
                 Exit Sub
             End If
 
@@ -685,7 +685,7 @@ Partial Public Class Form1
         End If
 
 
-        ddm_changez = False
+        ddm_changed = False
 
     End Sub
     ''' <summary>

@@ -321,7 +321,7 @@ Partial Public Class Form1
             Exit Sub
         End If
         ' This block does not exit, so the later map-mode and control rules still apply.
-        If map_stata = False Then
+        If map_loaded = False Then
             For k = 0 To 8
                 map_but_s(k) = False
             Next k

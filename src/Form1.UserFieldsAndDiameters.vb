@@ -88,7 +88,7 @@ Partial Public Class Form1
     ''' Every edit of a field name or default marks the user-field data as changed.
     ''' </summary>
     Private Sub fk2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fk2.TextChanged
-        ddm_changez = True
+        ddm_changed = True
     End Sub
     ''' <summary>
     ''' user_field_focus holds the last focused user-field box. Codes 0 to 4 are dk1 to dk5 and codes 5 to 9
@@ -495,14 +495,14 @@ Partial Public Class Form1
     End Sub
 
     Private Sub fk3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fk3.TextChanged
-        ddm_changez = True
+        ddm_changed = True
     End Sub
     Private Sub fk4_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles fk4.GotFocus
         user_field_focus = 8
     End Sub
 
     Private Sub fk4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fk4.TextChanged
-        ddm_changez = True
+        ddm_changed = True
     End Sub
 
     Private Sub fk5_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles fk5.GotFocus
@@ -510,7 +510,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub fk5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fk5.TextChanged
-        ddm_changez = True
+        ddm_changed = True
     End Sub
 
     Private Sub Button71_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button71.Click
@@ -527,7 +527,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub fk1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles fk1.TextChanged
-        ddm_changez = True
+        ddm_changed = True
     End Sub
 
     Private Sub dk1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dk1.GotFocus
@@ -535,7 +535,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub dk1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dk1.TextChanged
-        ddm_changez = True
+        ddm_changed = True
     End Sub
 
     Private Sub dk2_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dk2.GotFocus
@@ -543,7 +543,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub dk2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dk2.TextChanged
-        ddm_changez = True
+        ddm_changed = True
     End Sub
     Private Sub dk3_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dk3.GotFocus
         user_field_focus = 2
@@ -551,7 +551,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub dk3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dk3.TextChanged
-        ddm_changez = True
+        ddm_changed = True
 
     End Sub
 
@@ -560,7 +560,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub dk4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dk4.TextChanged
-        ddm_changez = True
+        ddm_changed = True
     End Sub
 
     Private Sub dk5_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dk5.GotFocus
@@ -568,7 +568,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub dk5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dk5.TextChanged
-        ddm_changez = True
+        ddm_changed = True
 
     End Sub
 
@@ -940,11 +940,11 @@ Partial Public Class Form1
         End If
         Try
 
-            If System.IO.File.Exists(bak_file_nama) Then
+            If System.IO.File.Exists(bak_file_name) Then
                 If MsgBox("A backup file has been found, do you wish to open?", MsgBoxStyle.YesNo, "Open Backup") = MsgBoxResult.Yes Then
                     ' After loading, the data is flagged as changed and main_file_name is emptied,
                     ' so it is no longer tied to the previous file name.
-                    Call loadit(bak_file_nama)
+                    Call loadit(bak_file_name)
                     changes = True
                     main_file_name = ""
                     Call dsp_lista()
@@ -1122,10 +1122,10 @@ Partial Public Class Form1
             Exit Sub
 
         End If
-        ' The name list is reloaded and the menus rebuilt. nam_changez is then set so the reload
+        ' The name list is reloaded and the menus rebuilt. names_changed is then set so the reload
         ' counts as an unsaved change.
         load_name_list(2)
         place_name_panel()
-        nam_changez = True
+        names_changed = True
     End Sub
 End Class

@@ -219,7 +219,7 @@ Partial Public Class Form1
 
     Private user_field_focus As Short
 
-    Private Const gm As String = ControlChars.CrLf & ControlChars.CrLf & "Tip: You can use Disable to temporarily avoid error checking."
+    Private Const tip_text As String = ControlChars.CrLf & ControlChars.CrLf & "Tip: You can use Disable to temporarily avoid error checking."
 
     Private Const u1l_defs As String = "User 1"
     Private Const u2l_defs As String = "User 2"

@@ -10,7 +10,7 @@ Partial Module main_sec
     Friend circle_count As Integer
     Friend point_count As Integer
     Friend insert_counta As Integer
-    Friend ddm_changez As Boolean
+    Friend ddm_changed As Boolean
     Friend Const ratx As String = "Demo Mode"
 
     Friend hadata As Byte = 0
@@ -41,7 +41,7 @@ Partial Module main_sec
     Friend add_xyp As Byte = 0
 
     'Preference File Values:
-    Friend map_stata As Boolean = False
+    Friend map_loaded As Boolean = False
     Friend main_file_name As String = ""
 
     Friend aux_file_name As String = ""
@@ -49,11 +49,11 @@ Partial Module main_sec
     Friend group_tot(1) As Byte
 
     Friend flag_def(14) As Byte
-    Friend flag_tuxt(15) As String
+    Friend flag_text(15) As String
 
     Friend user_names(3) As String
-    Friend user_hgtza(3) As String
-    Friend user_uhgtz(3) As String
+    Friend user_heights(3) As String
+    Friend user_uheights(3) As String
     Friend user_circlez(1, 4) As Double
 
     Friend changes As Boolean = False
@@ -63,7 +63,7 @@ Partial Module main_sec
     Friend ar(45, 3) As String
     Friend lockout As Boolean = True
     Friend update_map As Boolean = False
-    Friend gk(1, 4) As ListBox
+    Friend section_lists(1, 4) As ListBox
 
     'general preferences
     Friend commy_cbx(0) As Short
@@ -111,7 +111,7 @@ Partial Module main_sec
     Friend x2 As Double
     Friend y1 As Double
     Friend y2 As Double
-    Private load_map_stata As Boolean
+    Private map_extent_set As Boolean
     Friend load_map_x1 As Double
     Friend load_map_x2 As Double
     Friend load_map_y1 As Double
@@ -162,7 +162,7 @@ Partial Module main_sec
     Friend recc_file_source As String
     Friend pro_file_name As String
     Friend prot_file_name As String
-    Friend bak_file_nama As String
+    Friend bak_file_name As String
     Friend name_file As String
     Friend name_sfile As String
     Friend name_file2 As String
@@ -172,10 +172,10 @@ Partial Module main_sec
     Friend Const height_upper_limit As Byte = 75
     Friend Const lheight_upper_limit As Byte = 60
     Friend Const dia_upper_limit As Short = 10000
-    Friend nam_changez As Boolean
+    Friend names_changed As Boolean
     Friend cr_changes As Boolean
     Private Const nan_total As Byte = 15
-    Friend map_koli As Byte
+    Friend plan_colour As Byte
 
     'General GP
     Friend Const file_idd As String = "AQF_CS2AZ6_6"
@@ -203,7 +203,7 @@ Partial Module main_sec
 
     Friend Const tot_header As Byte = 5
 
-    Friend dizzpa(17) As Boolean
+    Friend field_shown(17) As Boolean
     Friend field_txt(39) As String
     Friend field_erra(39) As Boolean
     Private nx As Short
@@ -363,7 +363,7 @@ Partial Module main_sec
             sw.WriteLine(Form1.u3.Text)
             sw.WriteLine("")
             sw.WriteLine("")
-            sw.WriteLine(map_koli)
+            sw.WriteLine(plan_colour)
             sw.WriteLine(moderation)
             sw.WriteLine("")
             sw.WriteLine("")
@@ -615,7 +615,7 @@ Partial Module main_sec
             If Val(tp) < 0 Or Val(tp) > 3 Then
                 tp = "0"
             End If
-            map_koli = CByte(Val(tp))
+            plan_colour = CByte(Val(tp))
             tp = sr.ReadLine()
             If Val(tp) < 0 Or Val(tp) > 1 Then
                 tp = "0"
@@ -856,79 +856,79 @@ Partial Module main_sec
             If ar(2, 0) = "" And Form1.pref_tab_np.Checked Then
                 missing = 1
             End If
-            If ar(3, 0) = "" And dizzpa(0) Then
+            If ar(3, 0) = "" And field_shown(0) Then
                 missing = 1
             End If
-            If ar(4, 0) = "" And dizzpa(2) Then
+            If ar(4, 0) = "" And field_shown(2) Then
                 missing = 1
             End If
-            If ar(5, 0) = "" And dizzpa(4) Then
+            If ar(5, 0) = "" And field_shown(4) Then
                 missing = 1
             End If
-            If ar(6, 0) = "" And dizzpa(3) Then
+            If ar(6, 0) = "" And field_shown(3) Then
                 missing = 1
             End If
-            If ar(7, 0) = "" And dizzpa(1) Then
+            If ar(7, 0) = "" And field_shown(1) Then
                 missing = 1
             End If
-            If ar(8, 0) = "" And dizzpa(5) Then
+            If ar(8, 0) = "" And field_shown(5) Then
                 missing = 1
             End If
-            If ar(9, 0) = "" And dizzpa(1) Then
+            If ar(9, 0) = "" And field_shown(1) Then
                 missing = 1
             End If
-            If ar(10, 0) = "" And dizzpa(16) Then
+            If ar(10, 0) = "" And field_shown(16) Then
                 missing = 1
             End If
-            If ar(11, 0) = "" And dizzpa(16) Then
+            If ar(11, 0) = "" And field_shown(16) Then
                 missing = 1
             End If
-            If ar(12, 0) = "" And dizzpa(16) Then
+            If ar(12, 0) = "" And field_shown(16) Then
                 missing = 1
             End If
-            If ar(13, 0) = "" And dizzpa(16) Then
+            If ar(13, 0) = "" And field_shown(16) Then
                 missing = 1
             End If
-            If ar(14, 0) = "" And dizzpa(17) Then
+            If ar(14, 0) = "" And field_shown(17) Then
                 missing = 1
             End If
-            If ar(15, 0) = "" And dizzpa(17) Then
+            If ar(15, 0) = "" And field_shown(17) Then
                 missing = 1
             End If
-            If ar(16, 0) = "" And dizzpa(17) Then
+            If ar(16, 0) = "" And field_shown(17) Then
                 missing = 1
             End If
-            If ar(17, 0) = "" And dizzpa(17) Then
+            If ar(17, 0) = "" And field_shown(17) Then
                 missing = 1
             End If
-            If ar(28, 0) = "" And dizzpa(7) Then
+            If ar(28, 0) = "" And field_shown(7) Then
                 missing = 1
             End If
-            If ar(29, 0) = "" And dizzpa(6) Then
+            If ar(29, 0) = "" And field_shown(6) Then
                 missing = 1
             End If
-            If ar(30, 0) = "" And dizzpa(10) Then
+            If ar(30, 0) = "" And field_shown(10) Then
                 missing = 1
             End If
-            If ar(41, 0) = "" And dizzpa(8) Then
+            If ar(41, 0) = "" And field_shown(8) Then
                 missing = 1
             End If
-            If ar(43, 0) = "" And dizzpa(9) Then
+            If ar(43, 0) = "" And field_shown(9) Then
                 missing = 1
             End If
-            If ar(36, 0) = "" And dizzpa(11) Then
+            If ar(36, 0) = "" And field_shown(11) Then
                 missing = 1
             End If
-            If ar(37, 0) = "" And dizzpa(12) Then
+            If ar(37, 0) = "" And field_shown(12) Then
                 missing = 1
             End If
-            If ar(38, 0) = "" And dizzpa(13) Then
+            If ar(38, 0) = "" And field_shown(13) Then
                 missing = 1
             End If
-            If ar(39, 0) = "" And dizzpa(14) Then
+            If ar(39, 0) = "" And field_shown(14) Then
                 missing = 1
             End If
-            If ar(40, 0) = "" And dizzpa(15) Then
+            If ar(40, 0) = "" And field_shown(15) Then
                 missing = 1
             End If
         End If
@@ -1198,11 +1198,11 @@ Partial Module main_sec
         End If
         hadata = 0
         Try
-            File.Delete(bak_file_nama)
+            File.Delete(bak_file_name)
         Catch ex As Exception
         End Try
         Try
-            File.Copy(pro_file_name, bak_file_nama, True)
+            File.Copy(pro_file_name, bak_file_name, True)
         Catch ex As Exception
         End Try
     End Sub
@@ -2303,7 +2303,7 @@ Partial Module main_sec
                 sw.WriteLine(Form1.name_lb.Items(gp_integer))
             Next
             sw.Close()
-            nam_changez = False
+            names_changed = False
         Catch ex As Exception
             MsgBox(Err.Description, MsgBoxStyle.Information, "Name Update File Error 2")
         End Try
@@ -2372,7 +2372,7 @@ Partial Module main_sec
             If nano <= 0 Then
                 Return ""
             End If
-            Return Trim(flag_tuxt(nano - 1))
+            Return Trim(flag_text(nano - 1))
         End If
         If wich = 0 Then
             If nano >= com_total Then
@@ -2494,7 +2494,7 @@ Partial Module main_sec
         If Not File.Exists(cux) Then
             Return 1
         End If
-        load_map_stata = False
+        map_extent_set = False
         stage = "openfile"
         br = New BinaryReader(File.Open(cux, FileMode.Open))
         On Error GoTo read_err
@@ -2738,7 +2738,7 @@ read_err:
     End Function
 
     Private Sub grow_map_extent(ByVal ex1 As Double, ByVal ey1 As Double, ByVal ez1 As Double)
-        If Not load_map_stata Then
+        If Not map_extent_set Then
             load_map_x1 = ex1
             load_map_x2 = ex1
             load_map_y1 = ey1
@@ -2756,7 +2756,7 @@ read_err:
         If ey1 + ez1 > load_map_y2 Then
             load_map_y2 = ey1 + ez1
         End If
-        load_map_stata = True
+        map_extent_set = True
     End Sub
 
     Friend Function calc_equal_stems_dia(ByVal fg As Double, ByVal jp As Short) As Integer

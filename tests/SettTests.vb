@@ -73,7 +73,7 @@ Public Class SettTests
                    Ui.Tap(f.Button67)
                    f.taby.SelectedIndex = 0
                    Assert.Equal("Warning|Changing the Category Mode may result in any existing category selections being incorrectly defined.", Ui.shown.Last())
-                   Assert.Equal(3, map_koli)
+                   Assert.Equal(3, plan_colour)
                    Assert.Equal({"AA", "A", "Z", "ZZ"}, f.cat_combo.Items.Cast(Of String)())
                    Ui.Tap(f.ed_but)
                    Assert.False(f.name_panel.Visible)
