@@ -515,7 +515,7 @@ msg_err:
         If map_mode = 21 Then
 
             If control = 36 Then
-                If MsgBox("Use Selected Boundary?", MsgBoxStyle.YesNo, "Plot Boundary: " & hold_cur_tagt & " " & hold_cur_name) = MsgBoxResult.Yes Then
+                If MsgBox("Use Selected Boundary?", MsgBoxStyle.YesNo, "Plot Boundary: " & hold_cur_tag & " " & hold_cur_name) = MsgBoxResult.Yes Then
                     ' map_mode is left at 21 on this Yes path. Only control and the tab change.
                     update_map = True
                     control = 46
@@ -587,7 +587,7 @@ msg_err:
         If map_mode = 31 Then
 
             If control = 36 Then
-                If MsgBox("Use Plotted Objects?", MsgBoxStyle.YesNo, "Plot Objects: " & hold_cur_tagt & " " & hold_cur_name) = MsgBoxResult.Yes Then
+                If MsgBox("Use Plotted Objects?", MsgBoxStyle.YesNo, "Plot Objects: " & hold_cur_tag & " " & hold_cur_name) = MsgBoxResult.Yes Then
                     update_map = True
                     control = 437
                     taby.SelectedIndex = 2

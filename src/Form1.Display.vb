@@ -179,7 +179,7 @@ Partial Public Class Form1
         End If
         hold_cur_total = group_tot(bun)
         hold_cur_type = ar(0, 0)
-        hold_cur_tagt = ar(0, 0) & ar(1, 0)
+        hold_cur_tag = ar(0, 0) & ar(1, 0)
         hold_cur_name = ar(2, 0)
         hold_cur_cat = ar(8, 0)
         hold_cur_mxy = ar(27, 0)
@@ -304,7 +304,7 @@ Partial Public Class Form1
             Next gp_integer
         End If
         If circle_count <> 0 Then
-            For gp_integer = circle_starta To circle_starta + circle_count - 1
+            For gp_integer = circle_start To circle_start + circle_count - 1
                 in_bounds = True
                 ix1 = ent_stak(0, gp_integer)
                 iy1 = ent_stak(1, gp_integer)
@@ -353,8 +353,8 @@ Partial Public Class Form1
             Next gp_integer
         End If
         If nermali = 1 Then
-            If insert_counta <> 0 Then
-                For gp_integer = insert_starta To insert_starta + insert_counta - 1
+            If insert_count <> 0 Then
+                For gp_integer = insert_start To insert_start + insert_count - 1
                     in_bounds = True
                     ix1 = ent_stak(0, gp_integer)
                     iy1 = ent_stak(1, gp_integer)
@@ -511,12 +511,12 @@ Partial Public Class Form1
         End If
         If map_mode = 0 Then
             set_info(0)
-            If total_trees = 0 Then tp = "" Else tp = "Current Item: " & hold_cur_tagt & " " & hold_cur_name
+            If total_trees = 0 Then tp = "" Else tp = "Current Item: " & hold_cur_tag & " " & hold_cur_name
             mil.Text = tp
             mil.Refresh() 'reset labaxa
             Exit Sub
         End If
-        tp = hold_cur_tagt
+        tp = hold_cur_tag
         If map_mode = 43 Then tp = "Pick Zoom Position on Map"
         If map_mode = 243 Then tp = "Pick Measure Point on Map"
         If map_mode = 244 Then tp = "Pick First Measure Point on Map"

@@ -263,11 +263,11 @@ Partial Public Class Form1
 
 
                     ent_distance = 0
-                    If insert_counta + circle_count + point_count <> 0 Then
+                    If insert_count + circle_count + point_count <> 0 Then
                         ' ent_stak holds the insert, circle and point entities together in its
-                        ' first insert_counta + circle_count + point_count columns. Row 0 is x and
+                        ' first insert_count + circle_count + point_count columns. Row 0 is x and
                         ' row 1 is y in map units. The nearest one inside the snap box wins.
-                        For gp_integer = 0 To insert_counta + circle_count + point_count - 1
+                        For gp_integer = 0 To insert_count + circle_count + point_count - 1
 
                             ix1 = ent_stak(0, gp_integer)
                             iy1 = ent_stak(1, gp_integer)
@@ -586,7 +586,7 @@ Partial Public Class Form1
         ' A type letter is required. The current entry values are kept in hold_cur_* before the
         ' screen switches to the map tab.
         hold_cur_type = get_type_letter()
-        hold_cur_tagt = hold_cur_type & tag_tb.Text
+        hold_cur_tag = hold_cur_type & tag_tb.Text
         hold_cur_name = name_combo.Text
         hold_cur_cat = cat_combo.Text
         hold_cur_mxy = "M"
@@ -729,7 +729,7 @@ Partial Public Class Form1
         End If
         control = 26
         hold_cur_type = get_type_letter()
-        hold_cur_tagt = hold_cur_type & tag_tb.Text
+        hold_cur_tag = hold_cur_type & tag_tb.Text
         hold_cur_name = name_combo.Text
         hold_cur_cat = cat_combo.Text
         hold_cur_mxy = "M"

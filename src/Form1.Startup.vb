@@ -21,9 +21,9 @@ Partial Public Class Form1
         prot_file_name = sys_dir & "aq_temp.tmp"
         bak_file_name = sys_dir & "aq_bak.bak"
         name_file = sys_dir & "aq_names.cxy"
-        name_sfile = sys_dir & "aq_names_source.cxy"
-        name_file2 = sys_dir & "aq_names_bak.cxy"
-        pref_fne = sys_dir & "aq_prefs.cxy"
+        name_file_source = sys_dir & "aq_names_source.cxy"
+        name_file_bak = sys_dir & "aq_names_bak.cxy"
+        pref_file_name = sys_dir & "aq_prefs.cxy"
         dum(0) = 4145
         dum(1) = 4154
         dum(2) = 4147
@@ -181,7 +181,7 @@ Partial Public Class Form1
             IO.File.Copy(recc_file_source, rec_file)
         End If
         If IO.File.Exists(name_file) = False Then
-            IO.File.Copy(name_sfile, name_file)
+            IO.File.Copy(name_file_source, name_file)
         End If
         ' The arrays must be loaded before the combos are built, because loadcb_com_rec sizes its
         ' arrays from perm_comm_array_count and perm_recc_array_count.
@@ -432,7 +432,7 @@ Partial Public Class Form1
     Private Sub load_name_list(ByVal hc As Byte)
         Dim tex As String
         Dim ziname As String = name_file
-        If hc = 0 Then ziname = name_sfile
+        If hc = 0 Then ziname = name_file_source
         If hc = 2 Then
             od.FileName = ""
             od.FilterIndex = 1

@@ -79,7 +79,7 @@ Public Class ModTests
                    Assert.Equal("Error|The Latin name box is empty or contains illegal characters", Ui.shown.Last())
                    f.taby.SelectedIndex = 0
                    Assert.Contains("Pinus sylvestris (Scots pine)", IO.File.ReadAllLines(name_file))
-                   Assert.DoesNotContain("Pinus sylvestris (Scots pine)", IO.File.ReadAllLines(name_file2))
+                   Assert.DoesNotContain("Pinus sylvestris (Scots pine)", IO.File.ReadAllLines(name_file_bak))
                    ' Import sorts what it reads.
                    IO.File.WriteAllLines("/tmp/valbefen_n.txt", {"D", "C", "B", "A", "E"})
                    f.MenuItem11.PerformClick()
